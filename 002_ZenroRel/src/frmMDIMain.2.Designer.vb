@@ -1,0 +1,54 @@
+Partial Class frmMDIMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolSignFaxStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 个人信息ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStripicon As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents MuntIconReturn As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuItemExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItemDropDel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileMainMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileNewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItemexit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblFaxInfo As System.Windows.Forms.Label
+    Friend WithEvents lblFileInfo As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Private WithEvents listView1 As System.Windows.Forms.ListView
+    Friend WithEvents btnNext As System.Windows.Forms.Button
+    Friend WithEvents btnPrevious As System.Windows.Forms.Button
+    Friend WithEvents btnZoomIn As System.Windows.Forms.Button
+    Friend WithEvents btnZoomOut As System.Windows.Forms.Button
+    Friend WithEvents cboFrameNo As System.Windows.Forms.ComboBox
+    Friend WithEvents btnOpenImage As System.Windows.Forms.Button
+    Friend WithEvents btnNormal As System.Windows.Forms.Button
+    Friend WithEvents btnFit As System.Windows.Forms.Button
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents WebBrowser1 As System.Windows.Forms.WebBrowser
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents lblNoImage As System.Windows.Forms.Label
+    Friend WithEvents picImage As System.Windows.Forms.PictureBox
+    Friend WithEvents WebBrowser2 As System.Windows.Forms.WebBrowser
+    Friend WithEvents ToolStripMenuItemRdLogin As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 添加备注ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents 通讯录ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItemproserver As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Butret180 As System.Windows.Forms.Button
+    Friend WithEvents Butret90 As System.Windows.Forms.Button
+    Friend WithEvents tvwMain As System.Windows.Forms.TreeView
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents tsmiCost As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblAd As System.Windows.Forms.Label
+    Friend WithEvents pbAd As System.Windows.Forms.PictureBox
+    Friend WithEvents tssUserName As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tssFaxNum As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tssStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiSmartPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiSetup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents bgwSmartPrinter As System.ComponentModel.BackgroundWorker
+End Class

@@ -1,0 +1,1153 @@
+using System;
+using System.IO;
+using System.Xml;
+using com.welronia.fax;
+using com.welronia.XML;
+using com.welronia.Model;
+namespace com.welronia.XML
+{
+    public class RenlaTor
+    {
+        XmlDocument xmlDoc = new XmlDocument();
+        public RenlaTor()
+        {
+ 
+        }
+         public string GetXML()
+        {
+            return this.xmlDoc.OuterXml;
+        }
+        //短信发送创建
+        public string Get_Param_SmsAdd(User_Msg obj)
+        {
+            XmlNode root = null;
+            XmlNode n = null;
+            XmlElement xe1 = null;
+            XmlElement xe2 = null;
+            this.xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
+            root = xmlDoc.SelectSingleNode(obj.Root);
+            xe1 = xmlDoc.CreateElement("UserInfo");
+            root.AppendChild(xe1);
+            n = root.SelectSingleNode("UserInfo");
+            xe1 = xmlDoc.CreateElement("AppCode");
+            xe1.InnerXml = obj.AppCode;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("Key");
+            xe1.InnerXml = obj.Key;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("Agent");
+            xe1.InnerXml = obj.Agent;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("UserName");
+            xe1.InnerXml = obj.User_ID;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("PassWord");
+            xe1.InnerXml = obj.PassWord;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("ActionCode");
+            xe1.InnerXml = obj.ActionCode;
+            n.AppendChild(xe1);
+
+            xe1 = xmlDoc.CreateElement("MsgInfo");
+            xe2 = xmlDoc.CreateElement("SmsType");//短信类型
+            xe2.InnerXml = obj.SmsType;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Mobile");//手机号码
+            xe2.InnerXml = obj.Mobile;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Content");//短信内容
+            xe2.InnerXml = obj.Content;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Count");
+            xe2.InnerXml = obj.Count;
+            xe1.AppendChild(xe2);
+            root.AppendChild(xe1);
+            return this.xmlDoc.OuterXml;
+        }
+        public void DoSave()
+        {
+            this.xmlDoc.Save(@"c:\11.xml");
+        }
+        private  string[] Split(string aCode, char aChar)
+        {
+            return aCode.Split(aChar);
+        }
+        public string SingleSend(sendfax obj)
+        {
+            XmlNode root = null;
+            XmlNode n = null;
+            XmlElement xe1 = null;
+            XmlElement xe2 = null;
+            int n1 = 0;
+            xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
+            root = xmlDoc.SelectSingleNode(obj.Root);
+            xe1 = xmlDoc.CreateElement("UserInfo");
+            root.AppendChild(xe1);
+            n = root.SelectSingleNode("UserInfo");
+            xe1 = xmlDoc.CreateElement("AppCode");
+            xe1.InnerXml = obj.AppCode;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("Key");
+            xe1.InnerXml = obj.Key;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("Agent");
+            xe1.InnerXml = obj.Agent;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("UserName");
+            xe1.InnerXml = obj.USER_ID;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("PassWord");
+            xe1.InnerXml = obj.PassWord;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("ActionCode");
+            xe1.InnerXml = obj.ActionCode;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("FaxInfo");
+            xe2 = xmlDoc.CreateElement("AppCode");
+            xe2.InnerXml = obj.AppCode;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("User_ID");
+            xe2.InnerXml = obj.USER_ID;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Fax_Num");
+            xe2.InnerXml = obj.FAX_NUM;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Send_Status");
+            xe2.InnerXml = obj.SEND_STATUS.ToString();
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Caller_Num");
+            xe2.InnerXml = obj.CALLER_NUM;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Submit_Time");
+            xe2.InnerXml = FormatDate(obj.SUBMIT_TIME);
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Send_Time");
+            xe2.InnerXml = FormatDate(obj.SEND_TIME);
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Multi_Send");
+            xe2.InnerXml = obj.MULTI_SEND.ToString();
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("IsTran");
+            xe2.InnerXml = obj.IsTran.ToString();
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Fax_Pages");
+            xe2.InnerXml = obj.FAX_PAGES.ToString();
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Page_Head");
+            xe2.InnerXml = obj.PAGE_HEAD.ToString();
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Sender");
+            xe2.InnerXml = obj.SENDER;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Receiver");
+            xe2.InnerXml = obj.RECEIVER;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Resend_Times");
+            xe2.InnerXml = obj.RESEND_TIMES.ToString();
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Resend_Delay");
+            xe2.InnerXml = obj.RESEND_DELAY.ToString();
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("AddFlag");
+            xe2.InnerXml = obj.addflag.ToString();
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("BatchNo");
+            xe2.InnerXml = obj.BatchNo;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("APPROVAL");
+            xe2.InnerXml = obj.APPROVAL;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("AddrBookTitle");
+            xe2.InnerXml = obj.AddrBookTitle;
+            xe1.AppendChild(xe2);    
+            root.AppendChild(xe1);
+
+            n1 = obj.GetFileCount();
+            if (n1 > 0)
+            {
+                fax99file o = null;
+                for (int i = 0; i < n1; i++)
+                {
+                    o = (fax99file)obj.GetFileItem(i);
+                    xe1 = xmlDoc.CreateElement("FileInfo");
+                    xe2 = xmlDoc.CreateElement("SrcName");
+                    xe2.InnerXml = GetFileName(o.ScrName);
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("ObjName");
+                    xe2.InnerXml = " ";
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("FileContent");
+                    xe2.InnerXml = o.FileContent;
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("FileSize");
+                    xe2.InnerXml = o.FileSize.ToString();
+                    xe1.AppendChild(xe2);
+                    root.AppendChild(xe1);
+                }
+            }
+            return this.xmlDoc.OuterXml;
+             
+        }
+        public string MultiSend(sendfax obj)
+        {
+            XmlNode root = null;
+            XmlNode n = null;
+            XmlElement xe1 = null;
+            XmlElement xe2 = null;
+            int n1 = 0;
+            xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
+            root = xmlDoc.SelectSingleNode(obj.Root);
+            xe1 = xmlDoc.CreateElement("UserInfo");
+            root.AppendChild(xe1);
+            n = root.SelectSingleNode("UserInfo");
+            xe1 = xmlDoc.CreateElement("AppCode");
+            xe1.InnerXml = obj.AppCode;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("Key");
+            xe1.InnerXml = obj.Key;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("Agent");
+            xe1.InnerXml = obj.Agent;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("UserName");
+            xe1.InnerXml = obj.USER_ID;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("PassWord");
+            xe1.InnerXml = obj.PassWord;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("ActionCode");
+            xe1.InnerXml = obj.ActionCode;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("FaxInfo");
+            xe2 = xmlDoc.CreateElement("AppCode");
+            xe2.InnerXml = obj.AppCode;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("User_ID");
+            xe2.InnerXml = obj.USER_ID;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Fax_Num");
+            xe2.InnerXml = obj.FAX_NUM;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Send_Status");
+            xe2.InnerXml = obj.SEND_STATUS.ToString();
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Caller_Num");
+            xe2.InnerXml = obj.CALLER_NUM;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Submit_Time");
+            xe2.InnerXml = FormatDate(obj.SUBMIT_TIME);
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Send_Time");
+            xe2.InnerXml = FormatDate(obj.SEND_TIME);
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Multi_Send");
+            xe2.InnerXml = obj.MULTI_SEND.ToString();
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("IsTran");
+            xe2.InnerXml = obj.IsTran.ToString();
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Fax_Pages");
+            xe2.InnerXml = obj.FAX_PAGES.ToString();
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Page_Head");
+            xe2.InnerXml = obj.PAGE_HEAD.ToString();
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Sender");
+            xe2.InnerXml = obj.SENDER;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Receiver");
+            xe2.InnerXml = obj.RECEIVER;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Resend_Times");
+            xe2.InnerXml = obj.RESEND_TIMES.ToString();
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("Resend_Delay");
+            xe2.InnerXml = obj.RESEND_DELAY.ToString();
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("AddFlag");
+            xe2.InnerXml = obj.addflag.ToString();
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("BatchNo");
+            xe2.InnerXml = obj.BatchNo;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("APPROVAL");
+            xe2.InnerXml = obj.APPROVAL;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("AddrBookTitle");
+            xe2.InnerXml = obj.AddrBookTitle;
+            xe1.AppendChild(xe2);          
+            root.AppendChild(xe1);
+           
+
+            n1 = obj.GetFileCount();
+            if (n1 > 0)
+            {
+                fax99file o = null;
+                for (int i = 0; i < n1; i++)
+                {
+                    o = (fax99file)obj.GetFileItem(i);
+                    xe1 = xmlDoc.CreateElement("FileInfo");
+                    xe2 = xmlDoc.CreateElement("SrcName");
+                    xe2.InnerXml = GetFileName(o.ScrName);
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("ObjName");
+                    xe2.InnerXml = " ";
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("FileContent");
+                    xe2.InnerXml = o.FileContent;
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("FileSize");
+                    xe2.InnerXml = o.FileSize.ToString();
+                    xe1.AppendChild(xe2);
+                    root.AppendChild(xe1);
+                }
+            }
+            n1 = obj.GetTXLCount();
+            if (n1 > 0)
+            {
+                txl o = null;
+                for (int i = 0; i < n1; i++)
+                {
+                    o = (txl)obj.GetTXLItem(i);
+                    xe1 = xmlDoc.CreateElement("TXLInfo");
+                    xe2 = xmlDoc.CreateElement("Receiver");
+                    xe2.InnerXml = o.Receiver;
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("ToCompany");
+                    xe2.InnerXml = o.ToCompany;
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("Fax_Num");
+                    xe2.InnerXml = o.Fax_Num;
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("OrderID");
+                    xe2.InnerXml = o.OrderID.ToString();
+                    xe1.AppendChild(xe2);
+                    root.AppendChild(xe1);
+                }
+            }
+            return this.xmlDoc.OuterXml;
+        }
+        /// <summary>
+        /// 得到传真状态
+        /// </summary>
+        /// <param name="obj"></param>
+        /// <returns></returns>
+        public string GetFaxStatus(sendfax obj)
+        {
+            XmlNode root = null;
+            XmlNode n = null;
+            XmlElement xe1 = null;
+            XmlElement xe2 = null;
+            this.xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
+            root = xmlDoc.SelectSingleNode(obj.Root);
+            xe1 = xmlDoc.CreateElement("UserInfo");
+            root.AppendChild(xe1);
+            n = root.SelectSingleNode("UserInfo");
+            xe1 = xmlDoc.CreateElement("AppCode");
+            xe1.InnerXml = obj.AppCode;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("Key");
+            xe1.InnerXml = obj.Key;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("Agent");
+            xe1.InnerXml = obj.Agent;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("UserName");
+            xe1.InnerXml = obj.USER_ID;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("PassWord");
+            xe1.InnerXml = obj.PassWord;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("ActionCode");
+            xe1.InnerXml = obj.ActionCode;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("FaxInfo");
+            xe2 = xmlDoc.CreateElement("AppCode");
+            xe2.InnerXml = obj.AppCode;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("AddrBookTitle");
+            xe2.InnerXml = obj.AddrBookTitle;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("User_ID");
+            xe2.InnerXml = obj.USER_ID;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("BatchNo");
+            xe2.InnerXml = obj.BatchNo;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("IDList");
+            xe2.InnerXml = obj.IDList;
+            xe1.AppendChild(xe2);
+            root.AppendChild(xe1);
+            return this.xmlDoc.OuterXml;
+        }
+        public string GetFaxRecvList(sendfax obj)
+        {
+            XmlNode root = null;
+            XmlNode n = null;
+            XmlElement xe1 = null;
+            XmlElement xe2 = null;
+            this.xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
+            root = xmlDoc.SelectSingleNode(obj.Root);
+            xe1 = xmlDoc.CreateElement("UserInfo");
+            root.AppendChild(xe1);
+            n = root.SelectSingleNode("UserInfo");
+            xe1 = xmlDoc.CreateElement("AppCode");
+            xe1.InnerXml = obj.AppCode;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("Key");
+            xe1.InnerXml = obj.Key;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("Agent");
+            xe1.InnerXml = obj.Agent;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("UserName");
+            xe1.InnerXml = obj.USER_ID;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("PassWord");
+            xe1.InnerXml = obj.PassWord;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("ActionCode");
+            xe1.InnerXml = obj.ActionCode;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("FaxInfo");
+            xe2 = xmlDoc.CreateElement("AppCode");
+            xe2.InnerXml = obj.AppCode;
+            xe1.AppendChild(xe2);
+            xe2 = xmlDoc.CreateElement("User_ID");
+            xe2.InnerXml = obj.USER_ID;
+            xe1.AppendChild(xe2);
+
+            xe2 = xmlDoc.CreateElement("SDate");
+            xe2.InnerXml = obj.SDate;
+            xe1.AppendChild(xe2);
+
+            xe2 = xmlDoc.CreateElement("EDate");
+            xe2.InnerXml = obj.EDate;
+            xe1.AppendChild(xe2);
+
+            xe2 = xmlDoc.CreateElement("Flag");
+            xe2.InnerXml = obj.FLAG.ToString();
+            xe1.AppendChild(xe2);
+            root.AppendChild(xe1);
+            return this.xmlDoc.OuterXml;
+        }
+        public string GetFaxRecvItem(sendfax obj)
+        {
+            XmlNode root = null;
+            XmlNode n = null;
+            XmlElement xe1 = null;
+            XmlElement xe2 = null;
+            this.xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
+            root = xmlDoc.SelectSingleNode(obj.Root);
+            xe1 = xmlDoc.CreateElement("UserInfo");
+            root.AppendChild(xe1);
+            n = root.SelectSingleNode("UserInfo");
+            xe1 = xmlDoc.CreateElement("AppCode");
+            xe1.InnerXml = obj.AppCode;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("Key");
+            xe1.InnerXml = obj.Key;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("Agent");
+            xe1.InnerXml = obj.Agent;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("UserName");
+            xe1.InnerXml = obj.USER_ID;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("PassWord");
+            xe1.InnerXml = obj.PassWord;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("ActionCode");
+            xe1.InnerXml = obj.ActionCode;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("FaxInfo");
+            xe2 = xmlDoc.CreateElement("ID");
+            xe2.InnerXml = obj.ID.ToString();
+            xe1.AppendChild(xe2);
+            root.AppendChild(xe1);
+            return this.xmlDoc.OuterXml;
+        }
+        public string Get_Fax99Clinet_FaxInfo(sendfax obj)
+        {
+            XmlNode root = null;
+            XmlElement xe1 = null;
+            XmlElement xe2 = null;
+            int n = 0;
+            xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
+            root = xmlDoc.SelectSingleNode(obj.Root);
+            n = obj.GetStsCount();
+            if (n > 0)
+            {
+                xe1 = xmlDoc.CreateElement("ErrInfo");
+                xe2 = xmlDoc.CreateElement("Code");
+                xe2.InnerText = "100";
+                xe1.AppendChild(xe2);
+                xe2 = xmlDoc.CreateElement("Message");
+                xe2.InnerText = " ";
+                xe1.AppendChild(xe2);
+                xe2 = xmlDoc.CreateElement("Rows");
+                xe2.InnerText = n.ToString();
+                xe1.AppendChild(xe2);
+                root.AppendChild(xe1);
+
+                StatusInfo o = new StatusInfo();
+                for (int i = 0; i < n; i++)
+                {
+                    o = (StatusInfo)obj.GetStsItem(i);
+                    xe1 = xmlDoc.CreateElement("FaxInfo");
+                    xe2 = xmlDoc.CreateElement("ID");
+                    xe2.InnerText = o.ID;
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("BatchNo");
+                    xe2.InnerText = o.BatchNo;
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("OrderID");
+                    xe2.InnerText = o.OrderID;
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("Seconds");
+                    xe2.InnerText = o.Seconds;
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("Used_Value");
+                    xe2.InnerText = o.Used_Value;
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("Send_Status");
+                    xe2.InnerText = o.Send_Status;
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("Failed_Reason");
+                    xe2.InnerText = o.Failed_Reason;
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("Sent_Pages");
+                    xe2.InnerText = o.Send_Pages;
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("Multi_Send");
+                    xe2.InnerText = o.Multi_Send;
+                    xe1.AppendChild(xe2);
+                    root.AppendChild(xe1);
+                }
+                return this.xmlDoc.OuterXml;
+            }
+            else
+                return ErrInfo.GetErrInfo("查询数据无记录", "224");
+        }
+        public string down_Fax99Clinet_FaxInfo(sendfax obj,string downfile)
+        {
+            XmlNode root = null;
+            XmlElement xe1 = null;
+            XmlElement xe2 = null;
+            int n = 0;
+            fax99file o1 = new fax99file();
+            int n1 = 0;
+            xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
+            root = xmlDoc.SelectSingleNode(obj.Root);
+            n = obj.GetStsCount();
+            if (n > 0)
+            {
+                xe1 = xmlDoc.CreateElement("ErrInfo");
+                xe2 = xmlDoc.CreateElement("Code");
+                xe2.InnerText = "100";
+                xe1.AppendChild(xe2);
+                xe2 = xmlDoc.CreateElement("Message");
+                xe2.InnerText = " ";
+                xe1.AppendChild(xe2);
+                xe2 = xmlDoc.CreateElement("Rows");
+                xe2.InnerText = n.ToString();
+                xe1.AppendChild(xe2);
+                root.AppendChild(xe1);
+
+                StatusInfo o = new StatusInfo();
+                for (int i = 0; i < n; i++)
+                {
+                    o = (StatusInfo)obj.GetStsItem(i);
+                    xe1 = xmlDoc.CreateElement("FaxInfo");
+                    xe2 = xmlDoc.CreateElement("ID");
+                    xe2.InnerText = o.ID;
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("BatchNo");
+                    xe2.InnerText = o.BatchNo;
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("OrderID");
+                    xe2.InnerText = o.OrderID;
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("Seconds");
+                    xe2.InnerText = o.Seconds;
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("Used_Value");
+                    xe2.InnerText = o.Used_Value;
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("Send_Status");
+                    xe2.InnerText = o.Send_Status;
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("Failed_Reason");
+                    xe2.InnerText = o.Failed_Reason;
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("Sent_Pages");
+                    xe2.InnerText = o.Send_Pages;
+                    xe1.AppendChild(xe2);
+                    xe2 = xmlDoc.CreateElement("Multi_Send");
+                    xe2.InnerText = o.Multi_Send;
+                    xe1.AppendChild(xe2);
+                    root.AppendChild(xe1);
+                }
+                #region 读取文件
+                string[] l = o.NewFaxFile.Split('.');
+                string fax_old = l[0].ToString();
+
+                o1.ScrName = GetFaxDirPath(@"D:\faxdir\" + o.Submit_Time.Substring(0, 4) + o.Submit_Time.Substring(5, 2) + @"\" + o.Submit_Time.Substring(8, 2) + @"\Send\" + fax_old + "_.tif");
+
+                o1.FileContent = com.welronia.file.FaxFile.GetFile(o1.ScrName, ref n1);//读取新文件
+                o1.FileSize = n1;
+
+                xe2 = xmlDoc.CreateElement("FileContent");
+                xe2.InnerText = o1.FileContent;
+                xe1.AppendChild(xe2);
+                xe2 = xmlDoc.CreateElement("FileSize");
+                xe2.InnerText = o1.FileSize.ToString();
+                xe1.AppendChild(xe2);
+                root.AppendChild(xe1);
+                #endregion
+                #region 文件流
+              
+                return this.xmlDoc.OuterXml;
+                #endregion
+            }
+            else
+                return ErrInfo.GetErrInfo("查询数据无记录", "224");
+        }
+
+        public string Get_Fax99Clinet_RecvFaxList(sendfax obj)
+        {
+            XmlNode root = null;
+            XmlElement xe1 = null;
+            XmlElement xe2 = null;
+            int n = 0;
+            xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
+            root = xmlDoc.SelectSingleNode(obj.Root);
+            n = obj.GetStsCount();
+            if (n > 0)
+            {
+                xe1 = xmlDoc.CreateElement("ErrInfo");
+                xe2 = xmlDoc.CreateElement("Code");
+                xe2.InnerText = "100";
+                xe1.AppendChild(xe2);
+                xe2 = xmlDoc.CreateElement("Message");
+                xe2.InnerText = " ";
+                xe1.AppendChild(xe2);
+                root.AppendChild(xe1);
+
+                StatusInfo o = new StatusInfo();
+                for (int i = 0; i < n; i++)
+                {
+                    o = (StatusInfo)obj.GetStsItem(i);
+                    xe1 = xmlDoc.CreateElement("FaxInfo");
+                    xe2 = xmlDoc.CreateElement("ID");
+                    xe2.InnerText = o.ID;
+                    xe1.AppendChild(xe2);
+                    root.AppendChild(xe1);
+                }
+                return this.xmlDoc.OuterXml;
+            }
+            else
+                return ErrInfo.GetErrInfo("查询数据无记录", "224");
+        }
+
+        public string Get_Fax99Clinet_RecvFaxItem(RecvInfo obj)
+        {
+            XmlNode root = null;
+            XmlElement xe1 = null;
+            XmlElement xe2 = null;
+            fax99file o = new fax99file();
+            int n = 0;
+            try
+            {
+                xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><DataInfo></DataInfo>");
+                root = xmlDoc.SelectSingleNode("DataInfo");
+                xe1 = xmlDoc.CreateElement("ErrInfo");
+                xe2 = xmlDoc.CreateElement("Code");
+                xe2.InnerText = "100";
+                xe1.AppendChild(xe2);
+                xe2 = xmlDoc.CreateElement("Message");
+                xe2.InnerText = " ";
+                xe1.AppendChild(xe2);
+                root.AppendChild(xe1);
+
+                xe1 = xmlDoc.CreateElement("FaxInfo");
+
+                xe2 = xmlDoc.CreateElement("Line_Num");
+                xe2.InnerText = obj.Line_Num;
+                xe1.AppendChild(xe2);
+                xe2 = xmlDoc.CreateElement("Extension");
+                xe2.InnerText = obj.Extension;
+                xe1.AppendChild(xe2);
+                xe2 = xmlDoc.CreateElement("Fax_File");
+                xe2.InnerText = obj.Fax_File;
+                xe1.AppendChild(xe2);
+                xe2 = xmlDoc.CreateElement("Caller_ID");
+                xe2.InnerText = obj.Caller_ID;
+                xe1.AppendChild(xe2);
+                xe2 = xmlDoc.CreateElement("Recv_Pages");
+                xe2.InnerText = obj.Recv_Pages;
+                xe1.AppendChild(xe2);
+                xe2 = xmlDoc.CreateElement("Recv_Time");
+                xe2.InnerText = obj.Recv_Time;
+                xe1.AppendChild(xe2);
+                //文件流
+                o.ScrName = GetFaxDirPath(@"D:\faxdir\" + obj.Recv_Time.Substring(0,4) + obj.Recv_Time.Substring(5, 2) + @"\" + obj.Recv_Time.Substring(8, 2) + @"\Recv\" + obj.Fax_File + ".tif");
+                o.FileContent = com.welronia.file.FaxFile.GetFile(o.ScrName, ref n);
+                o.FileSize = n;
+
+                xe2 = xmlDoc.CreateElement("FileContent");
+                xe2.InnerText = o.FileContent;
+                xe1.AppendChild(xe2);
+                xe2 = xmlDoc.CreateElement("FileSize");
+                xe2.InnerText = o.FileSize.ToString();
+                xe1.AppendChild(xe2);
+                root.AppendChild(xe1);
+            }
+            catch (Exception ex)
+            {
+                return ErrInfo.GetErrInfo(ex.Message, "200");
+            }
+            return this.xmlDoc.OuterXml;
+        }
+        public string Get_Fax99Clinet_sendfileItem(string newfile,string BatchNo)
+        {
+            XmlNode root = null;
+            XmlElement xe1 = null;
+            XmlElement xe2 = null;
+            fax99file o = new fax99file();
+            int n = 0;
+            try
+            {
+                xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><DataInfo></DataInfo>");
+                root = xmlDoc.SelectSingleNode("DataInfo");
+                xe1 = xmlDoc.CreateElement("ErrInfo");
+                xe2 = xmlDoc.CreateElement("Code");
+                xe2.InnerText = "100";
+                xe1.AppendChild(xe2);
+                xe2 = xmlDoc.CreateElement("Message");
+                xe2.InnerText = " ";
+                xe1.AppendChild(xe2);
+                root.AppendChild(xe1);
+
+                xe1 = xmlDoc.CreateElement("FaxInfo");
+
+                xe2 = xmlDoc.CreateElement("BatchNo");
+                xe2.InnerText = BatchNo;
+                xe1.AppendChild(xe2);
+                xe2 = xmlDoc.CreateElement("fax_file");
+                xe2.InnerText = newfile;
+                xe1.AppendChild(xe2);
+                //文件流
+                o.ScrName =newfile;
+                o.FileContent = com.welronia.file.FaxFile.GetFile(o.ScrName, ref n);
+                o.FileSize = n;
+
+                xe2 = xmlDoc.CreateElement("FileContent");
+                xe2.InnerText = o.FileContent;
+                xe1.AppendChild(xe2);
+                xe2 = xmlDoc.CreateElement("FileSize");
+                xe2.InnerText = o.FileSize.ToString();
+                xe1.AppendChild(xe2);
+                root.AppendChild(xe1);
+            }
+            catch (Exception ex)
+            {
+                return ErrInfo.GetErrInfo(ex.Message, "200");
+            }
+            return this.xmlDoc.OuterXml;
+        }
+
+        //用户的基本信息
+        public string Get_Xml_UserPassWord(User_Pwd obj)
+        {
+            XmlNode root = null;
+            XmlNode n = null;
+            XmlElement xe1 = null;
+            XmlElement xe2 = null;
+            this.xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
+            root = xmlDoc.SelectSingleNode(obj.Root);
+            xe1 = xmlDoc.CreateElement("UserInfo");
+            root.AppendChild(xe1);
+            n = root.SelectSingleNode("UserInfo");
+            xe1 = xmlDoc.CreateElement("AppCode");
+            xe1.InnerXml = obj.AppCode;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("Key");
+            xe1.InnerXml = obj.Key;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("Agent");
+            xe1.InnerXml = obj.Agent;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("UserName");
+            xe1.InnerXml = obj.User_ID;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("PassWord");
+            xe1.InnerXml = obj.PassWord;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("ActionCode");
+            xe1.InnerXml = obj.ActionCode;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("UserConfig");
+            xe2 = xmlDoc.CreateElement("PassWord");
+            xe2.InnerXml = obj.NewPwd;
+            xe1.AppendChild(xe2);
+            root.AppendChild(xe1);
+            return this.xmlDoc.OuterXml;
+        }
+        public string Get_Xml_UserSms(User_Sms obj)
+        {
+            XmlNode root = null;
+            XmlNode n = null;
+            XmlElement xe1 = null;
+            XmlElement xe2 = null;
+            this.xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
+            root = xmlDoc.SelectSingleNode(obj.Root);
+            xe1 = xmlDoc.CreateElement("UserInfo");
+            root.AppendChild(xe1);
+            n = root.SelectSingleNode("UserInfo");
+            xe1 = xmlDoc.CreateElement("AppCode");
+            xe1.InnerXml = obj.AppCode;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("Key");
+            xe1.InnerXml = obj.Key;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("Agent");
+            xe1.InnerXml = obj.Agent;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("UserName");
+            xe1.InnerXml = obj.User_ID;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("PassWord");
+            xe1.InnerXml = obj.PassWord;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("ActionCode");
+            xe1.InnerXml = obj.ActionCode;
+            n.AppendChild(xe1);
+
+            xe1 = xmlDoc.CreateElement("UserConfig");
+            xe2 = xmlDoc.CreateElement("Mobile");
+            xe2.InnerXml = obj.Mobile;
+            xe1.AppendChild(xe2);
+
+            xe2 = xmlDoc.CreateElement("Flag1");
+            xe2.InnerXml = obj.Flag1;
+            xe1.AppendChild(xe2);
+
+            xe2 = xmlDoc.CreateElement("Flag2");
+            xe2.InnerXml = obj.Flag2;
+            xe1.AppendChild(xe2);
+
+            xe2 = xmlDoc.CreateElement("Flag3");
+            xe2.InnerXml = obj.Flag3;
+            xe1.AppendChild(xe2);
+
+            xe2 = xmlDoc.CreateElement("Flag4");
+            xe2.InnerXml = obj.Flag4;
+            xe1.AppendChild(xe2);
+
+            xe2 = xmlDoc.CreateElement("Flag5");
+            xe2.InnerXml = obj.Flag5;
+            xe1.AppendChild(xe2);
+
+
+            root.AppendChild(xe1);
+            return this.xmlDoc.OuterXml;
+        }
+
+        public string Get_Xml_UserEmail(User_Email obj)
+        {
+            XmlNode root = null;
+            XmlNode n = null;
+            XmlElement xe1 = null;
+            XmlElement xe2 = null;
+            this.xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
+            root = xmlDoc.SelectSingleNode(obj.Root);
+            xe1 = xmlDoc.CreateElement("UserInfo");
+            root.AppendChild(xe1);
+            n = root.SelectSingleNode("UserInfo");
+            xe1 = xmlDoc.CreateElement("AppCode");
+            xe1.InnerXml = obj.AppCode;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("Key");
+            xe1.InnerXml = obj.Key;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("Agent");
+            xe1.InnerXml = obj.Agent;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("UserName");
+            xe1.InnerXml = obj.User_ID;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("PassWord");
+            xe1.InnerXml = obj.PassWord;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("ActionCode");
+            xe1.InnerXml = obj.ActionCode;
+            n.AppendChild(xe1);
+
+            xe1 = xmlDoc.CreateElement("UserConfig");
+            xe2 = xmlDoc.CreateElement("Email");
+            xe2.InnerXml = obj.Email;
+            xe1.AppendChild(xe2);
+
+            xe2 = xmlDoc.CreateElement("ClsID");
+            xe2.InnerXml = obj.ClsID;
+            xe1.AppendChild(xe2);
+
+
+            root.AppendChild(xe1);
+            return this.xmlDoc.OuterXml;
+        }
+        public string Get_Xml_UserInfo(User_Info obj)
+        {
+            XmlNode root = null;
+            XmlNode n = null;
+            XmlElement xe1 = null;
+            XmlElement xe2 = null;
+            this.xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
+            root = xmlDoc.SelectSingleNode(obj.Root);
+            xe1 = xmlDoc.CreateElement("UserInfo");
+            root.AppendChild(xe1);
+            n = root.SelectSingleNode("UserInfo");
+            xe1 = xmlDoc.CreateElement("AppCode");
+            xe1.InnerXml = obj.AppCode;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("Key");
+            xe1.InnerXml = obj.Key;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("Agent");
+            xe1.InnerXml = obj.Agent;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("UserName");
+            xe1.InnerXml = obj.User_ID;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("PassWord");
+            xe1.InnerXml = obj.PassWord;
+            n.AppendChild(xe1);
+            xe1 = xmlDoc.CreateElement("ActionCode");
+            xe1.InnerXml = obj.ActionCode;
+            n.AppendChild(xe1);
+
+            xe1 = xmlDoc.CreateElement("UserConfig");
+            xe2 = xmlDoc.CreateElement("UserNames");
+            xe2.InnerXml = obj.UserNames;
+            xe1.AppendChild(xe2);
+
+            xe2 = xmlDoc.CreateElement("Sender");
+            xe2.InnerXml = obj.Sender;
+            xe1.AppendChild(xe2);
+
+            xe2 = xmlDoc.CreateElement("SenderCompany");
+            xe2.InnerXml = obj.SenderCompany;
+            xe1.AppendChild(xe2);
+
+            xe2 = xmlDoc.CreateElement("Tel");
+            xe2.InnerXml = obj.Tel;
+            xe1.AppendChild(xe2);
+
+            xe2 = xmlDoc.CreateElement("MobileNum");
+            xe2.InnerXml = obj.MobileNum;
+            xe1.AppendChild(xe2);
+
+            xe2 = xmlDoc.CreateElement("Email");
+            xe2.InnerXml = obj.Email;
+            xe1.AppendChild(xe2);
+
+            xe2 = xmlDoc.CreateElement("City");
+            xe2.InnerXml = obj.City;
+            xe1.AppendChild(xe2);
+
+            xe2 = xmlDoc.CreateElement("PostCord");
+            xe2.InnerXml = obj.PostCord;
+            xe1.AppendChild(xe2);
+
+            xe2 = xmlDoc.CreateElement("Address");
+            xe2.InnerXml = obj.Address;
+            xe1.AppendChild(xe2);
+
+            xe2 = xmlDoc.CreateElement("Company");
+            xe2.InnerXml = obj.Company;
+            xe1.AppendChild(xe2);
+
+            xe2 = xmlDoc.CreateElement("UserCode1");
+            xe2.InnerXml = obj.UserCode1;
+            xe1.AppendChild(xe2);
+
+            xe2 = xmlDoc.CreateElement("UserCode2");
+            xe2.InnerXml = obj.UserCode2;
+            xe1.AppendChild(xe2);
+
+            root.AppendChild(xe1);
+            return this.xmlDoc.OuterXml;
+        }
+        public string Get_Xml_UserInfo(UserInfo obj, string actioncode)
+        {
+            XmlNode root = null;
+            XmlNode n = null;
+            XmlElement xe1 = null;
+            this.xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><DataInfo></DataInfo>");
+            root = xmlDoc.SelectSingleNode("DataInfo");
+            xe1 = xmlDoc.CreateElement("UserInfo");
+            root.AppendChild(xe1);
+            n = root.SelectSingleNode("UserInfo");
+            switch (actioncode)
+            {
+                
+                case "6":
+                    xe1 = xmlDoc.CreateElement("User_ID");
+                    xe1.InnerXml = obj.User_ID.ToString();
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("UserType");
+                    xe1.InnerXml = obj.UserType.ToString();
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("AreaID");
+                    xe1.InnerXml = obj.AreaID.ToString();
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("FaxNum");
+                    xe1.InnerXml = obj.FaxNum.ToString();
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("FaxNum_EX");
+                    xe1.InnerXml = obj.FaxNum_EX.ToString();
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("OpenDate");
+                    xe1.InnerXml = obj.OpenDate.ToString();
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("EndDate");
+                    xe1.InnerXml = obj.EndDate.ToString();
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("MobileNum");
+                    xe1.InnerXml = obj.MobileNum.ToString();
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("Email");
+                    xe1.InnerXml = obj.Email.ToString();
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("Tel_Num");
+                    xe1.InnerXml = obj.Tel_Num.ToString();
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("Address");
+                    xe1.InnerXml = obj.Address.ToString();
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("Total_Recharge_Value");
+                    xe1.InnerXml = obj.Total_Recharge_Value.ToString();
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("Balance");
+                    xe1.InnerXml = obj.Balance.ToString();
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("TOTAL_USED_VALUE");
+                    xe1.InnerXml = obj.TOTAL_USED_VALUE.ToString();
+                    n.AppendChild(xe1);
+                    root.AppendChild(n);
+                    break;
+                case "2":
+                    xe1 = xmlDoc.CreateElement("Balance");
+                    xe1.InnerXml = obj.Balance.ToString();
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("Freeze");
+                    xe1.InnerXml = obj.Freeze.ToString();
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("UserNames");
+                    xe1.InnerXml = obj.True_Name;
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("Total_Recharge_Value");
+                    xe1.InnerXml = obj.Total_Recharge_Value.ToString();
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("Total_Recharge_Value");
+                    xe1.InnerXml = obj.Total_Recharge_Value.ToString();
+                    n.AppendChild(xe1);
+                    root.AppendChild(xe1);
+                    break;
+                case "3":
+                    xe1 = xmlDoc.CreateElement("Sender");
+                    xe1.InnerXml = obj.Sender;
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("SenderCompany");
+                    xe1.InnerXml = obj.SenderCompany;
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("UserNames");
+                    xe1.InnerXml = obj.True_Name;
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("Tel");
+                    xe1.InnerXml = obj.Tel_Num;
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("MobileNum");
+                    xe1.InnerXml = obj.MobileNum;
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("Email");
+                    xe1.InnerXml = obj.Email;
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("City");
+                    xe1.InnerXml = obj.City;
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("PostCord");
+                    xe1.InnerXml = obj.PostCord;
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("Address");
+                    xe1.InnerXml = obj.Address;
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("Company");
+                    xe1.InnerXml = obj.Company;
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("UserCode1");
+                    xe1.InnerXml = obj.UserCode1;
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("UserCode2");
+                    xe1.InnerXml = obj.UserCode2;
+                    n.AppendChild(xe1);
+                    root.AppendChild(xe1);
+                    break;
+                case "4":
+                    xe1 = xmlDoc.CreateElement("Mobile");
+                    xe1.InnerXml = obj.MobileNum;
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("Flag1");
+                    xe1.InnerXml = obj.Flag1.ToString();
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("Flag2");
+                    xe1.InnerXml = obj.Flag2.ToString();
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("Flag3");
+                    xe1.InnerXml = obj.Flag3.ToString();
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("Flag4");
+                    xe1.InnerXml = obj.Flag4.ToString();
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("Flag5");
+                    xe1.InnerXml = obj.Flag5.ToString();
+                    n.AppendChild(xe1);
+                    root.AppendChild(xe1);
+                    break;
+                case"5":
+                    xe1 = xmlDoc.CreateElement("ClsID");
+                    xe1.InnerXml = obj.Email_Need.ToString();
+                    n.AppendChild(xe1);
+                    xe1 = xmlDoc.CreateElement("Email");
+                    xe1.InnerXml = obj.Email;
+                    n.AppendChild(xe1);
+                    root.AppendChild(xe1);
+                    break;
+            }
+            return this.xmlDoc.OuterXml;
+        }
+       private string FormatDate(DateTime dt)
+        {
+           return dt.Year.ToString() + "-" + dt.Month.ToString() + "-" + dt.Day.ToString() + " " + dt.Hour.ToString() + ":" + dt.Minute.ToString() + ":" + dt.Second.ToString();
+        }
+        private static string GetFaxDirPath(string path)
+        {
+            string baseDir = Path.GetFullPath(@"D:\faxdir\");
+            string fullPath = Path.GetFullPath(path);
+            if (!fullPath.StartsWith(baseDir, StringComparison.OrdinalIgnoreCase))
+                throw new ArgumentException("文件路径无效");
+            return fullPath;
+        }
+        //得到文件名
+        private string GetFileName(string filepath)
+        {
+            string[] f1 = this.Split(filepath, '\\');
+            return f1[f1.Length - 1];
+        }
+        public string newurl(string url)
+        {
+            return url;
+        }
+    }
+}
