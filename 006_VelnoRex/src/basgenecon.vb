@@ -182,7 +182,7 @@ Public Module basgenecon
         Public ComboCommPort As Short            'EXE通讯的串口号
         Public ComboCommSpeed As Short           'EXE通讯的波特率
         Public DDCModbusFlag As Boolean         '是否为modbus协议
-        Public DDCEvmerenFlag As Boolean          '是否为Hilon协议
+        Public DDCHilonFlag As Boolean          '是否为Hilon协议
         Public DDCHardNo As Short                '上位的设备号
         Public DDCNoReal As Short                '下位机测点数据
         Public TimeWaitStart As Integer         '启动程序开始时的等待时间
