@@ -31,7 +31,7 @@ namespace com.welronia.bll
 				return ErrInfo;
 			}
 
-			StrWhere = " where uid='"+SysCls.Common.CheckSQL( _user_id )+"','"+SysCls.Common.CheckSQL( _pw )+"'";
+			StrWhere = " where uid='"+SysCls.Common.CheckSQL( _user_id )+"' and pwd='"+SysCls.Common.CheckSQL( _pw )+"'";
 			if( !MainDAC.Aft_Exists( "tabuser" , StrWhere ) )
 			{
 				ErrInfo.Sts = true;

@@ -1092,7 +1092,7 @@ namespace com.welronia.XML
                     xe1 = xmlDoc.CreateElement("UserCode2");
                     xe1.InnerXml = obj.UserCode2;
                     n.AppendChild(xe1);
-                    root.AppendChild(xe1);
+                    root.AppendChild(n);
                     break;
                 case "4":
                     xe1 = xmlDoc.CreateElement("Mobile");
@@ -1113,7 +1113,7 @@ namespace com.welronia.XML
                     xe1 = xmlDoc.CreateElement("Flag5");
                     xe1.InnerXml = obj.Flag5.ToString();
                     n.AppendChild(xe1);
-                    root.AppendChild(xe1);
+                    root.AppendChild(n);
                     break;
                 case"5":
                     xe1 = xmlDoc.CreateElement("ClsID");
@@ -1122,7 +1122,7 @@ namespace com.welronia.XML
                     xe1 = xmlDoc.CreateElement("Email");
                     xe1.InnerXml = obj.Email;
                     n.AppendChild(xe1);
-                    root.AppendChild(xe1);
+                    root.AppendChild(n);
                     break;
             }
             return this.xmlDoc.OuterXml;
@@ -1133,7 +1133,7 @@ namespace com.welronia.XML
         }
         private static string GetFaxDirPath(string path)
         {
-            string baseDir = Path.GetFullPath(@"D:\faxdir\");
+            string baseDir = Path.GetFullPath(@"D:\faxdir\").TrimEnd('/');
             string fullPath = Path.GetFullPath(path);
             if (!fullPath.StartsWith(baseDir, StringComparison.OrdinalIgnoreCase))
                 throw new ArgumentException("文件路径无效");

@@ -1,0 +1,1 @@
+update sendfax set FLAG = 1 where ID = @ID and ifnull(AppCode, '') = ifnull(@AppCode, '');

@@ -1,0 +1,1 @@
+delete from Fax_MultiSend_AddXls where ID = @ID;

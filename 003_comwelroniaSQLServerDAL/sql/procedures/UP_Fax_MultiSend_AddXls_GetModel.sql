@@ -1,0 +1,1 @@
+select * from Fax_MultiSend_AddXls where ID = @ID;

@@ -1,0 +1,1 @@
+update Fax_MultiSend_AddXls set Sts = @Sts where ID = @ID;

@@ -1,0 +1,1 @@
+update recvfax set EMAIL_MARK = 1 where ID = @ID;

@@ -1,0 +1,1 @@
+update sendfax set SEND_STATUS = @Send_Status where BatchNo = @BatchNo;

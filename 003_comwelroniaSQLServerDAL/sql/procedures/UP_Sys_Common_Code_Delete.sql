@@ -1,0 +1,1 @@
+delete from Sys_Common_Code where ClsID = @ClsID;

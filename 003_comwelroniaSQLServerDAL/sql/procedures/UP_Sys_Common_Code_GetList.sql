@@ -1,0 +1,1 @@
+select * from Sys_Common_Code order by ClsID;

@@ -1,0 +1,2 @@
+delete from Sys_Common_ServerList where ServerID = @ServerID;
+select changes() as ReturnValue;

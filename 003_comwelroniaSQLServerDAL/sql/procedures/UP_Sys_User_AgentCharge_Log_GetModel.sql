@@ -1,0 +1,1 @@
+select * from Sys_User_AgentCharge_Log where GUID = @GUID;

@@ -1,0 +1,3 @@
+update Sys_User_AgentCharge_Log set ID = @ID, User_ID = @User_ID, Total_In_Value = @Total_In_Value, Total_Local_Value = @Total_Local_Value, Total_Long_Value = @Total_Long_Value, Total_Out_Value = @Total_Out_Value, Total_Hire_Value = @Total_Hire_Value, Total_Msg_Value = @Total_Msg_Value, Total_Value = @Total_Value, Real_In_Value = @Real_In_Value, Real_Local_Value = @Real_Local_Value, Real_Long_Value = @Real_Long_Value, Real_Out_Value = @Real_Out_Value, Real_Hire_Value = @Real_Hire_Value, Real_Msg_Value = @Real_Msg_Value, Real_Total_Value = @Real_Total_Value, Pay_Model = @Pay_Model, Remark = @Remark, CrMan = @CrMan, Sts = @Sts,
+  CrDate = @CrDate, CheckMan = @CheckMan, CheckDate = @CheckDate where GUID = @GUID;
+select changes() as ReturnValue;

@@ -1,0 +1,1 @@
+select * from Sys_User where USER_ID = @User_ID;

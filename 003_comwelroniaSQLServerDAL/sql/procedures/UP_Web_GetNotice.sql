@@ -1,0 +1,1 @@
+select ID, Title, Content, CrDate from Web_Notice order by ID desc;

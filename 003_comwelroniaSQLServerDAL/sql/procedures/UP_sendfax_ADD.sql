@@ -1,0 +1,5 @@
+-- a fax waiting to be sent (SEND_STATUS 0 ready, 1 sending, 2 sent, 3 failed, 4 cancelled); returns its ID
+insert into sendfax (USER_ID, FAX_FILE, USER_FILE, FAX_NUM, CALLER_NUM, SEND_STATUS, SUBMIT_TIME, SEND_TIME, SENDER, RECEIVER, FROM_COMPANY, TO_COMPANY, RESEND_TIMES, RESEND_DELAY, LOCAL_CSID, APPROVAL, FAX_PAGES, PRIORITY, MULTI_SEND, PAGE_HEAD, SEND_VOICE, SEND_REMOTE, addflag, SENDSERVERNAME, MOBILE_NUM, REMARK1, REMARK2, FLAG, DoKey, OrderID, BatchNo, AppCode)
+values (@USER_ID, @FAX_FILE, @USER_FILE, @FAX_NUM, @CALLER_NUM, @SEND_STATUS, @SUBMIT_TIME, @SEND_TIME, @SENDER, @RECEIVER, @FROM_COMPANY, @TO_COMPANY, @RESEND_TIMES, @RESEND_DELAY, @LOCAL_CSID, @APPROVAL, @FAX_PAGES, @PRIORITY, @MULTI_SEND, @PAGE_HEAD, @SEND_VOICE, @SEND_REMOTE, @addflag, @SENDSERVERNAME, @MOBILE_NUM, @REMARK1, @REMARK2, @FLAG, @DoKey, @OrderID, @BatchNo, @AppCode);
+update sendfax set SUBMIT_TIME = datetime('now', 'localtime') where ID = last_insert_rowid() and ifnull(SUBMIT_TIME, '') = '';
+select max(ID) as ReturnValue from sendfax where ID = last_insert_rowid();

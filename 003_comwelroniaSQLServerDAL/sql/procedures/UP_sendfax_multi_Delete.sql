@@ -1,0 +1,1 @@
+delete from sendfax_multi where ID = @ID;

@@ -1,0 +1,1 @@
+select * from sendfax_multi order by ID;
