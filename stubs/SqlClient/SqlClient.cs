@@ -10,7 +10,8 @@
 // - Dates are read and written as text 'yyyy-MM-dd HH:mm:ss'.
 // - A result set with the single column EXEC stands for SQL Server's EXEC(@sql): its text is run
 //   after the procedure's own statements, with the same parameters, and its results follow.
-// - isnull(a,b) and getdate() are there for the SQL Server text the project's code builds.
+// - For the SQL Server text the project's code builds: isnull(a,b) is run as SQLite's ifnull(a,b), and
+//   getdate() is there as a function.
 using System.Collections.Generic;
 using System.Data;
 using System.IO;
@@ -25,7 +26,6 @@ namespace System.Data.SqlClient
 
 		static SqlConnection()
 		{
-			SqliteFunction.RegisterFunction(typeof(IsNullFunction));
 			SqliteFunction.RegisterFunction(typeof(GetDateFunction));
 		}
 
@@ -162,6 +162,7 @@ namespace System.Data.SqlClient
 
 		int Execute(string sql, List<DataTable> tables, List<string> execs)
 		{
+			sql = Regex.Replace(sql, @"\bisnull\s*\(", "ifnull(", RegexOptions.IgnoreCase);
 			using (SqliteCommand c = new SqliteCommand(sql, Connection.Inner))
 			{
 				foreach (Match m in Regex.Matches(sql, @"@\w+"))
@@ -246,15 +247,6 @@ namespace System.Data.SqlClient
 	{
 		public SqlStandInException(string message) : base(message)
 		{
-		}
-	}
-
-	[SqliteFunction(Name = "isnull", Arguments = 2, FuncType = FunctionType.Scalar)]
-	internal sealed class IsNullFunction : SqliteFunction
-	{
-		public override object Invoke(object[] args)
-		{
-			return args[0] == null || args[0] is DBNull ? args[1] : args[0];
 		}
 	}
 

@@ -1,0 +1,260 @@
+using System;
+using System.Data;
+using System.IO;
+using System.Net;
+using System.Text;
+using com.welronia.bll;
+using com.welronia.fax;
+using com.welronia.file;
+using MainDAC = com.welronia.SQLServerDAL.MainDAC;
+using MultiDAC = com.welronia.SQLServerDAL.MultiDAC;
+using com.welronia.WebService;
+using com.welronia.XML;
+using Xunit;
+
+/// <summary>The fax service's jobs (S1-S12) through the bll and the web service, each on a fresh SQLite database.</summary>
+public class ServiceTests : IDisposable
+{
+    readonly string db = Path.Combine(Path.GetTempPath(), "faxservice-" + Guid.NewGuid().ToString("N") + ".db");
+
+    public ServiceTests()
+    {
+        MainDAC.connectionString = MultiDAC.connectionString = "Data Source=" + db;
+    }
+
+    public void Dispose()
+    {
+        File.Delete(db);
+    }
+
+    static void Open(string user, string pw, string faxnum)
+    {
+        Assert.StartsWith("account " + user + " is open", WebServiceHost.Program.AddUser(user, pw, faxnum));
+    }
+
+    static string Request(string user, string pw, string action)
+    {
+        User_Info req = new User_Info();
+        req.User_ID = user;
+        req.PassWord = pw;
+        req.ActionCode = action;
+        return new RenlaTor().Get_Xml_UserInfo(req);
+    }
+
+    static com.welronia.Model.Fax_Send Fax(string user, string file)
+    {
+        com.welronia.Model.Fax_Send m = new com.welronia.Model.Fax_Send();
+        m.USER_ID = user;
+        m.FAX_FILE = file;
+        m.FAX_NUM = "55507777";
+        m.BatchNo = "B1";
+        m.SENDSERVERNAME = "127.0.0.1";
+        return m;
+    }
+
+    [Fact]
+    public void OpenActivateAndLogIn()
+    {
+        Sys_Users bll = new Sys_Users();
+        com.welronia.Model.Reg_User reg = new com.welronia.Model.Reg_User();
+        reg.username = "alice";
+        reg.password = "pw1";
+        reg.CHECKCODE = "";
+        Assert.True(bll.OpenRegUser("", reg) > 0);
+        com.welronia.Model.Sys_User acc = new com.welronia.Model.Sys_User();
+        acc.USER_ID = "alice";
+        Assert.Equal(1, bll.DoActive("", acc));
+        Assert.Equal(2, bll.DoActive("", acc));
+        Assert.Equal(1, bll.CheckSysUser("", "alice", "pw1"));
+        Assert.Equal(10, bll.CheckSysUser("", "alice", "bad"));
+        Assert.Equal(0, bll.CheckSysUser("", "nobody", "pw1"));
+    }
+
+    [Fact]
+    public void AccountInfoRepliesForLoginAndBalance()
+    {
+        Open("bob", "pw", "55501234");
+        YtFaxClientService svc = new YtFaxClientService();
+        DataSet login = ErrInfo.XlmToDataSet(svc.YtDoAction(Request("bob", "pw", ActionCodes.Login)));
+        Assert.Equal("bob", login.Tables["UserInfo"].Rows[0]["User_ID"]);
+        Assert.Equal("55501234", login.Tables["UserInfo"].Rows[0]["FaxNum"]);
+        DataSet balance = ErrInfo.XlmToDataSet(svc.YtDoAction(Request("bob", "pw", ActionCodes.Balance)));
+        Assert.Equal("0", balance.Tables["UserInfo"].Rows[0]["Balance"]);
+    }
+
+    [Fact]
+    public void SmsEmailPasswordAndBlacklistSettings()
+    {
+        Open("carol", "old", "");
+        Sys_Users bll = new Sys_Users();
+        Assert.Equal(1, bll.Update_Config_Sms("", "carol", 1, 0, 1, 0, 1, "13800000000"));
+        Assert.Equal(1, bll.Update_Config_Email("", "carol", 2, "c@example.org"));
+        Assert.Equal(-10, bll.UpdatePassWord("", "carol", "wrong", "new", 10));
+        Assert.Equal(1, bll.UpdatePassWord("", "carol", "old", "new", 10));
+        com.welronia.Model.UserInfo info = bll.GetUserInfo("", "carol", "new", ActionCodes.SmsSettings);
+        Assert.Equal("13800000000", info.MobileNum);
+        Assert.Equal(1, info.Flag5);
+        Assert.Equal("c@example.org", info.Email);
+        DataSet sms = ErrInfo.XlmToDataSet(new RenlaTor().Get_Xml_UserInfo(info, ActionCodes.SmsSettings));
+        Assert.Equal("1", sms.Tables["UserInfo"].Rows[0]["Flag5"]);
+        com.welronia.Model.Sys_User_BlackBook black = new com.welronia.Model.Sys_User_BlackBook();
+        black.User_ID = "carol";
+        black.Line_Num = "55509999";
+        int id = bll.Add_User_BlackBook("", black);
+        Assert.Equal("55509999", bll.Get_User_BlackBook("", "carol").Tables[0].Rows[0]["Line_Num"]);
+        Assert.Equal(1, bll.Delete_User_BlackBook("", "carol", id, 0));
+    }
+
+    [Fact]
+    public void QueuedFaxStatusAndWorkerChange()
+    {
+        Open("dave", "pw", "");
+        Fax_Send bll = new Fax_Send();
+        int id = bll.Add(Fax("dave", "B1_0.tif"));
+        Assert.Equal("B1_0.tif", bll.GetTranFileListByServerIP("127.0.0.1").Tables[0].Rows[0]["FAX_FILE"]);
+        string err = "";
+        Assert.Equal("0", bll.GetSingleFaxInfo(" ", "pw", "dave", id.ToString(), 1, ref err).Tables[0].Rows[0]["SEND_STATUS"].ToString());
+        Assert.Equal(1, bll.SetTranFileStatus("B1_0.tif", "/remote/B1_0.tif", 2, 0, 3));
+        DataRow row = bll.Get_Fax99Clinet_FaxInfo("dave", "B1", "").Tables[0].Rows[0];
+        Assert.Equal("2", row["SEND_STATUS"].ToString());
+        Assert.Equal("3", row["SENT_PAGES"].ToString());
+    }
+
+    [Fact]
+    public void GroupFaxTemplateAndBatch()
+    {
+        Open("erin", "pw", "55501111");
+        Fax_MultiSend bll = new Fax_MultiSend();
+        com.welronia.Model.Fax_MultiSend_AddXls xls = new com.welronia.Model.Fax_MultiSend_AddXls();
+        xls.USER_ID = "erin";
+        xls.IsAuto = 1;
+        xls.Code = "X1";
+        int addr = bll.AddMainInfo(xls);
+        for (int i = 1; i <= 2; i++)
+        {
+            com.welronia.Model.Fax_MultiSend_AddressList a = new com.welronia.Model.Fax_MultiSend_AddressList();
+            a.Code = "X1";
+            a.User_ID = "erin";
+            a.FAX_NUMBER = "5550000" + i;
+            a.OrderID = i;
+            bll.AddDetailInfo(a);
+        }
+        com.welronia.Model.Fax_MultiSend_FaxTemplate t = new com.welronia.Model.Fax_MultiSend_FaxTemplate();
+        t.USER_ID = "erin";
+        t.FAX_FILE = "m.tif";
+        t.AddrID = addr;
+        t.BatchNo = bll.AddTemplate(t);
+        Assert.Equal(2, new com.welronia.SQLServerDAL.Fax_MultiSend_FaxTemplate().BatchAdd(t));
+        string err = "";
+        DataSet items = new Fax_Send().GetMultiFaxInfo(" ", "pw", "erin", t.BatchNo, "", 2, ref err);
+        Assert.Equal(2, items.Tables[0].Rows.Count);
+        Assert.Equal(1, bll.GetList("erin", 1, 1).Tables[0].Rows.Count);
+    }
+
+    [Fact]
+    public void ReceivedFaxListItemAndBlacklistFilter()
+    {
+        Open("fred", "pw", "55502222");
+        Fax_Send bll = new Fax_Send();
+        bll.ExecuteSQL("insert into recvfax (USER_ID, FAX_FILE, LINE_NUM, CALLER_ID, RECV_PAGES) values ('fred', 'r1', '55502222', '5550', 1), ('fred', 'r2', '55502222', '6660', 2)");
+        Assert.Equal(2, bll.Get_Fax99Clinet_RecvFaxList("fred", "", "", 2).Tables[0].Rows.Count);
+        string day = DateTime.Now.ToString("yyyyMM") + "/" + DateTime.Now.ToString("dd");
+        Directory.CreateDirectory("D:/faxdir/" + day + "/Recv");
+        File.WriteAllBytes("D:/faxdir/" + day + "/Recv/r1.tif", new byte[] { 0x49, 0x49, 0x2A, 0 });
+        sendfax req = new sendfax();
+        req.USER_ID = "fred";
+        req.PassWord = "pw";
+        req.ActionCode = ActionCodes.RecvItem;
+        req.ID = 1;
+        DataSet item = ErrInfo.XlmToDataSet(new YtFaxClientService().YtDoAction(new RenlaTor().GetFaxRecvItem(req)));
+        Assert.Equal("SUkqAA==", item.Tables["FaxInfo"].Rows[0]["FileContent"]);
+        Assert.Single(bll.Get_Fax99Clinet_RecvFaxList("fred", "", "", 2).Tables[0].Rows);
+        com.welronia.Model.Sys_User_BlackBook black = new com.welronia.Model.Sys_User_BlackBook();
+        black.User_ID = "fred";
+        black.Line_Num = "6660";
+        new Sys_Users().Add_User_BlackBook("", black);
+        new Fax_Recv().DoFilterBy_BlackList("fred");
+        Assert.Single(bll.Get_Fax99Clinet_RecvFaxList("fred", "", "", 1).Tables[0].Rows);
+    }
+
+    [Fact]
+    public void SmsQueueAdminCheckAndNewBatchNumber()
+    {
+        com.welronia.Model.Sms_Multi sms = new com.welronia.Model.Sms_Multi();
+        sms.User_ID = "gina";
+        sms.Mobile = "13800000000";
+        sms.Content = "hello";
+        new SMS().Add(sms);
+        Admin_User admin = new Admin_User();
+        Assert.Equal("hello", admin.GetTabDate_List("Sms_Multi", "Content", " where User_ID='gina'", "").Tables[0].Rows[0]["Content"]);
+        admin.ExecuteSQL("insert into tabuser (uid, pwd) values ('root', 'pw')");
+        Assert.False(admin.IsAdmin_User("root", "pw").Sts);
+        Assert.True(admin.IsAdmin_User("root", "bad").Sts);
+        string first = admin.GetCommonCode("gina", 1);
+        Assert.Matches("^[0-9]{15}$", first);
+        Assert.NotEqual(first, admin.GetCommonCode("gina", 1));
+    }
+
+    [Fact]
+    public void ErrorPaths()
+    {
+        string err = "";
+        Assert.Null(new Fax_Send().GetSingleFaxInfo("", "", "", "", 1, ref err));
+        Assert.Equal("201", err);
+        YtFaxClientService svc = new YtFaxClientService();
+        DataSet unknown = ErrInfo.XlmToDataSet(svc.YtDoAction(Request("nobody", "pw", ActionCodes.Login)));
+        Assert.Equal("212", unknown.Tables["ErrInfo"].Rows[0]["Code"]);
+        DataSet empty = ErrInfo.XlmToDataSet(svc.YtDoAction(Request("", "", ActionCodes.Login)));
+        Assert.Equal("201", empty.Tables["ErrInfo"].Rows[0]["Code"]);
+    }
+
+    static string Post(string url, string xml)
+    {
+        string body = "<?xml version=\"1.0\" encoding=\"utf-8\"?><soap:Envelope xmlns:soap=\"http://schemas.xmlsoap.org/soap/envelope/\"><soap:Body>"
+            + "<YtDoAction xmlns=\"http://tempuri.org/\"><xml>" + System.Security.SecurityElement.Escape(xml) + "</xml></YtDoAction></soap:Body></soap:Envelope>";
+        using (WebClient wc = new WebClient())
+        {
+            wc.Headers["Content-Type"] = "text/xml; charset=utf-8";
+            wc.Headers["SOAPAction"] = "\"http://tempuri.org/YtDoAction\"";
+            System.Xml.XmlDocument doc = new System.Xml.XmlDocument();
+            doc.LoadXml(Encoding.UTF8.GetString(wc.UploadData(url, Encoding.UTF8.GetBytes(body))));
+            return doc.GetElementsByTagName("YtDoActionResult")[0].InnerText;
+        }
+    }
+
+    [Fact]
+    public void WebServiceAnswersLoginAndSingleSendOverHttp()
+    {
+        Open("hank", "pw", "55503333");
+        int port = 18000 + new Random().Next(1000);
+        string url = "http://127.0.0.1:" + port + "/YtFaxClientService.asmx";
+        HttpListener host = WebServiceHost.Program.Start("http://127.0.0.1:" + port + "/");
+        try
+        {
+            DataSet login = ErrInfo.XlmToDataSet(Post(url, Request("hank", "pw", ActionCodes.Login)));
+            Assert.Equal("55503333", login.Tables["UserInfo"].Rows[0]["FaxNum"]);
+
+            string src = Path.GetTempFileName();
+            File.WriteAllBytes(src, new byte[] { 0x49, 0x49, 0x2A, 0x00, 7 });
+            sendfax fax = new sendfax();
+            fax.USER_ID = "hank";
+            fax.PassWord = "pw";
+            fax.ActionCode = ActionCodes.SingleSend;
+            fax.FAX_NUM = "55507777";
+            fax99file f = new fax99file();
+            int size = 0;
+            f.ScrName = src;
+            f.FileContent = FaxFile.GetFile(src, ref size);
+            f.FileSize = size;
+            fax.SetFileItem(f);
+            DataSet sent = ErrInfo.XlmToDataSet(Post(url, new RenlaTor().SingleSend(fax)));
+            Assert.Equal("100", sent.Tables["ErrInfo"].Rows[0]["Code"]);
+            Assert.Equal("0", sent.Tables["FaxInfo"].Rows[0]["Send_Status"]);
+            File.Delete(src);
+        }
+        finally
+        {
+            host.Close();
+        }
+    }
+}
