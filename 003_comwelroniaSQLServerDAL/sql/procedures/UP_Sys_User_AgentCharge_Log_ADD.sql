@@ -1,4 +1,2 @@
--- a GUID the caller leaves empty is made here and handed back in @GUID
 insert into Sys_User_AgentCharge_Log (GUID, ID, User_ID, Total_In_Value, Total_Local_Value, Total_Long_Value, Total_Out_Value, Total_Hire_Value, Total_Msg_Value, Total_Value, Real_In_Value, Real_Local_Value, Real_Long_Value, Real_Out_Value, Real_Hire_Value, Real_Msg_Value, Real_Total_Value, Pay_Model, Remark, CrMan, Sts)
-values (ifnull(nullif(@GUID, ''), lower(hex(randomblob(16)))), @ID, @User_ID, @Total_In_Value, @Total_Local_Value, @Total_Long_Value, @Total_Out_Value, @Total_Hire_Value, @Total_Msg_Value, @Total_Value, @Real_In_Value, @Real_Local_Value, @Real_Long_Value, @Real_Out_Value, @Real_Hire_Value, @Real_Msg_Value, @Real_Total_Value, @Pay_Model, @Remark, @CrMan, @Sts);
-select GUID from Sys_User_AgentCharge_Log where rowid = last_insert_rowid();
+values (@GUID, @ID, @User_ID, @Total_In_Value, @Total_Local_Value, @Total_Long_Value, @Total_Out_Value, @Total_Hire_Value, @Total_Msg_Value, @Total_Value, @Real_In_Value, @Real_Local_Value, @Real_Long_Value, @Real_Out_Value, @Real_Hire_Value, @Real_Msg_Value, @Real_Total_Value, @Pay_Model, @Remark, @CrMan, @Sts);
