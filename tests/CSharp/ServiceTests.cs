@@ -115,9 +115,14 @@ public class ServiceTests : IDisposable
         string err = "";
         Assert.Equal("0", bll.GetSingleFaxInfo(" ", "pw", "dave", id.ToString(), 1, ref err).Tables[0].Rows[0]["SEND_STATUS"].ToString());
         Assert.Equal(1, bll.SetTranFileStatus("B1_0.tif", "/remote/B1_0.tif", 2, 0, 3));
-        DataRow row = bll.Get_Fax99Clinet_FaxInfo("dave", "B1", "").Tables[0].Rows[0];
-        Assert.Equal("2", row["SEND_STATUS"].ToString());
-        Assert.Equal("3", row["SENT_PAGES"].ToString());
+        sendfax req = new sendfax();
+        req.USER_ID = "dave";
+        req.PassWord = "pw";
+        req.ActionCode = ActionCodes.FaxStatus;
+        req.BatchNo = "B1";
+        DataRow row = ErrInfo.XlmToDataSet(new YtFaxClientService().YtDoAction(new RenlaTor().GetFaxStatus(req))).Tables["FaxInfo"].Rows[0];
+        Assert.Equal("2", row["Send_Status"]);
+        Assert.Equal("3", row["Sent_Pages"]);
     }
 
     [Fact]
