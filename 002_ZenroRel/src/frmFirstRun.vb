@@ -99,7 +99,8 @@ Public Class FrmFirstRun
     Private Sub ButNewPrg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButNewPrg.Click
         ' Shell does not wait, so the updater keeps running after End stops this process at once
         ' without closing the forms.
-        Shell(Gv.SysApppath & "\update.exe", AppWinStyle.MinimizedFocus)
+        ' The updater gets the proxy settings as its arguments: server, port, user name, password, domain.
+        Shell(Gv.SysApppath & "\update.exe """ & Proxy.ProxyServer & """ """ & Proxy.ProxyPort & """ """ & Proxy.ProxyUsername & """ """ & Proxy.ProxyPwd & """ """ & Proxy.ProxyDomain & """", AppWinStyle.MinimizedFocus)
         End
     End Sub
 

@@ -72,7 +72,7 @@ Public Class clsModbusCls
     ''' <summary>
     ''' HILON layout: 0x40, payload length + 2, DDCNo, payload, XOR of all earlier bytes, then a
     ''' trailing 0. For example, DDCNo 1 with payload "A" gives 40 03 01 41 03 00. An overflow jumps
-    ''' to errProc with aByte partly written. The result is never assigned, so it is always False.
+    ''' to errProc with aByte partly written and returns False; otherwise the result is True.
     ''' </summary>
     Public Function CommSetCommData_HILON(ByRef DDCNo As Short, ByRef SetStr As String, ByRef aByte() As Byte) As Boolean
         Dim SendLen As Short
@@ -95,6 +95,7 @@ Public Class clsModbusCls
         Next j
         aByte(SendLen + 3) = i
         aByte(SendLen + 4) = 0
+        CommSetCommData_HILON = True
 
 errProc:
 
@@ -185,7 +186,7 @@ errHandle:
                 Exit Function
             Else
                 elsestr = Mid(DataGetStr, aLen + 3)
-                DataGetStr = Mid(DataGetStr, 4, aLen - 1)
+                DataGetStr = Mid(DataGetStr, 4, aLen - 2)
                 a = True
             End If
         End If

@@ -9,7 +9,7 @@ Imports Microsoft.VisualBasic
 Public Class clsModbusHY
     ''' <summary>
     ''' Same HILON layout: 0x40, payload length + 2, DDCNo, payload, XOR checksum, trailing 0. The
-    ''' result is never assigned, so it is always False, and an overflow leaves aByte partly
+    ''' result is True, or False when an overflow leaves aByte partly
     ''' written.
     ''' </summary>
     Public Function CommSetCommData_HILON(ByRef DDCNo As Short, ByRef setStr As String, ByRef aByte() As Byte) As Boolean
@@ -33,6 +33,7 @@ Public Class clsModbusHY
         Next j
         aByte(sendLen + 3) = i
         aByte(sendLen + 4) = 0
+        CommSetCommData_HILON = True
 
 errProc:
 
@@ -126,7 +127,7 @@ errHandle:
 
 
                 'save data
-                DataGetStr = Mid(DataGetStr, 4, aLen - 1)
+                DataGetStr = Mid(DataGetStr, 4, aLen - 2)
                 a = True
 
             End If

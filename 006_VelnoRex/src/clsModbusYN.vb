@@ -44,6 +44,7 @@ Public Class clsModbusYN
         Next i
         aByte(setByteSum + 3) = CheckByt ' 校验和
         aByte(setByteSum + 4) = &H0
+        CommSetCommData_HILON = True
 ErrM:
     End Function
 
@@ -140,9 +141,9 @@ ErrM:
             Exit Function
         End If
         elsestr = Mid$(DataGetStr, length + 3)
-        ' This drops the first three bytes and keeps length-1 characters. For length 6 that is
-        ' positions 4 to 8.
-        DataGetStr = Mid$(DataGetStr, 4, length - 1)
+        ' This drops the first three bytes and keeps the length-2 payload characters. For length 6
+        ' that is positions 4 to 7.
+        DataGetStr = Mid$(DataGetStr, 4, length - 2)
         CommData_Verify_HILON = True
     End Function
     '函数:

@@ -754,6 +754,7 @@ Err_Handler:
         For i = 0 To Len(aStr) - 1
             aByte(i) = Asc_8Bit(Mid(aStr, i + 1, 1))
         Next
+        Trans_ASCIIStr_Bytes = True
     End Function
 
     Public Function Trans_Bytes_ASCIIStr(ByVal aByte() As Byte) As String
