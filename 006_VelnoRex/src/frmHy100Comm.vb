@@ -54,13 +54,10 @@ HY100D_MSCOMM1_error:
         ' ParityReplace keeps its default, 63 ('?'): Mono's SerialPort does not implement it.
         Me.Hy100D_aComm.StopBits = System.IO.Ports.StopBits.One
         Me.Hy100D_aComm.DataBits = 8
+        Me.Hy100D_aComm.DtrEnable = True
         If OpenFlag Then
             ' If Open throws, the handler shows the port closed and the timer stays idle.
             Hy100D_aComm.Open()
-            ' DTR goes up once the port is open; a pseudo-terminal has no DTR line (Mono refuses it).
-            On Error Resume Next
-            Me.Hy100D_aComm.DtrEnable = True
-            On Error GoTo HY100D_MSCOMM1_error
             ShapeComm.BackColor = System.Drawing.Color.Red
             lblComm.Text = "端口打开"
             m_CommOKFlag = True
