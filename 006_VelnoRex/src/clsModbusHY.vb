@@ -9,8 +9,7 @@ Imports Microsoft.VisualBasic
 Public Class clsModbusHY
     ''' <summary>
     ''' Same HILON layout: 0x40, payload length + 2, DDCNo, payload, XOR checksum, trailing 0. The
-    ''' result is True, or False when an overflow leaves aByte partly
-    ''' written.
+    ''' result is True, or False when an overflow leaves aByte partly written.
     ''' </summary>
     Public Function CommSetCommData_HILON(ByRef DDCNo As Short, ByRef setStr As String, ByRef aByte() As Byte) As Boolean
         Dim sendLen As Short
