@@ -3,7 +3,6 @@ using System.Collections;
 using System.IO;
 using System.Net;
 using System.Net.Sockets;
-using System.Threading;
 using System.Windows.Forms;
 using Update;
 using Xunit;
@@ -29,29 +28,28 @@ public class UpdateTests : IDisposable
 		// Any host name: the tests' proxy is this server too.
 		server.Prefixes.Add("http://*:" + port + "/");
 		server.Start();
-		new Thread(Serve) { IsBackground = true }.Start();
+		server.BeginGetContext(Serve, null);
 	}
 
-	private void Serve()
+	// Answers each request from the thread pool: no thread waits on the listener when it closes.
+	private void Serve(IAsyncResult ar)
 	{
-		while (server.IsListening)
+		try
 		{
-			try
+			HttpListenerContext c = server.EndGetContext(ar);
+			server.BeginGetContext(Serve, null);
+			if (c.Request.Url.AbsolutePath == "/update/setup.exe")
 			{
-				HttpListenerContext c = server.GetContext();
-				if (c.Request.Url.AbsolutePath == "/update/setup.exe")
-				{
-					c.Response.ContentLength64 = body.Length;
-					c.Response.OutputStream.Write(body, 0, body.Length);
-				}
-				else
-				{
-					c.Response.StatusCode = 404;
-				}
-				c.Response.Close();
+				c.Response.ContentLength64 = body.Length;
+				c.Response.OutputStream.Write(body, 0, body.Length);
 			}
-			catch (Exception) { }
+			else
+			{
+				c.Response.StatusCode = 404;
+			}
+			c.Response.Close();
 		}
+		catch (Exception) { }
 	}
 
 	public void Dispose()
@@ -97,10 +95,13 @@ public class UpdateTests : IDisposable
 	public void DownCloseStopsDownload()
 	{
 		HttpDownLoad down = new HttpDownLoad();
-		Label label = new Label();
-		label.TextChanged += delegate { down.downClose(); };
 		string file = Path.Combine(dir, "part.exe");
-		Assert.True(down.httpDownFile("http://127.0.0.1:" + port + "/update/setup.exe", file, new ProgressBar(), label));
+		using (Label label = new Label())
+		using (ProgressBar bar = new ProgressBar())
+		{
+			label.TextChanged += delegate { down.downClose(); };
+			Assert.True(down.httpDownFile("http://127.0.0.1:" + port + "/update/setup.exe", file, bar, label));
+		}
 		Assert.InRange(new FileInfo(file).Length, 1, body.Length - 1);
 	}
 
