@@ -4,7 +4,7 @@
 ' project, this module's GetObject is found before Microsoft.VisualBasic's, so calls stay as written.
 Imports System.Runtime.InteropServices
 
-Public Module ComObjects
+Friend Module ComObjects
     ''' <summary>
     ''' The running object table: the running instance of a class, by its ProgId. A class that runs
     ''' once, like an application, puts itself here when it starts.
@@ -18,8 +18,8 @@ Public Module ComObjects
 
     ''' <summary>
     ''' GetObject(file) opens the file with the class its type belongs to (the class's constructor
-    ''' takes the path), GetObject(, class) returns the class's running instance, and
-    ''' GetObject("", class) a new one. Error 429 when there is no such class or none is running.
+    ''' takes the path), and GetObject(, class) returns the class's running instance. Error 429 when
+    ''' there is no such class or none is running.
     ''' </summary>
     Public Function GetObject(Optional ByVal PathName As String = Nothing, Optional ByVal [Class] As String = Nothing) As Object
         If [Class] = "" AndAlso PathName <> "" Then FileClasses.TryGetValue(System.IO.Path.GetExtension(PathName), [Class])
@@ -29,7 +29,6 @@ Public Module ComObjects
             If Not RunningObjects.ContainsKey([Class]) Then Err.Raise(429)
             Return RunningObjects([Class])
         End If
-        If PathName = "" Then Return Activator.CreateInstance(t)
         Return Activator.CreateInstance(t, PathName)
     End Function
 
