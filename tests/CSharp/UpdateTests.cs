@@ -55,6 +55,7 @@ public class UpdateTests : IDisposable
 	public void Dispose()
 	{
 		server.Close();
+		Directory.Delete(dir, true);
 	}
 
 	// Runs act while a timer closes the message boxes it opens; returns how many there were.
