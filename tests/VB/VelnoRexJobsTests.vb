@@ -136,7 +136,7 @@ Public Class VelnoRexJobsTests
             Hy100Comm.CmdClose.PerformClick()
             Assert.False(Hy100Comm.Hy100D_aComm.IsOpen)
         Finally
-            dev.Kill()
+            Process.Start("/bin/kill", CStr(dev.Id)).WaitForExit()
             dev.WaitForExit()
         End Try
     End Sub
