@@ -51,7 +51,7 @@ HY100D_MSCOMM1_error:
                 Me.Hy100D_aComm.BaudRate = 115200
         End Select
         Me.Hy100D_aComm.Parity = System.IO.Ports.Parity.None
-        Me.Hy100D_aComm.ParityReplace = CByte(63)
+        ' ParityReplace keeps its default, 63 ('?'): Mono's SerialPort does not implement it.
         Me.Hy100D_aComm.StopBits = System.IO.Ports.StopBits.One
         Me.Hy100D_aComm.DataBits = 8
         Me.Hy100D_aComm.DtrEnable = True
