@@ -63,6 +63,9 @@ Namespace Global.System.Data.OleDb
         Public Sub New(ByVal adapter As OleDbDataAdapter)
             QuotePrefix = "["
             QuoteSuffix = "]"
+            ' Rows are found by their key alone: SQLite's parameters do not keep SourceColumnNullMapping,
+            ' which the comparison of every original value needs.
+            ConflictOption = ConflictOption.OverwriteChanges
             DataAdapter = adapter
         End Sub
 
