@@ -62,6 +62,13 @@ Namespace Global.System.Data.OleDb
             End Get
         End Property
 
+        ' The values that new SQL takes (Parameters.AddWithValue).
+        Public Shadows ReadOnly Property Parameters As OleDbParameterCollection
+            Get
+                Return New OleDbParameterCollection(m_Sqlite.Parameters)
+            End Get
+        End Property
+
         Protected Overrides Property DbTransaction As DbTransaction
 
         Public Overrides Property DesignTimeVisible As Boolean
@@ -124,6 +131,22 @@ Namespace Global.System.Data.OleDb
             If disposing Then m_Sqlite.Dispose()
             MyBase.Dispose(disposing)
         End Sub
+    End Class
+
+    Public NotInheritable Class OleDbParameterCollection
+        Private ReadOnly m_Sqlite As SqliteParameterCollection
+
+        Friend Sub New(ByVal parameters As SqliteParameterCollection)
+            m_Sqlite = parameters
+        End Sub
+
+        ' Jet binds its ? placeholders by position: a parameter named "?" stays unnamed, and SQLite's ?
+        ' placeholders take the unnamed parameters in order.
+        Public Function AddWithValue(ByVal parameterName As String, ByVal value As Object) As SqliteParameter
+            Dim p As New SqliteParameter(If(parameterName = "?", Nothing, parameterName), value)
+            m_Sqlite.Add(p)
+            Return p
+        End Function
     End Class
 
 End Namespace
