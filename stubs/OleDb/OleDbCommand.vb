@@ -1,6 +1,7 @@
 ' Stand-in for System.Data.OleDb.OleDbCommand (Jet provider): runs the command on the SQLite database
 ' behind an OleDbConnection, with the Jet syntax that the project's SQL uses translated, or reads a
-' sheet of a workbook. Only the members that 002_ZenroRel and 006_VelnoRex call.
+' sheet of a workbook. Only the members that 002_ZenroRel and 006_VelnoRex call, and
+' Parameters.AddWithValue for the new SQL that takes its values as parameters.
 Imports System.Data.Common
 Imports Mono.Data.Sqlite
 
