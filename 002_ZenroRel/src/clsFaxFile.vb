@@ -498,8 +498,8 @@ L0:
     Public Function CreateRrecFileName(ByVal FileName As String, ByRef rectime As String) As String
         Dim aRtiffFile As String
 
-        aRtiffFile = Gv.SysFilePath & "\recv\" & FileName & Year(rectime) & Month(rectime) & Day(rectime) & Hour(rectime) & Minute(rectime) & Second(rectime) & ".tif"
-        rectime = FileName & Year(rectime) & Month(rectime) & Day(rectime) & Hour(rectime) & Minute(rectime) & Second(rectime) & ".tif"
+        aRtiffFile = Gv.SysFilePath & "\recv\" & FileName & Year(rectime) & Month(rectime) & DateAndTime.Day(rectime) & Hour(rectime) & Minute(rectime) & Second(rectime) & ".tif"
+        rectime = FileName & Year(rectime) & Month(rectime) & DateAndTime.Day(rectime) & Hour(rectime) & Minute(rectime) & Second(rectime) & ".tif"
         Return aRtiffFile
     End Function
 

@@ -116,7 +116,7 @@ Public Class clsZenroRel
     ''' </summary>
     Public Function FormatTimeStr(ByVal SendTime As String) As String
         Dim ReSet As String = Year(CDate(SendTime)) & "-" & IIf(Month(CDate(SendTime)).ToString.Length > 1, Month(CDate(SendTime)), "0" & Month(CDate(SendTime))) & "-"
-        ReSet = ReSet & IIf(Day(CDate(SendTime)).ToString.Length > 1, Day(CDate(SendTime)), "0" & Day(CDate(SendTime))) & " "
+        ReSet = ReSet & IIf(DateAndTime.Day(CDate(SendTime)).ToString.Length > 1, DateAndTime.Day(CDate(SendTime)), "0" & DateAndTime.Day(CDate(SendTime))) & " "
         ReSet = ReSet & IIf(Hour(CDate(SendTime)).ToString.Length > 1, Hour(CDate(SendTime)), "0" & Hour(CDate(SendTime))) & ":"
         ReSet = ReSet & IIf(Minute(CDate(SendTime)).ToString.Length > 1, Minute(CDate(SendTime)), "0" & Minute(CDate(SendTime))) & ":"
         ReSet = ReSet & IIf(Second(CDate(SendTime)).ToString.Length > 1, Second(CDate(SendTime)), "0" & Second(CDate(SendTime)))

@@ -36,7 +36,7 @@ Partial Public Class frmMDIMain
     End Sub
 
     ' Handle a click on a ColumnHeader to sort the ListView.
-    Private Sub FileListView_ColumnClick(ByVal o As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub FileListView_ColumnClick(ByVal o As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles listView1.ColumnClick
         ' Determine whether the column is the same as the last column
         ' clicked.
         If e.Column <> sortColumn Then
@@ -54,7 +54,7 @@ Partial Public Class frmMDIMain
             End If
         End If
         ' Call the sort method to manually sort.
-        flvFiles.ListViewItemSorter = New ListViewItemComparer(e.Column, listView1.Sorting)
+        listView1.ListViewItemSorter = New ListViewItemComparer(e.Column, listView1.Sorting)
     End Sub
 
     ' Add files to the list view when a node is selected.
@@ -122,15 +122,15 @@ Partial Public Class frmMDIMain
 
     End Sub
 
-    Private Sub btnOpenImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenImage.Click
+    Private Sub btnOpenImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenImage.Click, ViewOpenToolStripMenuItem.Click
         Try
-            ' Does nothing unless the image box is showing. The temp display file is opened with
-            ' its default program, and failures are ignored.
+            ' Does nothing unless the image box is showing. The displayed file is opened with its
+            ' default program, and failures are ignored.
             If picImage.Visible = False Then
                 Exit Sub
             End If
 
-            Dim myProcess As Process = System.Diagnostics.Process.Start(Gv.DispTempName)
+            Dim myProcess As Process = System.Diagnostics.Process.Start(Gv.DispTifName)
 
         Catch ex As Exception
 
@@ -256,7 +256,7 @@ Partial Public Class frmMDIMain
         frmNewSendFax.ShowDialog()
     End Sub
 
-    Private Sub frmMDIMain_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmMDIMain_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' Minimising hides the window; the tray icon menu or a double-click brings it back.
         If Me.WindowState = FormWindowState.Minimized Then
             Me.Hide()
@@ -372,7 +372,7 @@ Partial Public Class frmMDIMain
         End If
     End Sub
 
-    Private Sub StripMenuItemRef_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StripMenuItemRef.Click
+    Private Sub StripMenuItemRef_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StripMenuItemRef.Click, ViewRefreshToolStripMenuItem.Click
         RefNodeAndList("")
     End Sub
     Private Sub HelpAboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpAboutToolStripMenuItem.Click
@@ -411,7 +411,7 @@ Partial Public Class frmMDIMain
 
         End Try
     End Sub
-    Private Sub ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem.Click
+    Private Sub ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem.Click, listView1.MouseDoubleClick
         Try
             If InStr(tvwMain.SelectedNode.Name, "send") <> 0 Then
                 SRec.SelType = "send"
@@ -430,7 +430,7 @@ Partial Public Class frmMDIMain
 
 
     End Sub
-    Private Sub 个人信息ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 个人信息ToolStripMenuItem.Click
+    Private Sub 个人信息ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 个人信息ToolStripMenuItem.Click, PrintToolStripButton.Click
         frmUserInfo.ShowDialog()
 
 
@@ -459,7 +459,7 @@ Partial Public Class frmMDIMain
         End Try
 
     End Sub
-    Private Sub ToolSignFaxStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolSignFaxStripMenuItem.Click
+    Private Sub ToolSignFaxStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolSignFaxStripMenuItem.Click, OpenToolStripButton.Click
         DispWeb("hwsp")
         Exit Sub
 
@@ -642,7 +642,7 @@ Partial Public Class frmMDIMain
     ''' Applies only when the carrier is a USB disk. If the application folder has gone, the
     ''' processes with these names are ended.
     ''' </summary>
-    Private Sub tmrU_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tmrU_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrU.Tick
         Try
             If CurCarrier = Carrier.UDisk Then
                 If IO.Directory.Exists(Gv.SysApppath + "\") = False Then
@@ -668,7 +668,7 @@ Partial Public Class frmMDIMain
     ''' more than a day old. A backup five weeks old is deleted and one three weeks old is kept; a
     ''' temp file 25 hours old is deleted.
     ''' </summary>
-    Private Sub bgwDelFiles_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub bgwDelFiles_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgwDelFiles.DoWork
         Try
             Dim allfiles() As String
             Dim sFile As String
@@ -723,6 +723,9 @@ Partial Public Class frmMDIMain
     End Sub
 
     Private Sub ToolStripMenuItemDropDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItemDropDel.Click
-
+        ' Emptying the trash deletes its faxes for good (delete_mark 2).
+        If MsgBox("确认清空垃圾箱?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "提示") <> MsgBoxResult.Yes Then Return
+        DbCls.OperateBySQL(Gv.dbConn, "update recvfax set delete_mark=2 where delete_mark=1")
+        RefNodeAndList("")
     End Sub
 End Class

@@ -1003,6 +1003,8 @@ Err_Handler:
                 Exit Function
             End If
             If SeperatorString = "" Then SeperatorString = ","
+            ' A path from the system may part its folders with "/" (Mono).
+            If SeperatorString = "\" Then aStr = Replace(aStr, "/", "\")
             aCmdStr = aStr
             Do While InStr(aCmdStr, SeperatorString, CompareMethod.Binary) > 0
                 aCmdStr = Trim(Mid(aCmdStr, InStr(aCmdStr, SeperatorString, _
