@@ -1,0 +1,21 @@
+Imports ZenroRel
+Imports ZenroRel.basZenroRel
+
+Public Class ZenroRelTests
+    <Fact>
+    Public Sub ClsCommonChecksNumbersAndLengths()
+        Assert.True(ClsCommon.IsFaxNum("010-55501234"))
+        Assert.False(ClsCommon.IsFaxNum("5550abc"))
+        Assert.Equal("55501234", ClsCommon.ToFaxNum(" 5550 1234 "))
+        Assert.Equal("", ClsCommon.ToFaxNum("12"))
+        Assert.True(ClsCommon.IsTooLong("abc", 3))
+        Assert.False(ClsCommon.IsTooLong("abcd", 3))
+    End Sub
+
+    <Fact>
+    Public Sub MainWindowBuildsWithItsResources()
+        Dim f As New frmMDIMain
+        Assert.NotNull(CType(f.Controls.Find("btnNext", True)(0), Button).Image)
+        f.Dispose()
+    End Sub
+End Class
