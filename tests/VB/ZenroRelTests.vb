@@ -13,9 +13,11 @@ Public Class ZenroRelTests
     End Sub
 
     <Fact>
-    Public Sub MainWindowBuildsWithItsResources()
-        Dim f As New frmMDIMain
-        Assert.NotNull(CType(f.Controls.Find("btnNext", True)(0), Button).Image)
-        f.Dispose()
+    Public Sub GetUserInfoLogsInAtTheService()
+        Using host As New ServiceHost("zrdemo", "secret", "55501234")
+            Assert.False(FaxXml.GetUserInfo("zrdemo", "wrong"))
+            Assert.True(FaxXml.GetUserInfo("zrdemo", "secret"))
+            Assert.Equal("55501234", UserInfo.FaxNum)
+        End Using
     End Sub
 End Class
