@@ -29,7 +29,7 @@ Partial Public Class frmMDIMain
 
     Private Sub frmMDIMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         tssUserName.Text = "用户名:" & Gv.UserId
-        tssFaxNum.Text = "传真号:" & Gv.Caller_num
+        tssFaxNum.Text = "传真号:" & IIf(Gv.Caller_num <> "", Gv.Caller_num, UserInfo.FaxNum)
         tssStatus.Text = "状态:" & IIf(Gv.CanServer, "在线", "离线")
         flvFiles = New FileListView
         tvwMain.ExpandAll()
@@ -184,7 +184,6 @@ Partial Public Class frmMDIMain
             Gv.DispTifName = FaxTranCls.GetSendFileName(faxFile, Gv.SysFilePath & "\send\")
             Gv.DispTifName = Strings.Left(Gv.DispTifName, Len(Gv.DispTifName) - 4)
         End If
-        lblFileInfo.Text = "文件:" & faxFile
         openImage()
     End Sub
 
