@@ -1,7 +1,169 @@
+Imports System.Data.OleDb
 Imports ZenroRel
 Imports ZenroRel.basZenroRel
 
+''' <summary>
+''' The client's start, lists, delete, note and settings on a database made from the shipped template.
+''' One class, so the tests that share Gv run one after another.
+''' </summary>
 Public Class ZenroRelTests
+    Implements IDisposable
+
+    Private ReadOnly dbFile As String
+
+    Public Sub New()
+        dbFile = Path.Combine(Path.GetTempPath(), "zr" & Guid.NewGuid.ToString("N") & ".mdb")
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "zenrorel.mdb"), dbFile)
+        Gv.DataBaseFile = dbFile
+        Gv.SysFilePath = Path.Combine(Path.GetTempPath(), "zrfaxdir")
+        Assert.True(DbCls.Open_AccessDb(dbFile, Gv.dbConn))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Gv.dbConn.Close()
+        File.Delete(dbFile)
+    End Sub
+
+    Private Sub Exec(ByVal sql As String)
+        Assert.True(DbCls.OperateBySQL(Gv.dbConn, sql))
+    End Sub
+
+    Private Function Scalar(ByVal sql As String) As String
+        Return DbCls.GetDataSetbySql(Gv.dbConn, "t", sql).Tables(0).Rows(0).Item(0).ToString
+    End Function
+
+    ''' <summary>
+    ''' Answers the next message box with its Yes (or OK) button, as a user would.
+    ''' </summary>
+    Private Sub AnswerNextMessageBox()
+        Dim t As New Timer
+        t.Interval = 200
+        AddHandler t.Tick, Sub()
+                               Dim yes As Button = Nothing
+                               For Each f As Form In Application.OpenForms
+                                   For Each c As Control In f.Controls
+                                       If f.Modal AndAlso TypeOf c Is Button AndAlso (c.Text = "Yes" Or c.Text = "OK") Then yes = c
+                                   Next
+                               Next
+                               If yes Is Nothing Then Exit Sub
+                               t.Stop()
+                               yes.PerformClick()
+                           End Sub
+        t.Start()
+    End Sub
+
+    Private Function ListTags(ByVal f As frmMDIMain) As String
+        Dim lv As ListView = f.Controls.Find("listView1", True)(0)
+        Dim s As String = ""
+        For Each item As ListViewItem In lv.Items
+            s &= item.Tag.ToString & ";"
+        Next
+        Return s
+    End Function
+
+    <Fact>
+    Public Sub StartReachesTheMainWindowWithAutoLogin()
+        Dim common As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "ZenroRel")
+        Dim saved As String = Path.Combine(common, "zenrorel.mdb")
+        Dim backup As String = saved & ".testbak"
+        If File.Exists(saved) Then File.Move(saved, backup)
+        Try
+            FaxCls.CheckDirectory()
+            Gv.dbConn.Close()
+            Assert.True(DbCls.Open_AccessDb(Gv.DataBaseFile, Gv.dbConn))
+            FaxCls.SavePara("autologin", "1")
+            FaxCls.SavePara("user_id", "zrdemo")
+            FaxCls.SavePara("smprint", "1")
+            Gv.dbConn.Close()
+            Gv.UserId = ""
+            Assert.True(StartUp())
+            Assert.Equal("zrdemo", Gv.UserId)
+            Using f As New frmMDIMain
+                f.Show()
+                Application.DoEvents()
+                Assert.True(f.Visible)
+                f.Close()
+            End Using
+        Finally
+            Gv.dbConn.Close()
+            File.Delete(saved)
+            If File.Exists(backup) Then File.Move(backup, saved)
+            Assert.True(DbCls.Open_AccessDb(dbFile, Gv.dbConn))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RefNodeAndListShowsTheNodesRows()
+        Exec("insert into sendfax (fax_file, fax_num, send_status, delete_mark) values ('a.tif', '5551', 9, 0)")
+        Exec("insert into sendfax (fax_file, fax_num, send_status, delete_mark) values ('b.tif', '5552', 11, 0)")
+        Exec("insert into recvfax (fax_file, delete_mark) values ('r1.tif', 0)")
+        Exec("insert into recvfax (fax_file, delete_mark) values ('r2.tif', 1)")
+        Using f As New frmMDIMain
+            f.RefNodeAndList("sendfax-9")
+            Assert.Equal("a.tif;", ListTags(f))
+            f.RefNodeAndList("recvfax-del")
+            Assert.Equal("r2.tif;", ListTags(f))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeleteMarksTheRowAndDeleteForGoodFromTheTrash()
+        Exec("insert into recvfax (fax_file, delete_mark) values ('r1.tif', 0)")
+        Using f As New frmMDIMain
+            f.Show()
+            Dim tree As TreeView = f.Controls.Find("tvwMain", True)(0)
+            Dim lv As ListView = f.Controls.Find("listView1", True)(0)
+            Dim del As ToolStripItem = lv.ContextMenuStrip.Items("StripMenuItemdel")
+            For Each key As String In New String() {"recvfax", "recvfax-del"}
+                tree.SelectedNode = tree.Nodes.Find(key, True)(0)
+                Application.DoEvents()
+                lv.Items(0).Selected = True
+                AnswerNextMessageBox()
+                del.PerformClick()
+            Next
+            Assert.Equal("2", Scalar("select delete_mark from recvfax where fax_file='r1.tif'"))
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NoteLandsInDescribe()
+        Exec("insert into recvfax (fax_file, delete_mark) values ('r1.tif', 0)")
+        SRec.SelType = "recv"
+        SRec.SelFaxFile = "r1.tif"
+        Using f As New FrmRecvDes
+            f.Show()
+            f.Controls.Find("TextBox1", True)(0).Text = "call back"
+            AnswerNextMessageBox()
+            CType(f.Controls.Find("Button1", True)(0), Button).PerformClick()
+        End Using
+        Assert.Equal("call back", Scalar("select [DESCRIBE] from recvfax where fax_file='r1.tif'"))
+    End Sub
+
+    <Fact>
+    Public Sub GetFaxFileNameCountsUp()
+        Exec("update recordnum set sendnum=41")
+        Assert.Equal("W41", FaxCls.GetFaxFileName())
+        Assert.Equal("W42", FaxCls.GetFaxFileName())
+    End Sub
+
+    <Fact>
+    Public Sub SaveParaInsertsThenUpdates()
+        Assert.True(FaxCls.SavePara("zrtest", "1"))
+        Assert.True(FaxCls.SavePara("zrtest", "2"))
+        Assert.Equal("2", FaxCls.GetPara("zrtest"))
+        Assert.Equal("1", Scalar("select count(*) from faxpara where pname='zrtest'"))
+    End Sub
+
+    <Fact>
+    Public Sub AutoLoginBuildsTheCallerNumber()
+        FaxCls.SavePara("autologin", "1")
+        FaxCls.SavePara("line_num", "55501234")
+        FaxCls.SavePara("extension", "12")
+        Assert.Equal(1, FaxCls.AutoLogin())
+        Assert.Equal("55501234,12", Gv.Caller_num)
+    End Sub
+
     <Fact>
     Public Sub ClsCommonChecksNumbersAndLengths()
         Assert.True(ClsCommon.IsFaxNum("010-55501234"))
