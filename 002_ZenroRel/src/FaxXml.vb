@@ -83,89 +83,241 @@ Namespace Global.Fax99XML
         End Function
 
         ''' <summary>
-        ''' Takes the local send queue: rows waiting for conversion (111, 109) are converted to TIFF,
-        ''' rows waiting for upload (112, 108, 110) are uploaded with SingleSend. An uploaded row
-        ''' waits for sending (9); a failed conversion gets 1 and a failed upload 13 with reason 2.
+        ''' Takes the local send queue: each fax file waiting for conversion (111) is converted once to
+        ''' a TIFF in sendb through clsFaxFile.TranFileProc and copied into send, and all its rows wait
+        ''' for upload (9) under the TIFF's name with its page count; a file that cannot be converted
+        ''' gets 1 (无法转换) with reason 1. Resent copies (110) are TIFF files already. Then every
+        ''' waiting row is uploaded (clsZenroRel.SendFaxINdb). True when all went through.
         ''' </summary>
         Public Function Sendfax() As Boolean
-            Return SendQueue(False)
+            Dim bOk As Boolean = True
+            Dim ds As DataSet = DbCls.GetDataSetbySql(Gv.dbConn, "sendfax", "select * from sendfax where send_status in (111,110) and (addflag is null or addflag<>1) order by id")
+            Dim done As New List(Of String)
+            For Each row As DataRow In ds.Tables(0).Rows
+                Dim faxFile As String = row.Item("fax_file").ToString
+                If done.Contains(faxFile) Then Continue For
+                done.Add(faxFile)
+                Dim tifFile As String = faxFile
+                Dim pages As Integer = Val(row.Item("fax_pages").ToString)
+                If row.Item("send_status").ToString = "111" Then
+                    pages = FaxTranCls.TranFileProc(FaxFileData(row))
+                    ' Several files (W41-1.pdf,W41-2.jpg) are merged into W41.tif, one into its own base name.
+                    tifFile = IIf(InStr(faxFile, "-") > 0, Split(faxFile, "-")(0), Left(faxFile, InStrRev(faxFile, ".") - 1)) & ".tif"
+                End If
+                Dim tifPath As String = Gv.SysFilePath & "\sendb\" & tifFile
+                If pages > 0 AndAlso File.Exists(tifPath) Then
+                    File.Copy(tifPath, Gv.SysFilePath & "\send\" & tifFile, True)
+                    Execute("update sendfax set fax_file=?, fax_pages=?, send_status=9, failed_reason=0, statusstr=?, failedstr='' where (fax_file=? or fax_file=?) and send_status=?", tifFile, pages, FaxCls.GetSendStatusStr("9"), faxFile, tifFile, CInt(row.Item("send_status")))
+                Else
+                    Execute("update sendfax set send_status=1, failed_reason=1, statusstr=?, failedstr=? where (fax_file=? or fax_file=?) and send_status=?", FaxCls.GetSendStatusStr("1"), FaxCls.GetFaxStatusStr(1), faxFile, tifFile, CInt(row.Item("send_status")))
+                    bOk = False
+                End If
+            Next
+            PrepareVoice()
+            Return UploadQueue() And bOk
         End Function
 
         ''' <summary>
         ''' The same for the voice rows (addflag 1), whose files need no conversion.
         ''' </summary>
         Public Function SendWav() As Boolean
-            Return SendQueue(True)
+            PrepareVoice()
+            Return UploadQueue()
         End Function
 
-        Private Function SendQueue(ByVal aVoice As Boolean) As Boolean
-            Dim bOk As Boolean = True
-            Dim cond As String = IIf(aVoice, "addflag=1", "(addflag is null or addflag<>1)")
-            Dim ds As DataSet = DbCls.GetDataSetbySql(Gv.dbConn, "sendfax", "select * from sendfax where send_status in (111,109) and " & cond)
-            If ds Is Nothing Then Return False
+        ''' <summary>
+        ''' The conversion's view of a queued row: the header and footer texts that the send forms keep
+        ''' in sender and receiver, the cover page fields in remark2.
+        ''' </summary>
+        Private Function FaxFileData(ByVal row As DataRow) As ZenroRel.FaxFileDataStruct_Fax
+            Dim st As ZenroRel.FaxFileDataStruct_Fax
+            st.Fax_File = row.Item("fax_file").ToString
+            st.User_id = row.Item("user_id").ToString
+            st.Caller_num = row.Item("caller_num").ToString
+            st.fax_num = row.Item("fax_num").ToString
+            st.Submit_Time = row.Item("submit_time").ToString
+            st.Send_Time = row.Item("send_time").ToString
+            st.Sender = row.Item("sender").ToString
+            st.Receiver = row.Item("receiver").ToString
+            st.Footer = st.Receiver
+            st.PageHead = row.Item("remark2").ToString
+            st.FilePath = Gv.SysFilePath & "\sendb\"
+            st.Multi_Send = Val(row.Item("multi_send").ToString)
+            Return st
+        End Function
+
+        ''' <summary>
+        ''' Voice rows are uploaded from sendb under their fax_file name: a recorded notice (9) is
+        ''' copied there from the send folder (user_file), a text notice (120) is written there as text.
+        ''' </summary>
+        Private Sub PrepareVoice()
+            Dim ds As DataSet = DbCls.GetDataSetbySql(Gv.dbConn, "sendfax", "select * from sendfax where send_status in (9,120) and addflag=1")
             For Each row As DataRow In ds.Tables(0).Rows
-                Dim dst As String = Gv.SysFilePath & "\send\" & row.Item("fax_file").ToString
-                Dim status As String = "112"
-                Dim reason As String = "0"
-                If Not aVoice AndAlso FaxTranCls.CallConvertDoc(Gv.SysFilePath & "\sendb\" & row.Item("user_file").ToString, dst) <> 0 Then
-                    status = "1"
-                    reason = "1"
-                    bOk = False
+                Dim dst As String = Gv.SysFilePath & "\sendb\" & row.Item("fax_file").ToString
+                Dim src As String = Gv.SysFilePath & "\send\" & row.Item("user_file").ToString
+                If row.Item("send_status").ToString = "120" Then
+                    File.WriteAllText(dst, row.Item("remark2").ToString)
+                    Execute("update sendfax set send_status=9 where id=?", CInt(row.Item("id")))
+                ElseIf Not File.Exists(dst) AndAlso File.Exists(src) Then
+                    File.Copy(src, dst)
                 End If
-                SetStatus(row.Item("id"), status, reason)
             Next
-            ds = DbCls.GetDataSetbySql(Gv.dbConn, "sendfax", "select * from sendfax where send_status in (112,108,110) and " & cond)
-            If ds Is Nothing Then Return False
+        End Sub
+
+        ''' <summary>
+        ''' Uploads every row waiting for upload; False when one of them failed (13 with reason 2).
+        ''' </summary>
+        Private Function UploadQueue() As Boolean
+            Dim waiting As DataSet = DbCls.GetDataSetbySql(Gv.dbConn, "sendfax", "select id from sendfax where send_status=9")
+            FaxCls.SendFaxINdb()
+            Dim failed As DataSet = DbCls.GetDataSetbySql(Gv.dbConn, "sendfax", "select id from sendfax where send_status=13 and failed_reason=2")
+            For Each row As DataRow In waiting.Tables(0).Rows
+                If failed.Tables(0).Select("id=" & row.Item("id").ToString).Length > 0 Then Return False
+            Next
+            Return True
+        End Function
+
+        Private Sub Execute(ByVal aSql As String, ByVal ParamArray aValues() As Object)
+            Dim cmd As New System.Data.OleDb.OleDbCommand(aSql, Gv.dbConn)
+            For i As Integer = 0 To aValues.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, aValues(i))
+            Next
+            If Gv.dbConn.State <> ConnectionState.Open Then Gv.dbConn.Open()
+            cmd.ExecuteNonQuery()
+        End Sub
+
+        ''' <summary>
+        ''' Uploads one queued row with its file (SingleSend) and returns the service's number for
+        ''' the fax, 0 when there is no file or the service refuses or does not answer.
+        ''' </summary>
+        Public Function SingleSend(ByVal aRow As DataRow, ByVal aFile() As Byte) As Long
+            If aFile Is Nothing Then Return 0
+            Try
+                Dim obj As New sendfax
+                obj.USER_ID = Gv.UserId
+                obj.PassWord = Gv.Passwd
+                obj.ActionCode = ActionCodes.SingleSend
+                obj.FAX_NUM = aRow.Item("fax_num").ToString
+                obj.CALLER_NUM = aRow.Item("caller_num").ToString
+                obj.SUBMIT_TIME = CDate(aRow.Item("submit_time"))
+                obj.SEND_TIME = CDate(aRow.Item("send_time"))
+                obj.MULTI_SEND = Val(aRow.Item("multi_send").ToString)
+                obj.FAX_PAGES = Val(aRow.Item("fax_pages").ToString)
+                obj.SENDER = aRow.Item("sender").ToString
+                obj.RECEIVER = aRow.Item("receiver").ToString
+                obj.RESEND_TIMES = Val(aRow.Item("resend_times").ToString)
+                obj.RESEND_DELAY = Val(aRow.Item("resend_delay").ToString)
+                obj.addflag = Val(aRow.Item("addflag").ToString)
+                Dim f As New fax99file
+                f.ScrName = aRow.Item("fax_file").ToString
+                f.FileSize = aFile.Length
+                f.FileContent = Convert.ToBase64String(aFile)
+                obj.SetFileItem(f)
+                Dim doc As XmlDocument = DoAction(New RenlaTor().SingleSend(obj))
+                If doc Is Nothing Then Return 0
+                Return Val(NodeText(doc, "DataInfo/FaxInfo/ID"))
+            Catch ex As Exception
+                Return 0
+            End Try
+        End Function
+
+        ''' <summary>
+        ''' Asks the service for the state of the fax it numbered aSendId. Returns a table with the
+        ''' client's send_status (100 sent, 200 failed or cancelled, 11 still waiting or sending), no
+        ''' row when the fax was never uploaded or the service does not answer; the row's reason,
+        ''' pages, seconds and charge are written to sendfax.
+        ''' </summary>
+        Public Function GetFaxStatus(ByVal aSendId As String) As DataSet
+            Dim ds As New DataSet
+            ds.Tables.Add("FaxInfo").Columns.Add("send_status")
+            If Val(aSendId) <= 0 Then Return ds
+            Dim obj As New sendfax
+            obj.USER_ID = Gv.UserId
+            obj.PassWord = Gv.Passwd
+            obj.ActionCode = ActionCodes.FaxStatus
+            obj.BatchNo = ""
+            obj.IDList = aSendId
+            Dim doc As XmlDocument = DoAction(New RenlaTor().GetFaxStatus(obj))
+            If doc Is Nothing OrElse doc.SelectSingleNode("DataInfo/FaxInfo") Is Nothing Then Return ds
+            Dim status As String = "11"
+            Select Case NodeText(doc, "DataInfo/FaxInfo/Send_Status")
+                Case "2"
+                    status = "100"
+                Case "3", "4"
+                    status = "200"
+            End Select
+            ds.Tables(0).Rows.Add(status)
+            Dim reason As Integer = Val(NodeText(doc, "DataInfo/FaxInfo/Failed_Reason"))
+            Execute("update sendfax set failed_reason=?, sent_pages=?, seconds=?, used_value=?, statusstr=?, failedstr=? where send_id=?", reason, CInt(Val(NodeText(doc, "DataInfo/FaxInfo/Sent_Pages"))), CInt(Val(NodeText(doc, "DataInfo/FaxInfo/Seconds"))), CInt(Val(NodeText(doc, "DataInfo/FaxInfo/Used_Value"))), FaxCls.GetSendStatusStr(status), FaxCls.GetFaxStatusStr(reason), CInt(aSendId))
+            Return ds
+        End Function
+
+        Private m_RecvList As DataSet
+
+        ''' <summary>
+        ''' Fetches the faxes the service received for the user and has not handed out yet (RecvList
+        ''' unread, then RecvItem each, which marks it read). One row a fax with the recvfax columns
+        ''' RecvFaxInServer stores; fax_file is the service's file name without its extension.
+        ''' </summary>
+        Public Function GetRecvFaxList() As DataSet
+            m_RecvList = New DataSet
+            Dim t As DataTable = m_RecvList.Tables.Add("recvfax")
+            For Each c As String In New String() {"USER_ID", "fax_file", "recv_time", "LINE_NUM", "EXTENSION", "CALLER_ID", "RECV_PAGES", "REMOTE_CSID", "FileContent"}
+                t.Columns.Add(c)
+            Next
+            Dim obj As New sendfax
+            obj.USER_ID = Gv.UserId
+            obj.PassWord = Gv.Passwd
+            obj.ActionCode = ActionCodes.RecvList
+            obj.FLAG = 2
+            Dim doc As XmlDocument = DoAction(New RenlaTor().GetFaxRecvList(obj))
+            If doc Is Nothing Then Return m_RecvList
+            For Each n As XmlNode In doc.SelectNodes("DataInfo/FaxInfo/ID")
+                obj.ActionCode = ActionCodes.RecvItem
+                obj.ID = Val(n.InnerText)
+                Dim item As XmlDocument = DoAction(New RenlaTor().GetFaxRecvItem(obj))
+                If item Is Nothing Then Continue For
+                t.Rows.Add(Gv.UserId, Path.GetFileNameWithoutExtension(NodeText(item, "DataInfo/FaxInfo/Fax_File")), NodeText(item, "DataInfo/FaxInfo/Recv_Time"), NodeText(item, "DataInfo/FaxInfo/Line_Num"), NodeText(item, "DataInfo/FaxInfo/Extension"), NodeText(item, "DataInfo/FaxInfo/Caller_ID"), NodeText(item, "DataInfo/FaxInfo/Recv_Pages"), "", NodeText(item, "DataInfo/FaxInfo/FileContent"))
+            Next
+            Return m_RecvList
+        End Function
+
+        ''' <summary>
+        ''' The TIFF of a fax that GetRecvFaxList fetched, by its fax_file; Nothing when it has none.
+        ''' </summary>
+        Public Function GetRecvFaxFile(ByVal aFaxFile As String) As Byte()
+            If m_RecvList Is Nothing Then Return Nothing
+            For Each row As DataRow In m_RecvList.Tables(0).Select("fax_file='" & Replace(aFaxFile, "'", "''") & "'")
+                Return Convert.FromBase64String(row.Item("FileContent").ToString)
+            Next
+            Return Nothing
+        End Function
+
+        ''' <summary>
+        ''' Uploads the SMS queue: each SENDMSGM row not sent yet (flag empty or 0) goes to the
+        ''' service (SmsAdd) and is marked sent (flag 1). False when one was refused or not answered.
+        ''' </summary>
+        Public Function SendMsg() As Boolean
+            Dim bOk As Boolean = True
+            Dim ds As DataSet = DbCls.GetDataSetbySql(Gv.dbConn, "SENDMSGM", "select * from SENDMSGM where flag is null or flag=0")
             For Each row As DataRow In ds.Tables(0).Rows
-                If UploadRow(row) Then
-                    SetStatus(row.Item("id"), "9", "0")
-                Else
-                    SetStatus(row.Item("id"), "13", "2")
+                Dim obj As New User_Msg
+                obj.User_ID = Gv.UserId
+                obj.PassWord = Gv.Passwd
+                obj.ActionCode = ActionCodes.SmsAdd
+                obj.SmsType = row.Item("type").ToString
+                obj.Mobile = row.Item("mobilenum").ToString
+                obj.Content = row.Item("msgcontent").ToString
+                obj.Count = row.Item("count").ToString
+                If DoAction(New RenlaTor().Get_Param_SmsAdd(obj)) Is Nothing Then
                     bOk = False
+                Else
+                    Execute("update SENDMSGM set flag=1 where id=?", CInt(row.Item("id")))
                 End If
             Next
             Return bOk
         End Function
 
-        Private Sub SetStatus(ByVal aId As Object, ByVal aStatus As String, ByVal aReason As String)
-            Dim cmd As New System.Data.OleDb.OleDbCommand("update sendfax set send_status=?, failed_reason=?, statusstr=?, failedstr=? where id=?", Gv.dbConn)
-            cmd.Parameters.AddWithValue("@s", CInt(aStatus))
-            cmd.Parameters.AddWithValue("@r", CInt(aReason))
-            cmd.Parameters.AddWithValue("@ss", FaxCls.GetSendStatusStr(aStatus))
-            cmd.Parameters.AddWithValue("@fs", FaxTranCls.Failedreason(CInt(aReason)))
-            cmd.Parameters.AddWithValue("@id", CInt(aId))
-            If Gv.dbConn.State <> ConnectionState.Open Then Gv.dbConn.Open()
-            cmd.ExecuteNonQuery()
-        End Sub
-
-        Private Function UploadRow(ByVal row As DataRow) As Boolean
-            Try
-                Dim fileName As String = Gv.SysFilePath & "\send\" & row.Item("fax_file").ToString
-                Dim obj As New sendfax
-                obj.USER_ID = Gv.UserId
-                obj.PassWord = Gv.Passwd
-                obj.ActionCode = ActionCodes.SingleSend
-                obj.FAX_NUM = row.Item("fax_num").ToString
-                obj.CALLER_NUM = row.Item("caller_num").ToString
-                obj.SUBMIT_TIME = CDate(row.Item("submit_time"))
-                obj.SEND_TIME = CDate(row.Item("send_time"))
-                obj.MULTI_SEND = Val(row.Item("multi_send").ToString)
-                obj.FAX_PAGES = Val(row.Item("fax_pages").ToString)
-                obj.PAGE_HEAD = Val(row.Item("remark2").ToString)
-                obj.RESEND_TIMES = Val(row.Item("resend_times").ToString)
-                obj.RESEND_DELAY = Val(row.Item("resend_delay").ToString)
-                obj.addflag = Val(row.Item("addflag").ToString)
-                Dim buf() As Byte = File.ReadAllBytes(fileName)
-                Dim f As New fax99file
-                f.ScrName = fileName
-                f.FileSize = buf.Length
-                f.FileContent = Convert.ToBase64String(buf)
-                obj.SetFileItem(f)
-                Return DoAction(New RenlaTor().SingleSend(obj)) IsNot Nothing
-            Catch ex As Exception
-                Return False
-            End Try
-        End Function
 
         ''' <summary>
         ''' Starts the client with the user's session: an XDG autostart entry.

@@ -355,9 +355,9 @@ Partial Public Class FrmMDIView
             End If
 
 
-            ' "vioce" must match the caller's SelType string exactly, as it does in
+            ' "voice" must match the caller's SelType string exactly, as it does in
             ' SetToolsVisible.
-            If SRec.SelType = "vioce" Then
+            If SRec.SelType = "voice" Then
                 Dim strSql As String
                 Dim ds As DataSet
                 Dim i As Integer
@@ -892,7 +892,7 @@ Partial Public Class FrmMDIView
 
     ''' <summary>
     ''' Only "send" and "recv" change the toolbar here. For "send", the detail button and
-    ''' address-book item are left to Load, which decides by row count. "vioce" keeps the designer
+    ''' address-book item are left to Load, which decides by row count. "voice" keeps the designer
     ''' defaults apart from what Load sets.
     ''' </summary>
     Private Sub SetToolsVisible(ByVal selectName As String)
@@ -916,7 +916,7 @@ Partial Public Class FrmMDIView
             ToolStripSeparator14.Visible = False
             tsbDetail.Visible = False
             tsmiNote.Visible = True
-        ElseIf selectName = "vioce" Then
+        ElseIf selectName = "voice" Then
             '语音留言
         End If
 

@@ -316,7 +316,7 @@ Public Class FrmPrintSend
             ElseIf tsbRecvier.Checked Then
                 IsOK = FaxCls.InsertSendFaxByName(Gv.UserId, cbRecvier.Text, 1, 1, TextBoxLocalCsid.Text, Footer, Header, PrefixType, CoverNote, Now, SendTime, userFile, FaxFileName, Other_Num)
             ElseIf tsbRecvGroup.Checked Then
-                IsOK = FaxCls.InsertSendFaxByName(Gv.UserId, cbGroup.Text, 1, 1, TextBoxLocalCsid.Text, Footer, Header, PrefixType, CoverNote, Now, SendTime, userFile, FaxFileName, Other_Num)
+                IsOK = FaxCls.InsertSendFaxByGroup(Gv.UserId, cbGroup.Text, 1, 1, TextBoxLocalCsid.Text, Footer, Header, PrefixType, CoverNote, Now, SendTime, userFile, FaxFileName, Other_Num)
             ElseIf tsbImportGroup.Checked Then
                 ' The ListBox keeps its default single selection, so Text is the one selected list
                 ' title.

@@ -148,7 +148,7 @@ Public Class FrmSendMsg
                 FaxList = Split(FaxTarget, ",")
                 SndNum = FaxList.Length
             Case 1
-                If CombAddr.Text Then
+                If CombAddr.Text = "" Then
                     MessageBox.Show("请选择联系人!", MSGBOXTITLE, MessageBoxButtons.OK)
                     Exit Sub
                 End If
@@ -159,7 +159,7 @@ Public Class FrmSendMsg
                 FaxTarget = ds.Tables(0).Rows(0).Item("fax_num").ToString
                 SndNum = 1
             Case 2
-                If CombGroup.Text Then
+                If CombGroup.Text = "" Then
                     MessageBox.Show("请选择联系组!", MSGBOXTITLE, MessageBoxButtons.OK)
                     Exit Sub
                 End If
@@ -180,7 +180,7 @@ Public Class FrmSendMsg
                 FaxTarget = Microsoft.VisualBasic.Left(FaxTarget, Len(FaxTarget) - 1)
                 SndNum = dsGroup.Tables(0).Rows.Count
             Case 3
-                If CombGroup.Text Then
+                If ListBoxGroupExcel.Text = "" Then
                     MessageBox.Show("请选择群发录 !", MSGBOXTITLE, MessageBoxButtons.OK)
                     Exit Sub
                 End If
@@ -219,6 +219,7 @@ Public Class FrmSendMsg
         Dim i1 As Integer
         For i1 = 0 To (Len(Content) / 60)
             SQL = "insert into SENDMSGM ([user_id],[type],[count],[mobilenum],[msgcontent]) values ('" & SqlText(Gv.UserId) & "',0," & CStr(SndNum) & ",'" & SqlText(FaxTarget) & "','" & SqlText(Microsoft.VisualBasic.Left(Content, 60)) & "')"
+            DbCls.OperateBySQL(Gv.dbConn, SQL)
         Next
 
 
@@ -230,7 +231,7 @@ Public Class FrmSendMsg
 
     Private Sub ToolStripButtonReceiver_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonReceiver.Click
         SetReceiverType(1)
-        NowOp = 0
+        NowOp = 1
     End Sub
 
     Private Sub ToolStripButtonFaxNumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonFaxNumber.Click
@@ -240,12 +241,12 @@ Public Class FrmSendMsg
 
     Private Sub ToolStripButtonRecvGroup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonRecvGroup.Click
         SetReceiverType(2)
-        NowOp = 0
+        NowOp = 2
     End Sub
 
     Private Sub ToolStripButtonImportGroup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonImportGroup.Click
         SetReceiverType(3)
-        NowOp = 0
+        NowOp = 3
     End Sub
 
     Private Sub TextBoxTarget_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxTarget.KeyUp
@@ -292,7 +293,7 @@ Public Class FrmSendMsg
                 FaxList = Split(FaxTarget, ",")
                 SndNum = FaxList.Length
             Case 1
-                If CombAddr.Text Then
+                If CombAddr.Text = "" Then
                     MessageBox.Show("请选择联系人!", MSGBOXTITLE, MessageBoxButtons.OK)
                     Exit Sub
                 End If
@@ -305,7 +306,7 @@ Public Class FrmSendMsg
                 FaxTarget = ds.Tables(0).Rows(0).Item("fax_num").ToString
                 SndNum = 1
             Case 2
-                If CombGroup.Text Then
+                If CombGroup.Text = "" Then
                     MessageBox.Show("请选择联系组!", MSGBOXTITLE, MessageBoxButtons.OK)
                     Exit Sub
                 End If
@@ -328,7 +329,7 @@ Public Class FrmSendMsg
                 FaxTarget = Microsoft.VisualBasic.Left(FaxTarget, Len(FaxTarget) - 1)
                 SndNum = dsGroup.Tables(0).Rows.Count
             Case 3
-                If CombGroup.Text Then
+                If ListBoxGroupExcel.Text = "" Then
                     MessageBox.Show("请选择群发录!", MSGBOXTITLE, MessageBoxButtons.OK)
                     Exit Sub
                 End If

@@ -141,7 +141,6 @@ Public Class clsFaxFile
         Try
 
             CallConvertDoc = ConvertDoc(SFile, DFile)
-            CallConvertDoc = 0
         Catch ex As Exception
             CallConvertDoc = -1
         End Try
@@ -433,7 +432,7 @@ L0:
                 aFileName = MfileInfile(FaxSt.Fax_File, FaxSt.FilePath)
                 If (aFileName <> "") Then
                     aRemoteFile = Left(aFileName, Len(aFileName) - 4) & "_"
-                    aSQL = "update sendfax set fax_file ='" & Replace(aFileName, "'", "''") & "' ,remote_file ='" & Replace(aRemoteFile, "'", "''") & "' where fax_file = '" & Replace(aFileName, "'", "''") & "'"
+                    aSQL = "update sendfax set fax_file ='" & Replace(aFileName, "'", "''") & "' ,remote_file ='" & Replace(aRemoteFile, "'", "''") & "' where fax_file = '" & Replace(FaxSt.Fax_File, "'", "''") & "'"
                     DbCls.OperateBySQL(Gv.dbConn, aSQL)
                 Else
                     GoTo L0

@@ -71,6 +71,7 @@ Public Class clsZenroRel
             If Not FaxXml.Sendfax Then Return False
             frmMDIMain.RefNodeAndList("sendfax")
             MessageBox.Show("重发提交成功！", MSGBOXTITLE, MessageBoxButtons.OK)
+            Return True
         Catch ex As Exception
             MessageBox.Show("重发提交失败！")
             Return False
@@ -462,6 +463,7 @@ ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, By
         Dim ds As DataSet
         Dim i As Integer
         Dim isOk As Boolean = False
+        ds = FaxXml.GetRecvFaxList()
         If ds.Tables(0).Rows.Count <> 0 Then
             For i = 0 To (ds.Tables(0).Rows.Count - 1)
                 If GetRemoteRecvFile(ds.Tables(0).Rows(i).Item("fax_file"), ds.Tables(0).Rows(i).Item("recv_time")) Then
@@ -469,7 +471,7 @@ ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, By
                     With ds.Tables(0)
                         strsql = strsql _
                             & Replace(.Rows(i).Item("USER_ID").ToString, "'", "''") & "', '" _
-                            & Replace(.Rows(i).Item("fax_file").ToString, "'", "''") & "tif" & " ','" _
+                            & Replace(.Rows(i).Item("fax_file").ToString, "'", "''") & ".tif','" _
                             & Replace(.Rows(i).Item("RECV_TIME").ToString, "'", "''") & "', '" _
                             & Replace(.Rows(i).Item("LINE_NUM").ToString, "'", "''") & "', '" _
                             & Replace(.Rows(i).Item("EXTENSION").ToString, "'", "''") & "', '" _
@@ -477,7 +479,8 @@ ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, By
                             & Replace(.Rows(i).Item("RECV_PAGES").ToString, "'", "''") & "',' " & _
                             Replace(.Rows(i).Item("REMOTE_CSID").ToString, "'", "''") & "') "
                     End With
-                    DbCls.OperateBySQL(Gv.dbConn, strsql)
+                    isOk = DbCls.OperateBySQL(Gv.dbConn, strsql)
+                    Gv.NewRecvFlag = Gv.NewRecvFlag Or isOk
                 End If
             Next
         End If
@@ -492,6 +495,7 @@ ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, By
         ds = (DbCls.GetDataSetbySql(Gv.dbConn, "Sendfax", "select * from sendfax where send_status= 11 or send_status= 111"))
         If ds.Tables("sendfax").Rows.Count <> 0 Then
             For i = 0 To (ds.Tables("sendfax").Rows.Count - 1)
+                ds2 = FaxXml.GetFaxStatus(ds.Tables(0).Rows(i).Item("send_id").ToString)
                 If ds2.Tables(0).Rows.Count > 0 Then
                     sql = "update sendfax set send_status=" & ds2.Tables(0).Rows(0).Item("send_status") & " where id =" & ds.Tables(0).Rows(i).Item("id")
                     DbCls.OperateBySQL(Gv.dbConn, sql)
@@ -538,7 +542,7 @@ ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, By
             SendFaxToServer = False
             Dim Faxds As DataSet = DbCls.GetDataSetbySql(Gv.dbConn, "sendfax", "select * from sendfax where id=" & aId)
             If Faxds.Tables("sendfax").Rows.Count = 0 Then Exit Function
-            Dim converFile As String = Gv.SysFilePath & "\sendb\" & Faxds.Tables("sendfax").Rows(0).Item("user_file")
+            Dim converFile As String = Gv.SysFilePath & "\sendb\" & Faxds.Tables("sendfax").Rows(0).Item("fax_file")
 
             Dim strsql As String
             Dim userfile As String
@@ -557,6 +561,7 @@ ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, By
             End If
 
             userfile = Trim(Faxds.Tables("sendfax").Rows(0).Item("user_file").ToString)
+            bId = FaxXml.SingleSend(Faxds.Tables("sendfax").Rows(0), upFilebuf)
             Application.DoEvents()
             ' Only a positive bId is stored as send_id, and only then is True returned. Otherwise
             ' the result stays False.
@@ -611,13 +616,13 @@ ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, By
     End Sub
     Function GetRemoteRecvFile(ByVal FileName As String, ByVal recvTime As String) As Boolean
         Dim filePath As String
-        Dim upFilebuf() As Byte = Nothing
+        Dim upFilebuf() As Byte = FaxXml.GetRecvFaxFile(FileName)
         Dim NewfileName As String = ""
         filePath = Application.ExecutablePath
         FileName = FileName + ".tif"
         FaxCls.ThreadFaxShowMessage("正在下载文件文件 " & filePath)
         filePath = GeCls.StrGetLastStrInStr(filePath, NewfileName, "\")
-        filePath = filePath + "\faxdir\recv\" + FileName
+        filePath = Gv.SysFilePath + "\recv\" + FileName
         Dim faxFile As String = filePath
         Try
             Dim memStream As New MemoryStream(upFilebuf)

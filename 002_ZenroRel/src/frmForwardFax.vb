@@ -77,16 +77,15 @@ Public Class frmForwardFax
 
             Dim Ret As Boolean = False
 
-            ' NowOp picks both the source control and the insert call. Modes 1 and 2 share
-            ' InsertSendFaxByName with different text. Mode 3 passes only the list box's current
-            ' item text.
+            ' NowOp picks both the source control and the insert call. Mode 3 passes only the list
+            ' box's current item text.
             Select Case NowOp
                 Case 0
                     Ret = FaxCls.InsertSendFaxByTxt(Gv.UserId, Me.TextBoxTarget.Text, 1, 1, Me.TextBoxLocalCsid.Text, Me.TxtRecv.Text, Me.TxtSend.Text, showcomment, FaxFile.PageHead, Now, sendtime, Me.TxtForWardFile.Text, TMPFaxFile, pageid, 1)
                 Case 1
                     Ret = FaxCls.InsertSendFaxByName(Gv.UserId, Me.CombAddr.Text, 1, 1, Me.TextBoxLocalCsid.Text, Me.TxtRecv.Text, Me.TxtSend.Text, showcomment, FaxFile.PageHead, Now, sendtime, Me.TxtForWardFile.Text, TMPFaxFile, pageid)
                 Case 2
-                    Ret = FaxCls.InsertSendFaxByName(Gv.UserId, Me.CombGroup.Text, 1, 1, Me.TextBoxLocalCsid.Text, Me.TxtRecv.Text, Me.TxtSend.Text, showcomment, FaxFile.PageHead, Now, sendtime, Me.TxtForWardFile.Text, TMPFaxFile, pageid)
+                    Ret = FaxCls.InsertSendFaxByGroup(Gv.UserId, Me.CombGroup.Text, 1, 1, Me.TextBoxLocalCsid.Text, Me.TxtRecv.Text, Me.TxtSend.Text, showcomment, FaxFile.PageHead, Now, sendtime, Me.TxtForWardFile.Text, TMPFaxFile, pageid)
                 Case 3
                     Ret = FaxCls.InsertSendFaxByXls(Gv.UserId, Me.ListBoxGroupExcel.Text, 1, 1, Me.TextBoxLocalCsid.Text, Me.TxtRecv.Text, Me.TxtSend.Text, showcomment, FaxFile.PageHead, Now, sendtime, Me.TxtForWardFile.Text, TMPFaxFile, pageid)
 

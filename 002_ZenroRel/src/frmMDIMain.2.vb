@@ -225,6 +225,7 @@ Partial Public Class frmMDIMain
         Static unflag As Boolean
         Static flag As Boolean
         Try
+            If FaxCls.m_thefax_MsgStr <> "" Then ToolStatusDisp(FaxCls.m_thefax_MsgStr)
             If CType(UserInfo.FaxNum, String).Length > 0 Then
                 Gv.Caller_num = UserInfo.FaxNum
             End If
@@ -418,6 +419,7 @@ Partial Public Class frmMDIMain
             Else
                 SRec.SelType = "recv"
             End If
+            If InStr(tvwMain.SelectedNode.Name, "voice") <> 0 Then SRec.SelType = "voice"
             ' Opens the viewer only when a record is selected; the first selection is shown.
             If listView1.SelectedItems.Count > 0 Then
                 SRec.SelFaxFile = listView1.SelectedItems(0).Tag.ToString()

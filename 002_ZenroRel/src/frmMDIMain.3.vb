@@ -41,6 +41,10 @@ Partial Public Class frmMDIMain
         tmrConn = New System.Windows.Forms.Timer
         tmrConn.Interval = IIf(Gv.ConnServer > 0, Gv.ConnServer, 300) * 1000
         tmrConn.Enabled = Gv.CanServer
+        FileMainMenu.DropDownItems.Insert(1, New ToolStripMenuItem("发送语音", Nothing, Sub() FrmSendWav.ShowDialog(Me)))
+        FileMainMenu.DropDownItems.Insert(2, New ToolStripMenuItem("发送短信", Nothing, Sub() FrmSendMsg.ShowDialog(Me)))
+        FileMainMenu.DropDownItems.Insert(3, New ToolStripMenuItem("转到文件夹", Nothing, Sub() frmDestination.ShowDialog(Me)))
+        tvwMain.Nodes.Add("sendvoice", "语音箱", 0, 0)
     End Sub
 
     Private Sub frmMDIMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -76,7 +80,11 @@ Partial Public Class frmMDIMain
                 strsql = "select * from sendfax where addflag=1 and (delete_mark=0 or delete_mark is null) order by id desc"
             Else
                 strsql = "select * from sendfax where (addflag is null or addflag<>1) and (delete_mark=0 or delete_mark is null)"
-                If aKey.StartsWith("sendfax-") Then strsql = strsql & " and send_status=" & Val(aKey.Substring(8))
+                ' The 发送成功 and 发送失败 nodes (12, 13) also hold the faxes the service reports sent (100) or failed (200).
+                If aKey.StartsWith("sendfax-") Then
+                    Dim st As Integer = Val(aKey.Substring(8))
+                    strsql = strsql & " and send_status in (" & st & "," & IIf(st = 12, 100, IIf(st = 13, 200, st)) & ")"
+                End If
                 strsql = strsql & " order by id desc"
             End If
             Dim ds As DataSet = DbCls.GetDataSetbySql(Gv.dbConn, "list", strsql)
@@ -139,8 +147,10 @@ Partial Public Class frmMDIMain
             FaxXml.SendWav()
             FaxCls.UpdSendFaxStatus()
             FaxCls.RecvFaxInServer()
+            FaxXml.SendMsg()
         Catch ex As Exception
         End Try
+        FaxCls.ThreadFaxShowMessage("")
         ToolStatusDisp("")
     End Sub
 

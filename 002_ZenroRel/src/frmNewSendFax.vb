@@ -198,7 +198,8 @@ Public Class frmNewSendFax
             End If
             ' Each job gets a fresh base name and its own copies of every attached file in sendb.
             ' With one file the copy is base + extension, e.g. X.doc. With several they are
-            ' numbered from 1: a.doc and b.pdf become X1.doc and X2.pdf.
+            ' numbered from 1: a.doc and b.pdf become X-1.doc and X-2.pdf, which the conversion
+            ' merges into X.tif.
             For i2 As Integer = 0 To RFax.Count - 1
                 RFax(i2) = FaxCls.GetFaxFileName()
                 FaxFileData.Fax_File = ""
@@ -210,12 +211,12 @@ Public Class frmNewSendFax
                     If J = 0 And ListViewFaxFile.Items.Count = 1 Then
                         NEW_FILE_NAME = RFax(i2) & FileExt
                     Else
-                        NEW_FILE_NAME = RFax(i2) & J + 1 & FileExt
+                        NEW_FILE_NAME = RFax(i2) & "-" & J + 1 & FileExt
                     End If
                     FileCopy(FaxFileData.FilePath & ListViewFaxFile.Items.Item(J).Text, FaxFileData.FilePath & NEW_FILE_NAME)
                     FaxFileData.Fax_File = FaxFileData.Fax_File & NEW_FILE_NAME & ","
                 Next
-                ' The comma list replaces the base name in RFax, e.g. "X1.doc,X2.pdf" after
+                ' The comma list replaces the base name in RFax, e.g. "X-1.doc,X-2.pdf" after
                 ' dropping the trailing comma. ValidateInput has already required at least one
                 ' file, so the string is never empty here.
                 RFax(i2) = Strings.Left(FaxFileData.Fax_File, Len(FaxFileData.Fax_File) - 1)

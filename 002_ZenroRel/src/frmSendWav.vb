@@ -240,13 +240,13 @@ Public Class FrmSendWav
             If ListViewFaxFile.Items.Count = 1 Then
                 OneLineData.Fax_File = sNewFile & Microsoft.VisualBasic.Right(ListViewFaxFile.Items(I).Text, 4)
                 wavfilename = sNewFile & Microsoft.VisualBasic.Right(ListViewFaxFile.Items(I).Text, 4)
-                FileCopy(ListViewFaxFile.Items(I).Text, OneLineData.FilePath & wavfilename)
+                FileCopy(OneLineData.FilePath & ListViewFaxFile.Items(I).Text, OneLineData.FilePath & wavfilename)
             Else
                 For I = 0 To ListViewFaxFile.Items.Count - 1
                     ' With several files each copy gets a 1-based suffix. With base X and two
                     ' files, Fax_File becomes "X-1.wav,X-2.wav".
                     wavfilename = sNewFile & "-" & CStr(I + 1) & Microsoft.VisualBasic.Right(ListViewFaxFile.Items(I).Text, 4)
-                    FileCopy(ListViewFaxFile.Items(I).Text, OneLineData.FilePath & wavfilename)
+                    FileCopy(OneLineData.FilePath & ListViewFaxFile.Items(I).Text, OneLineData.FilePath & wavfilename)
                     OneLineData.Fax_File = OneLineData.Fax_File & wavfilename & ","
                 Next
                 ' Removes the trailing comma. This branch runs only when there are two or more
@@ -257,15 +257,16 @@ Public Class FrmSendWav
             intFileType = 9
         End If
         '生成语音的wav文件的名称
-        sNewFile = FaxCls.GetFaxFileName() & ".wav"
-        ' Each insert call receives the second generated name, in both of its file-name arguments.
+        ' Each insert call receives the copied file's name (a new name for a text notice), in both
+        ' of its file-name arguments.
+        sNewFile = IIf(RadioButton1.Checked, FaxCls.GetFaxFileName() & ".wav", OneLineData.Fax_File)
         Select Case NowOp
             Case 0
                 FaxCls.InsertSendWavByTxt(Gv.UserId, Me.TextBoxTarget.Text, 1, 1, "", "", "", intFileType, OneLineData.PageHead, Now(), sTime, sNewFile, sNewFile, ValidPageCount, 1)
             Case 1
                 FaxCls.InsertSendWavByName(Gv.UserId, Me.CombAddr.Text, 1, 1, "", "", "", intFileType, OneLineData.PageHead, Now(), sTime, sNewFile, sNewFile, ValidPageCount)
             Case 2
-                FaxCls.InsertSendWavByName(Gv.UserId, Me.CombGroup.Text, 1, 1, "", "", "", intFileType, OneLineData.PageHead, Now(), sTime, sNewFile, sNewFile, ValidPageCount)
+                FaxCls.InsertSendWavByGroup(Gv.UserId, Me.CombGroup.Text, 1, 1, "", "", "", intFileType, OneLineData.PageHead, Now(), sTime, sNewFile, sNewFile, ValidPageCount)
             Case 3
                 ' ListBox Text is the selected title, and ValidateInput has already made sure one
                 ' is selected.
@@ -312,7 +313,7 @@ Public Class FrmSendWav
                 ' Duplicates are rejected only when a same-named file is already in the send
                 ' folder and is also in the list. Otherwise the copy below overwrites it, because
                 ' its third argument is True.
-                If My.Computer.FileSystem.FileExists(Gv.SysApppath & "\faxdir\send\" & sFileName) Then
+                If My.Computer.FileSystem.FileExists(Gv.SysFilePath & "\send\" & sFileName) Then
                     For iIndex = 0 To ListViewFaxFile.Items.Count - 1
 
                         If ListViewFaxFile.Items(iIndex).Text = sFileName Then
@@ -323,7 +324,7 @@ Public Class FrmSendWav
                     Next
                 End If
 
-                My.Computer.FileSystem.CopyFile(FileDialog.FileName, Gv.SysApppath & "\faxdir\send\" & sFileName, True)
+                My.Computer.FileSystem.CopyFile(FileDialog.FileName, Gv.SysFilePath & "\send\" & sFileName, True)
                 ' The list item holds only the file name, not the full source path.
                 SubItem.Text = sFileName
                 ListViewFaxFile.Items.Add(SubItem)
@@ -375,7 +376,7 @@ Public Class FrmSendWav
             ' items. If a delete throws, that item and any lower-indexed selected items stay in
             ' the list.
             For I = ListViewFaxFile.SelectedItems.Count - 1 To 0 Step -1
-                My.Computer.FileSystem.DeleteFile(Gv.SysApppath & "\faxdir\send\" & ListViewFaxFile.SelectedItems(I).Text)
+                My.Computer.FileSystem.DeleteFile(Gv.SysFilePath & "\send\" & ListViewFaxFile.SelectedItems(I).Text)
                 ListViewFaxFile.SelectedItems(I).Remove()
             Next
         Catch Ex As Exception
