@@ -124,9 +124,9 @@ Public Class FrmPrintSend
             ' GetCommandLineArgs puts the program path at index 0, so index 1 is the first real
             ' argument.
             userPath = mshead(1)
-            ' With no backslash, LastIndexOf gives -1, so the whole argument becomes the file
+            ' With no backslash or slash, LastIndexOfAny gives -1, so the whole argument becomes the file
             ' name.
-            userFile = userPath.Substring(userPath.LastIndexOf("\") + 1)
+            userFile = userPath.Substring(userPath.LastIndexOfAny("\/".ToCharArray) + 1)
             txtFaxFile.Text = userFile
 
             InitAddr()

@@ -124,6 +124,8 @@ Public Module basZenroRel
 
     Public Sub Main()
         Application.EnableVisualStyles()
+        ' clientprint.exe (this program under the name WritePrintIni gives the printer) with the printed file's path.
+        If Environment.GetCommandLineArgs().Length > 1 Then Application.Run(FrmPrintSend) : Return
         If StartUp() Then Application.Run(frmMDIMain)
     End Sub
 End Module
