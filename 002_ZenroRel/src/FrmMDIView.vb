@@ -494,8 +494,9 @@ Partial Public Class FrmMDIView
 
             ' EndsWith is case-sensitive here, so a path ending in ".TIF" is treated as no image.
             If strFilePath.EndsWith(".tif") Then
-                ' GDI+ keeps the source file open for as long as objImage lives.
-                TifCls.objImage = System.Drawing.Bitmap.FromFile(strFilePath)
+                ' GDI+ keeps the source file open for as long as objImage lives. GDI+ takes no "\" in
+                ' a path on Mono, so the paths given to it here and below use "/".
+                TifCls.objImage = System.Drawing.Bitmap.FromFile(strFilePath.Replace("\", "/"))
             Else
                 TifCls.objImage = Nothing
                 lblNoImage.Visible = True
@@ -542,7 +543,7 @@ Partial Public Class FrmMDIView
                 ' The temp folder under Gv.SysFilePath must already exist. If it does not, Save
                 ' throws, and the catch shows the no-image label even though the file itself
                 ' loaded.
-                TifCls.objImage.Save(TifCls.strPath & TifCls.curF & ".tif", System.Drawing.Imaging.ImageFormat.Tiff)
+                TifCls.objImage.Save((TifCls.strPath & TifCls.curF & ".tif").Replace("\", "/"), System.Drawing.Imaging.ImageFormat.Tiff)
                 TifCls.curF = TifCls.curF + 1
             Next
 
@@ -615,10 +616,10 @@ Partial Public Class FrmMDIView
         Select Case TifCls.isDelete
             Case False
                 ' This branch needs the split page file for curF to exist in the temp folder.
-                objImg = System.Drawing.Bitmap.FromFile(TifCls.strPath & TifCls.curF & ".tif")
+                objImg = System.Drawing.Bitmap.FromFile((TifCls.strPath & TifCls.curF & ".tif").Replace("\", "/"))
 
             Case True
-                objImg = System.Drawing.Bitmap.FromFile(TifCls.strFilePath)
+                objImg = System.Drawing.Bitmap.FromFile(TifCls.strFilePath.Replace("\", "/"))
 
             Case Else
         End Select

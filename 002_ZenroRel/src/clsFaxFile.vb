@@ -309,8 +309,14 @@ Public Class clsFaxFile
         Dim aBoolMerge As Boolean = False
         aDocFile = Left(aFile, Len(aFile) - 4) & "_tmp.doc"
         aTiffFile = Left(aDocFile, Len(aDocFile) - 3) & "tif"
-
-        Return True
+        ' The cover page (To, Fax, To company, From, From company, Subject) is written as text, made a
+        ' page and put before the document's pages in aFile's base name .tif.
+        Dim aField() As String = Split(astr & "$^$$^$$^$$^$$^$", "$^$")
+        Dim aCover As String = Left(aDocFile, Len(aDocFile) - 3) & "txt"
+        Dim aMainTiff As String = Left(aFile, Len(aFile) - 4) & "_main.tif"
+        IO.File.WriteAllText(aCover, "To: " & aField(0) & vbLf & "Fax: " & aField(1) & vbLf & "Company: " & aField(2) & vbLf & vbLf & "From: " & aField(3) & vbLf & "Company: " & aField(4) & vbLf & vbLf & "Subject: " & aField(5) & vbLf)
+        If TranFileToTif(aCover, aTiffFile, "", "") <= 0 Or TranFileToTif(aFile, aMainTiff, "", "") <= 0 Then Return aBoolMerge
+        Return CallTiffMerge(aTiffFile, aMainTiff, Left(aFile, Len(aFile) - 4) & ".tif") = 0
 L0:
         Return aBoolMerge
     End Function

@@ -861,7 +861,7 @@ ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, By
         Dim tmpStr(200) As String
         Dim iTmp As Integer = 0
         Try
-            Dim ConfigPath As String = Gv.SysApppath & " \SmartFaxPrint.ini"
+            Dim ConfigPath As String = Gv.SysApppath & "\SmartFaxPrint.ini"
             Dim myConfigfile As New StreamReader(ConfigPath, System.Text.Encoding.Default)
             ' Peek returns -1 at end of file, which ends the loop.
             While myConfigfile.Peek > 0
@@ -872,9 +872,10 @@ ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, By
             myConfigfile = Nothing
 
             ' This takes the first two parts of the system directory, for example
-            ' "C:\Windows\System32" gives "C:" and "Windows".
-            Dim TmpFile() As String = Split(Environment.SystemDirectory, "\")
-            ConfigPath = TmpFile(0) & "\" & TmpFile(1) & " \SmartFaxPrint.ini"
+            ' "C:\Windows\System32" gives "C:" and "Windows". Mono has no system directory; there the
+            ' Windows folder is the one kernel32's GetWindowsDirectory names.
+            Dim TmpFile() As String = Split(IIf(Environment.SystemDirectory = "", WindowsDirectory() & "\", Environment.SystemDirectory), "\")
+            ConfigPath = TmpFile(0) & "\" & TmpFile(1) & "\SmartFaxPrint.ini"
 
             Dim NewConfigfile As New StreamWriter(ConfigPath, False)
 
@@ -902,6 +903,12 @@ ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, By
         Catch ex As Exception
         End Try
 
+    End Function
+    Private Declare Function GetWindowsDirectory Lib "kernel32" Alias "GetWindowsDirectoryA" (ByVal lpBuffer As StringBuilder, ByVal nSize As Integer) As Integer
+    Private Function WindowsDirectory() As String
+        Dim buf As New StringBuilder(260)
+        GetWindowsDirectory(buf, buf.Capacity)
+        Return buf.ToString
     End Function
     Public Shared Sub WriteLog(ByVal str As String)
         ' "log.txt" is relative to the current working directory. The whole file is echoed to the
