@@ -1,6 +1,6 @@
 /* Stand-in for ConvertAgent.dll, the document-to-fax converter clsFaxFile calls (InitAgent, SetPageHeader,
    SetPageFooter, ConvertDoc, GetTiffPageCount, CleanAgent). It hands the work on to Debian's tools: PDF through
-   Ghostscript, plain text through Ghostscript's gslp.ps, pictures and TIFF through ImageMagick, office documents
+   Ghostscript, plain text through Ghostscript's gslp.ps (no heading), pictures and TIFF through ImageMagick, office documents
    through LibreOffice when it is installed (else they fail), and writes a G4 fax TIFF with the page header and
    footer drawn by ImageMagick. Built into libConvertAgent.so beside the program. */
 #include "handon.h"
@@ -58,7 +58,7 @@ int ConvertDoc(const char *SFile, const char *DFile)
         char out[4200];
         snprintf(out, sizeof out, "-sOutputFile=%s", dst);
         char *argv[] = { "gs", "-q", "-dNOPAUSE", "-dBATCH", "-dSAFER", permit, "-sDEVICE=tiffg4", "-r204x196", out,
-                         "--", "gslp.ps", src, NULL };
+                         "--", "gslp.ps", "-B", src, NULL };
         rc = run(argv);
     }
     else if (!strcmp(ext, "tif") || !strcmp(ext, "tiff") || !strcmp(ext, "bmp") || !strcmp(ext, "jpg")
