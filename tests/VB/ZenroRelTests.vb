@@ -1,6 +1,7 @@
 Imports ZenroRel
 Imports ZenroRel.basZenroRel
 
+<Collection("ZenroRel")>
 Public Class ZenroRelTests
     <Fact>
     Public Sub ClsCommonChecksNumbersAndLengths()
