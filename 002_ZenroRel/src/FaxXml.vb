@@ -170,6 +170,7 @@ Namespace Global.Fax99XML
         Private Function UploadQueue() As Boolean
             Dim waiting As DataSet = DbCls.GetDataSetbySql(Gv.dbConn, "sendfax", "select id from sendfax where send_status=9")
             FaxCls.SendFaxINdb()
+            FaxCls.ThreadFaxShowMessage("")
             Dim failed As DataSet = DbCls.GetDataSetbySql(Gv.dbConn, "sendfax", "select id from sendfax where send_status=13 and failed_reason=2")
             For Each row As DataRow In waiting.Tables(0).Rows
                 If failed.Tables(0).Select("id=" & row.Item("id").ToString).Length > 0 Then Return False

@@ -225,7 +225,8 @@ Partial Public Class frmMDIMain
         Static unflag As Boolean
         Static flag As Boolean
         Try
-            If FaxCls.m_thefax_MsgStr <> "" Then ToolStatusDisp(FaxCls.m_thefax_MsgStr)
+            ' The send and receive progress (clsZenroRel.ThreadFaxShowMessage).
+            ToolStatusDisp(FaxCls.m_thefax_MsgStr)
             If CType(UserInfo.FaxNum, String).Length > 0 Then
                 Gv.Caller_num = UserInfo.FaxNum
             End If

@@ -142,6 +142,7 @@ Partial Public Class frmMDIMain
     Private Sub SendRecv()
         If Not Gv.CanServer Then Exit Sub
         Try
+            FaxCls.ThreadFaxShowMessage("正在发送接收...")
             ToolStatusDisp("正在发送接收...")
             FaxXml.Sendfax()
             FaxXml.SendWav()
