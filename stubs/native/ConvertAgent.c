@@ -84,7 +84,7 @@ int ConvertDoc(const char *SFile, const char *DFile)
     if (rc != 0 || access(dst, R_OK) != 0) return -1;
     if (header[0] || footer[0])
     {
-        char *argv[] = { "convert", dst, "-font", "DejaVu-Sans", "-pointsize", "20", "-gravity", "NorthWest",
+        char *argv[] = { "convert", dst, "-pointsize", "20", "-gravity", "NorthWest",
                          "-annotate", "+10+5", header, "-gravity", "SouthWest", "-annotate", "+10+5", footer,
                          "-monochrome", "-compress", "Group4", dst, NULL };
         if (run(argv) != 0) return -1;
