@@ -355,9 +355,9 @@ Partial Public Class FrmMDIView
             End If
 
 
-            ' "vioce" must match the caller's SelType string exactly, as it does in
+            ' "voice" must match the caller's SelType string exactly, as it does in
             ' SetToolsVisible.
-            If SRec.SelType = "vioce" Then
+            If SRec.SelType = "voice" Then
                 Dim strSql As String
                 Dim ds As DataSet
                 Dim i As Integer
@@ -494,8 +494,9 @@ Partial Public Class FrmMDIView
 
             ' EndsWith is case-sensitive here, so a path ending in ".TIF" is treated as no image.
             If strFilePath.EndsWith(".tif") Then
-                ' GDI+ keeps the source file open for as long as objImage lives.
-                TifCls.objImage = System.Drawing.Bitmap.FromFile(strFilePath)
+                ' GDI+ keeps the source file open for as long as objImage lives. GDI+ takes no "\" in
+                ' a path on Mono, so the paths given to it here and below use "/".
+                TifCls.objImage = System.Drawing.Bitmap.FromFile(strFilePath.Replace("\", "/"))
             Else
                 TifCls.objImage = Nothing
                 lblNoImage.Visible = True
@@ -542,7 +543,7 @@ Partial Public Class FrmMDIView
                 ' The temp folder under Gv.SysFilePath must already exist. If it does not, Save
                 ' throws, and the catch shows the no-image label even though the file itself
                 ' loaded.
-                TifCls.objImage.Save(TifCls.strPath & TifCls.curF & ".tif", System.Drawing.Imaging.ImageFormat.Tiff)
+                TifCls.objImage.Save((TifCls.strPath & TifCls.curF & ".tif").Replace("\", "/"), System.Drawing.Imaging.ImageFormat.Tiff)
                 TifCls.curF = TifCls.curF + 1
             Next
 
@@ -615,10 +616,10 @@ Partial Public Class FrmMDIView
         Select Case TifCls.isDelete
             Case False
                 ' This branch needs the split page file for curF to exist in the temp folder.
-                objImg = System.Drawing.Bitmap.FromFile(TifCls.strPath & TifCls.curF & ".tif")
+                objImg = System.Drawing.Bitmap.FromFile((TifCls.strPath & TifCls.curF & ".tif").Replace("\", "/"))
 
             Case True
-                objImg = System.Drawing.Bitmap.FromFile(TifCls.strFilePath)
+                objImg = System.Drawing.Bitmap.FromFile(TifCls.strFilePath.Replace("\", "/"))
 
             Case Else
         End Select
@@ -892,7 +893,7 @@ Partial Public Class FrmMDIView
 
     ''' <summary>
     ''' Only "send" and "recv" change the toolbar here. For "send", the detail button and
-    ''' address-book item are left to Load, which decides by row count. "vioce" keeps the designer
+    ''' address-book item are left to Load, which decides by row count. "voice" keeps the designer
     ''' defaults apart from what Load sets.
     ''' </summary>
     Private Sub SetToolsVisible(ByVal selectName As String)
@@ -916,7 +917,7 @@ Partial Public Class FrmMDIView
             ToolStripSeparator14.Visible = False
             tsbDetail.Visible = False
             tsmiNote.Visible = True
-        ElseIf selectName = "vioce" Then
+        ElseIf selectName = "voice" Then
             '语音留言
         End If
 

@@ -124,9 +124,9 @@ Public Class FrmPrintSend
             ' GetCommandLineArgs puts the program path at index 0, so index 1 is the first real
             ' argument.
             userPath = mshead(1)
-            ' With no backslash, LastIndexOf gives -1, so the whole argument becomes the file
+            ' With no backslash or slash, LastIndexOfAny gives -1, so the whole argument becomes the file
             ' name.
-            userFile = userPath.Substring(userPath.LastIndexOf("\") + 1)
+            userFile = userPath.Substring(userPath.LastIndexOfAny("\/".ToCharArray) + 1)
             txtFaxFile.Text = userFile
 
             InitAddr()
@@ -316,7 +316,7 @@ Public Class FrmPrintSend
             ElseIf tsbRecvier.Checked Then
                 IsOK = FaxCls.InsertSendFaxByName(Gv.UserId, cbRecvier.Text, 1, 1, TextBoxLocalCsid.Text, Footer, Header, PrefixType, CoverNote, Now, SendTime, userFile, FaxFileName, Other_Num)
             ElseIf tsbRecvGroup.Checked Then
-                IsOK = FaxCls.InsertSendFaxByName(Gv.UserId, cbGroup.Text, 1, 1, TextBoxLocalCsid.Text, Footer, Header, PrefixType, CoverNote, Now, SendTime, userFile, FaxFileName, Other_Num)
+                IsOK = FaxCls.InsertSendFaxByGroup(Gv.UserId, cbGroup.Text, 1, 1, TextBoxLocalCsid.Text, Footer, Header, PrefixType, CoverNote, Now, SendTime, userFile, FaxFileName, Other_Num)
             ElseIf tsbImportGroup.Checked Then
                 ' The ListBox keeps its default single selection, so Text is the one selected list
                 ' title.

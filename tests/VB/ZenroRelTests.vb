@@ -6,6 +6,7 @@ Imports ZenroRel.basZenroRel
 ''' The client's start, lists, delete, note and settings on a database made from the shipped template.
 ''' One class, so the tests that share Gv run one after another.
 ''' </summary>
+<Collection("ZenroRel")>
 Public Class ZenroRelTests
     Implements IDisposable
 
