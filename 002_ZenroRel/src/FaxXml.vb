@@ -191,5 +191,127 @@ Namespace Global.Fax99XML
             If cfg = "" Then cfg = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".config")
             Return Path.Combine(cfg, "autostart")
         End Function
+
+        ''' <summary>
+        ''' Fills a request's header with the logged-in account and the action.
+        ''' </summary>
+        Private Sub SetHeader(ByVal obj As [mybase], ByVal aAction As String)
+            obj.User_ID = Gv.UserId
+            obj.PassWord = Gv.Passwd
+            obj.ActionCode = aAction
+        End Sub
+
+        ''' <summary>
+        ''' Reads the personal details (sender, company, names, phones, address) into UserInfo.
+        ''' </summary>
+        Public Function GetPersonInfo() As Boolean
+            Dim obj As New User_Info
+            SetHeader(obj, ActionCodes.PersonalInfo)
+            Dim doc As XmlDocument = DoAction(New RenlaTor().Get_Xml_UserInfo(obj))
+            If doc Is Nothing OrElse doc.SelectSingleNode("DataInfo/UserInfo") Is Nothing Then Return False
+            UserInfo.Sender = NodeText(doc, "DataInfo/UserInfo/Sender")
+            UserInfo.SenderCompany = NodeText(doc, "DataInfo/UserInfo/SenderCompany")
+            UserInfo.True_Name = NodeText(doc, "DataInfo/UserInfo/UserNames")
+            UserInfo.Tel_Num = NodeText(doc, "DataInfo/UserInfo/Tel")
+            UserInfo.MobileNum = NodeText(doc, "DataInfo/UserInfo/MobileNum")
+            UserInfo.Email = NodeText(doc, "DataInfo/UserInfo/Email")
+            UserInfo.City = NodeText(doc, "DataInfo/UserInfo/City")
+            UserInfo.PostCord = NodeText(doc, "DataInfo/UserInfo/PostCord")
+            UserInfo.Address = NodeText(doc, "DataInfo/UserInfo/Address")
+            UserInfo.Company = NodeText(doc, "DataInfo/UserInfo/Company")
+            UserInfo.UserCode1 = NodeText(doc, "DataInfo/UserInfo/UserCode1")
+            UserInfo.UserCode2 = NodeText(doc, "DataInfo/UserInfo/UserCode2")
+            Return True
+        End Function
+
+        ''' <summary>
+        ''' Saves UserInfo's personal details on the service.
+        ''' </summary>
+        Public Function SavePersonInfo() As Boolean
+            Dim obj As New User_Info
+            SetHeader(obj, ActionCodes.SavePersonalInfo)
+            obj.Sender = UserInfo.Sender
+            obj.SenderCompany = UserInfo.SenderCompany
+            obj.UserNames = UserInfo.True_Name
+            obj.Tel = UserInfo.Tel_Num
+            obj.MobileNum = UserInfo.MobileNum
+            obj.Email = UserInfo.Email
+            obj.City = UserInfo.City
+            obj.PostCord = UserInfo.PostCord
+            obj.Address = UserInfo.Address
+            obj.Company = UserInfo.Company
+            obj.UserCode1 = UserInfo.UserCode1
+            obj.UserCode2 = UserInfo.UserCode2
+            Return DoAction(New RenlaTor().Get_Xml_UserInfo(obj)) IsNot Nothing
+        End Function
+
+        ''' <summary>
+        ''' Changes the account's password; False when the old one is wrong or the service does not
+        ''' answer. Gv.Passwd is not changed here.
+        ''' </summary>
+        Public Function SavePassWord(ByVal aOldPwd As String, ByVal aNewPwd As String) As Boolean
+            Dim obj As New User_Pwd
+            SetHeader(obj, ActionCodes.SavePassword)
+            obj.PassWord = aOldPwd
+            obj.NewPwd = aNewPwd
+            Return DoAction(New RenlaTor().Get_Xml_UserPassWord(obj)) IsNot Nothing
+        End Function
+
+        ''' <summary>
+        ''' Reads the SMS settings (mobile, Flag1 to Flag5) into UserInfo.
+        ''' </summary>
+        Public Function GetUserSms() As Boolean
+            Dim obj As New User_Info
+            SetHeader(obj, ActionCodes.SmsSettings)
+            Dim doc As XmlDocument = DoAction(New RenlaTor().Get_Xml_UserInfo(obj))
+            If doc Is Nothing OrElse doc.SelectSingleNode("DataInfo/UserInfo") Is Nothing Then Return False
+            UserInfo.MobileNum = NodeText(doc, "DataInfo/UserInfo/Mobile")
+            UserInfo.Flag1 = Val(NodeText(doc, "DataInfo/UserInfo/Flag1"))
+            UserInfo.Flag2 = Val(NodeText(doc, "DataInfo/UserInfo/Flag2"))
+            UserInfo.Flag3 = Val(NodeText(doc, "DataInfo/UserInfo/Flag3"))
+            UserInfo.Flag4 = Val(NodeText(doc, "DataInfo/UserInfo/Flag4"))
+            UserInfo.Flag5 = Val(NodeText(doc, "DataInfo/UserInfo/Flag5"))
+            Return True
+        End Function
+
+        ''' <summary>
+        ''' Saves UserInfo's mobile and Flag1 to Flag5 (0/1) on the service.
+        ''' </summary>
+        Public Function SaveUserSms() As Boolean
+            Dim obj As New User_Sms
+            SetHeader(obj, ActionCodes.SaveSmsSettings)
+            obj.Mobile = UserInfo.MobileNum
+            obj.Flag1 = UserInfo.Flag1.ToString
+            obj.Flag2 = UserInfo.Flag2.ToString
+            obj.Flag3 = UserInfo.Flag3.ToString
+            obj.Flag4 = UserInfo.Flag4.ToString
+            obj.Flag5 = UserInfo.Flag5.ToString
+            Return DoAction(New RenlaTor().Get_Xml_UserSms(obj)) IsNot Nothing
+        End Function
+
+        ''' <summary>
+        ''' Reads the mail settings into UserInfo: Email and ClsID as Email_Need (1 SMS notice, 2 fax
+        ''' push, 3 e-mail to fax).
+        ''' </summary>
+        Public Function GetUserEmail() As Boolean
+            Dim obj As New User_Info
+            SetHeader(obj, ActionCodes.EmailSettings)
+            Dim doc As XmlDocument = DoAction(New RenlaTor().Get_Xml_UserInfo(obj))
+            If doc Is Nothing OrElse doc.SelectSingleNode("DataInfo/UserInfo") Is Nothing Then Return False
+            UserInfo.Email = NodeText(doc, "DataInfo/UserInfo/Email")
+            UserInfo.Email_Need = Val(NodeText(doc, "DataInfo/UserInfo/ClsID"))
+            Return True
+        End Function
+
+        ''' <summary>
+        ''' Saves UserInfo's Email and Email_Need (as ClsID) on the service.
+        ''' </summary>
+        Public Function SaveUserEmail() As Boolean
+            Dim obj As New User_Email
+            SetHeader(obj, ActionCodes.SaveEmailSettings)
+            obj.Email = UserInfo.Email
+            obj.ClsID = UserInfo.Email_Need.ToString
+            Return DoAction(New RenlaTor().Get_Xml_UserEmail(obj)) IsNot Nothing
+        End Function
     End Class
 End Namespace

@@ -1,6 +1,7 @@
 Public Class frmSystemSet
     ''' <summary>
     ''' Opens on the tab Gv.TabPages names: 1 forwarding, 2 timed receive, 5 proxy server, 6 system.
+    ''' Saves the faxpara keys the program reads.
     ''' </summary>
     Private Sub frmSystemSet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         FaxCls.InitBackColor(Me)
@@ -35,6 +36,12 @@ Public Class frmSystemSet
         FaxCls.SavePara("filepath", txtFilePath.Text)
         FaxCls.SavePara("autologin", IIf(chkAutoLogin.Checked, "1", "0"))
         FaxCls.SavePara("autorun", IIf(chkAutoRun.Checked, "1", "0"))
+        ' What the program reads live takes effect now: the proxy of the next request, the
+        ' interval, the autostart entry. The data folder is taken at the next start.
+        FaxCls.GetProxySetting()
+        Gv.ConnServer = Val(txtConnServer.Text)
+        If Gv.ConnServer = 0 Then Gv.ConnServer = 300
+        If chkAutoRun.Checked Then FaxXml.OpenAutoRun() Else FaxXml.DelAutoRun()
         Me.Close()
     End Sub
 End Class
