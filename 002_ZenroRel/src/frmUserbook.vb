@@ -12,6 +12,8 @@ Public Class frmUserbook
         FaxCls.InitBackColor(Me)
         txtName.Text = ""
         txtFaxNum.Text = Gv.NewNum
+        ' The number is offered once; the menu opens the book without one.
+        Gv.NewNum = ""
         RefAddr()
         RefGroup()
         RefMulti()
