@@ -62,6 +62,14 @@ Namespace Global.System.Data.OleDb
             End Get
         End Property
 
+        ' Parameters.AddWithValue, as the callers write it; a name that the SQL does not hold is bound to its ? by
+        ' position, as Jet binds them.
+        Public Shadows ReadOnly Property Parameters As SqliteParameterCollection
+            Get
+                Return m_Sqlite.Parameters
+            End Get
+        End Property
+
         Protected Overrides Property DbTransaction As DbTransaction
 
         Public Overrides Property DesignTimeVisible As Boolean
@@ -116,6 +124,9 @@ Namespace Global.System.Data.OleDb
             m_Sqlite.Connection = m_Connection.Sqlite
             m_Sqlite.Transaction = CType(DbTransaction, SqliteTransaction)
             m_Sqlite.CommandText = OleDbConnection.JetToSqlite(m_CommandText)
+            For Each p As SqliteParameter In m_Sqlite.Parameters
+                If p.ParameterName <> "" AndAlso m_Sqlite.CommandText.IndexOf(p.ParameterName, StringComparison.OrdinalIgnoreCase) < 0 Then p.ParameterName = Nothing
+            Next
             m_Sqlite.CommandTimeout = CommandTimeout
             Return m_Sqlite
         End Function
