@@ -140,9 +140,10 @@ Public Class frmUserbook
         Dim copy As String = Gv.SysFilePath & "\excel\" & Path.GetFileName(aFile)
         If Path.GetFullPath(copy) <> Path.GetFullPath(aFile) Then File.Copy(aFile, copy, True)
         Dim ds As DataSet = DbCls.ExcelToDataset(copy)
-        Dim code As String = Now.Ticks.ToString
         Dim count As Integer = 0
-        RunSql("insert into Fax_Multi_Addrs (CODE, TITLE, user_id) values (?,?,?)", code, aTitle, Gv.UserId)
+        ' CODE is the list's AutoNumber, which its numbers carry.
+        RunSql("insert into Fax_Multi_Addrs (TITLE, user_id) values (?,?)", aTitle, Gv.UserId)
+        Dim code As Object = GetTable("select max(CODE) as CODE from Fax_Multi_Addrs where TITLE=? and user_id=?", aTitle, Gv.UserId).Rows(0).Item("CODE")
         For Each row As DataRow In ds.Tables(0).Rows
             Dim faxNum As String = Trim(row.Item(0).ToString)
             Dim contactor As String = ""

@@ -1,10 +1,13 @@
 Imports ZenroRel
 Imports ZenroRel.basZenroRel
 
+' The client's state (Gv, UserInfo, the service URL in My.Settings, the open database) is shared by the
+' whole program, so its tests run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' The account and settings screens' jobs (C14, C15) through FaxXml against the service host.
 ''' </summary>
-<Collection("ZenroRel")>
 Public Class ScreensServiceTests
     <Fact>
     Public Sub PersonalInfoAndPasswordAreSavedOnTheService()
