@@ -16,7 +16,7 @@ Public Class frmUserSet
             cboClsID.Items.Add("1 短信通知Email")
             cboClsID.Items.Add("2 传真推送Email")
             cboClsID.Items.Add("3 Email推送传真")
-            If UserInfo.Email_Need >= 1 And UserInfo.Email_Need <= 3 Then cboClsID.SelectedIndex = UserInfo.Email_Need - 1 Else cboClsID.SelectedIndex = 1
+            If UserInfo.Email_Need >= 1 And UserInfo.Email_Need <= 3 Then cboClsID.SelectedIndex = UserInfo.Email_Need - 1 Else cboClsID.SelectedIndex = -1
             chkFlag1.Visible = False
             chkFlag2.Visible = False
             chkFlag3.Visible = False
