@@ -25,7 +25,7 @@ Public Class frmUserbook
     Private Function GetTable(ByVal aSql As String, ByVal ParamArray aValues() As Object) As DataTable
         Dim cmd As New OleDbCommand(aSql, Gv.dbConn)
         For Each v As Object In aValues
-            cmd.Parameters.AddWithValue("@p" & cmd.Parameters.Count, v)
+            cmd.Parameters.AddWithValue("?", v)
         Next
         Dim dt As New DataTable
         Dim adp As New OleDbDataAdapter(cmd)
@@ -37,7 +37,7 @@ Public Class frmUserbook
         Try
             Dim cmd As New OleDbCommand(aSql, Gv.dbConn)
             For Each v As Object In aValues
-                cmd.Parameters.AddWithValue("@p" & cmd.Parameters.Count, v)
+                cmd.Parameters.AddWithValue("?", v)
             Next
             If Gv.dbConn.State = ConnectionState.Closed Then Gv.dbConn.Open()
             cmd.ExecuteNonQuery()

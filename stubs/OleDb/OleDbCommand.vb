@@ -1,6 +1,7 @@
 ' Stand-in for System.Data.OleDb.OleDbCommand (Jet provider): runs the command on the SQLite database
 ' behind an OleDbConnection, with the Jet syntax that the project's SQL uses translated, or reads a
-' sheet of a workbook. Only the members that 002_ZenroRel and 006_VelnoRex call.
+' sheet of a workbook. Only the members that 002_ZenroRel and 006_VelnoRex call, and
+' Parameters.AddWithValue for the new SQL that takes its values as parameters.
 Imports System.Data.Common
 Imports Mono.Data.Sqlite
 
@@ -62,11 +63,10 @@ Namespace Global.System.Data.OleDb
             End Get
         End Property
 
-        ' Parameters.AddWithValue, as the callers write it; a name that the SQL does not hold is bound to its ? by
-        ' position, as Jet binds them.
-        Public Shadows ReadOnly Property Parameters As SqliteParameterCollection
+        ' The values that new SQL takes (Parameters.AddWithValue).
+        Public Shadows ReadOnly Property Parameters As OleDbParameterCollection
             Get
-                Return m_Sqlite.Parameters
+                Return New OleDbParameterCollection(m_Sqlite.Parameters)
             End Get
         End Property
 
@@ -124,9 +124,6 @@ Namespace Global.System.Data.OleDb
             m_Sqlite.Connection = m_Connection.Sqlite
             m_Sqlite.Transaction = CType(DbTransaction, SqliteTransaction)
             m_Sqlite.CommandText = OleDbConnection.JetToSqlite(m_CommandText)
-            For Each p As SqliteParameter In m_Sqlite.Parameters
-                If p.ParameterName <> "" AndAlso m_Sqlite.CommandText.IndexOf(p.ParameterName, StringComparison.OrdinalIgnoreCase) < 0 Then p.ParameterName = Nothing
-            Next
             m_Sqlite.CommandTimeout = CommandTimeout
             Return m_Sqlite
         End Function
@@ -135,6 +132,22 @@ Namespace Global.System.Data.OleDb
             If disposing Then m_Sqlite.Dispose()
             MyBase.Dispose(disposing)
         End Sub
+    End Class
+
+    Public NotInheritable Class OleDbParameterCollection
+        Private ReadOnly m_Sqlite As SqliteParameterCollection
+
+        Friend Sub New(ByVal parameters As SqliteParameterCollection)
+            m_Sqlite = parameters
+        End Sub
+
+        ' Jet binds its ? placeholders by position: a parameter named "?" stays unnamed, and SQLite's ?
+        ' placeholders take the unnamed parameters in order.
+        Public Function AddWithValue(ByVal parameterName As String, ByVal value As Object) As SqliteParameter
+            Dim p As New SqliteParameter(If(parameterName = "?", Nothing, parameterName), value)
+            m_Sqlite.Add(p)
+            Return p
+        End Function
     End Class
 
 End Namespace
