@@ -178,6 +178,7 @@ Partial Public Class frmMDIMain
             Gv.TabPages = 2
             frmSystemSet.StartPosition = FormStartPosition.CenterScreen
             frmSystemSet.ShowDialog()
+            tmrConn.Interval = IIf(Gv.ConnServer > 0, Gv.ConnServer, 300) * 1000
         Catch ex As Exception
 
         End Try
@@ -407,6 +408,7 @@ Partial Public Class frmMDIMain
             Gv.TabPages = 6
             frmSystemSet.StartPosition = FormStartPosition.CenterScreen
             frmSystemSet.ShowDialog()
+            tmrConn.Interval = IIf(Gv.ConnServer > 0, Gv.ConnServer, 300) * 1000
         Catch ex As Exception
 
         End Try
@@ -564,6 +566,7 @@ Partial Public Class frmMDIMain
             Gv.TabPages = 5
             frmSystemSet.StartPosition = FormStartPosition.CenterScreen
             frmSystemSet.ShowDialog()
+            tmrConn.Interval = IIf(Gv.ConnServer > 0, Gv.ConnServer, 300) * 1000
         Catch ex As Exception
         End Try
     End Sub
