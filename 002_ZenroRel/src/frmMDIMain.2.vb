@@ -178,7 +178,7 @@ Partial Public Class frmMDIMain
             Gv.TabPages = 2
             frmSystemSet.StartPosition = FormStartPosition.CenterScreen
             frmSystemSet.ShowDialog()
-            tmrConn.Interval = IIf(Gv.ConnServer > 0, Gv.ConnServer, 300) * 1000
+            SetConnInterval()
         Catch ex As Exception
 
         End Try
@@ -410,7 +410,7 @@ Partial Public Class frmMDIMain
             Gv.TabPages = 6
             frmSystemSet.StartPosition = FormStartPosition.CenterScreen
             frmSystemSet.ShowDialog()
-            tmrConn.Interval = IIf(Gv.ConnServer > 0, Gv.ConnServer, 300) * 1000
+            SetConnInterval()
         Catch ex As Exception
 
         End Try
@@ -569,7 +569,7 @@ Partial Public Class frmMDIMain
             Gv.TabPages = 5
             frmSystemSet.StartPosition = FormStartPosition.CenterScreen
             frmSystemSet.ShowDialog()
-            tmrConn.Interval = IIf(Gv.ConnServer > 0, Gv.ConnServer, 300) * 1000
+            SetConnInterval()
         Catch ex As Exception
         End Try
     End Sub

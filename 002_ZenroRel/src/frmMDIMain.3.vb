@@ -39,7 +39,7 @@ Partial Public Class frmMDIMain
         Timer1.Enabled = True
         If Not bgwDelFiles.IsBusy Then bgwDelFiles.RunWorkerAsync()
         tmrConn = New System.Windows.Forms.Timer
-        tmrConn.Interval = IIf(Gv.ConnServer > 0, Gv.ConnServer, 300) * 1000
+        SetConnInterval()
         tmrConn.Enabled = Gv.CanServer
         FileMainMenu.DropDownItems.Insert(1, New ToolStripMenuItem("发送语音", Nothing, Sub() FrmSendWav.ShowDialog(Me)))
         FileMainMenu.DropDownItems.Insert(2, New ToolStripMenuItem("发送短信", Nothing, Sub() FrmSendMsg.ShowDialog(Me)))
@@ -50,6 +50,13 @@ Partial Public Class frmMDIMain
     Private Sub frmMDIMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Timer1.Enabled = False
         NotifyIcon1.Visible = False
+    End Sub
+
+    ''' <summary>
+    ''' Times the send and receive by Gv.ConnServer seconds, 300 when it is not set.
+    ''' </summary>
+    Private Sub SetConnInterval()
+        tmrConn.Interval = IIf(Gv.ConnServer > 0, Gv.ConnServer, 300) * 1000
     End Sub
 
     Private Sub tmrConn_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrConn.Tick
