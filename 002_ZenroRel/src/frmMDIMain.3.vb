@@ -151,8 +151,8 @@ Partial Public Class frmMDIMain
         Try
             FaxCls.ThreadFaxShowMessage("正在发送接收...")
             ToolStatusDisp("正在发送接收...")
+            ' Sendfax uploads the voice notices too.
             FaxXml.Sendfax()
-            FaxXml.SendWav()
             FaxCls.UpdSendFaxStatus()
             FaxCls.RecvFaxInServer()
             FaxXml.SendMsg()
