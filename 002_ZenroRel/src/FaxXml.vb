@@ -303,9 +303,7 @@ Namespace Global.Fax99XML
             Dim ds As DataSet = DbCls.GetDataSetbySql(Gv.dbConn, "SENDMSGM", "select * from SENDMSGM where flag is null or flag=0")
             For Each row As DataRow In ds.Tables(0).Rows
                 Dim obj As New User_Msg
-                obj.User_ID = Gv.UserId
-                obj.PassWord = Gv.Passwd
-                obj.ActionCode = ActionCodes.SmsAdd
+                SetHeader(obj, ActionCodes.SmsAdd)
                 obj.SmsType = row.Item("type").ToString
                 obj.Mobile = row.Item("mobilenum").ToString
                 obj.Content = row.Item("msgcontent").ToString
@@ -355,13 +353,23 @@ Namespace Global.Fax99XML
         End Sub
 
         ''' <summary>
+        ''' Asks for one part of the account's profile (PersonalInfo, SmsSettings, EmailSettings);
+        ''' Nothing when the service does not answer it with a UserInfo.
+        ''' </summary>
+        Private Function AskUserInfo(ByVal aAction As String) As XmlDocument
+            Dim obj As New User_Info
+            SetHeader(obj, aAction)
+            Dim doc As XmlDocument = DoAction(New RenlaTor().Get_Xml_UserInfo(obj))
+            If doc Is Nothing OrElse doc.SelectSingleNode("DataInfo/UserInfo") Is Nothing Then Return Nothing
+            Return doc
+        End Function
+
+        ''' <summary>
         ''' Reads the personal details (sender, company, names, phones, address) into UserInfo.
         ''' </summary>
         Public Function GetPersonInfo() As Boolean
-            Dim obj As New User_Info
-            SetHeader(obj, ActionCodes.PersonalInfo)
-            Dim doc As XmlDocument = DoAction(New RenlaTor().Get_Xml_UserInfo(obj))
-            If doc Is Nothing OrElse doc.SelectSingleNode("DataInfo/UserInfo") Is Nothing Then Return False
+            Dim doc As XmlDocument = AskUserInfo(ActionCodes.PersonalInfo)
+            If doc Is Nothing Then Return False
             UserInfo.Sender = NodeText(doc, "DataInfo/UserInfo/Sender")
             UserInfo.SenderCompany = NodeText(doc, "DataInfo/UserInfo/SenderCompany")
             UserInfo.True_Name = NodeText(doc, "DataInfo/UserInfo/UserNames")
@@ -414,10 +422,8 @@ Namespace Global.Fax99XML
         ''' Reads the SMS settings (mobile, Flag1 to Flag5) into UserInfo.
         ''' </summary>
         Public Function GetUserSms() As Boolean
-            Dim obj As New User_Info
-            SetHeader(obj, ActionCodes.SmsSettings)
-            Dim doc As XmlDocument = DoAction(New RenlaTor().Get_Xml_UserInfo(obj))
-            If doc Is Nothing OrElse doc.SelectSingleNode("DataInfo/UserInfo") Is Nothing Then Return False
+            Dim doc As XmlDocument = AskUserInfo(ActionCodes.SmsSettings)
+            If doc Is Nothing Then Return False
             UserInfo.MobileNum = NodeText(doc, "DataInfo/UserInfo/Mobile")
             UserInfo.Flag1 = Val(NodeText(doc, "DataInfo/UserInfo/Flag1"))
             UserInfo.Flag2 = Val(NodeText(doc, "DataInfo/UserInfo/Flag2"))
@@ -447,10 +453,8 @@ Namespace Global.Fax99XML
         ''' push, 3 e-mail to fax).
         ''' </summary>
         Public Function GetUserEmail() As Boolean
-            Dim obj As New User_Info
-            SetHeader(obj, ActionCodes.EmailSettings)
-            Dim doc As XmlDocument = DoAction(New RenlaTor().Get_Xml_UserInfo(obj))
-            If doc Is Nothing OrElse doc.SelectSingleNode("DataInfo/UserInfo") Is Nothing Then Return False
+            Dim doc As XmlDocument = AskUserInfo(ActionCodes.EmailSettings)
+            If doc Is Nothing Then Return False
             UserInfo.Email = NodeText(doc, "DataInfo/UserInfo/Email")
             UserInfo.Email_Need = Val(NodeText(doc, "DataInfo/UserInfo/ClsID"))
             Return True
