@@ -252,14 +252,18 @@ L0:
 
     ''' <summary>
     ''' On success the connection is always closed, even if it was open on entry. On failure it is
-    ''' left as is, and the message and SQL are written through FaxCls.TesDebug.
+    ''' left as is, and the message and SQL are written through FaxCls.TesDebug. aValues fill the
+    ''' query's ? marks in order.
     ''' </summary>
-    Public Function OperateBySQL(ByRef conn As Oledb.OleDbConnection, ByVal sQuery As String) As Boolean
+    Public Function OperateBySQL(ByRef conn As Oledb.OleDbConnection, ByVal sQuery As String, ByVal ParamArray aValues() As Object) As Boolean
         Try
             Dim cmdOpt As New Oledb.OleDbCommand
             cmdOpt.CommandType = CommandType.Text
             cmdOpt.CommandText = sQuery
             cmdOpt.Connection = conn
+            For Each v As Object In aValues
+                cmdOpt.Parameters.AddWithValue("?", v)
+            Next
             If conn.State = ConnectionState.Closed Then conn.Open()
             cmdOpt.ExecuteNonQuery()
             conn.Close()

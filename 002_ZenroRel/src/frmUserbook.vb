@@ -33,22 +33,6 @@ Public Class frmUserbook
         Return dt
     End Function
 
-    Private Function RunSql(ByVal aSql As String, ByVal ParamArray aValues() As Object) As Boolean
-        Try
-            Dim cmd As New OleDbCommand(aSql, Gv.dbConn)
-            For Each v As Object In aValues
-                cmd.Parameters.AddWithValue("?", v)
-            Next
-            If Gv.dbConn.State = ConnectionState.Closed Then Gv.dbConn.Open()
-            cmd.ExecuteNonQuery()
-            Gv.dbConn.Close()
-            Return True
-        Catch ex As Exception
-            FaxCls.TesDebug(ex.Message.ToString & " " & aSql)
-            Return False
-        End Try
-    End Function
-
     Private Sub RefAddr()
         dgvAddr.DataSource = GetTable("select CONTACTOR_ID as 联系人, COMPANY_ID as 组名, FAX_NUM as 传真号码 from addrs where user_id=?", Gv.UserId)
     End Sub
@@ -78,7 +62,7 @@ Public Class frmUserbook
             MessageBox.Show("请输入联系人！", MSGBOXTITLE, MessageBoxButtons.OK)
         ElseIf faxNum = "" Then
             MessageBox.Show("传真号码不正确！", MSGBOXTITLE, MessageBoxButtons.OK)
-        ElseIf RunSql("insert into addrs (user_id, CONTACTOR_ID, COMPANY_ID, FAX_NUM) values (?,?,?,?)", Gv.UserId, Trim(txtName.Text), cboGroup.Text, faxNum) Then
+        ElseIf DbCls.OperateBySQL(Gv.dbConn, "insert into addrs (user_id, CONTACTOR_ID, COMPANY_ID, FAX_NUM) values (?,?,?,?)", Gv.UserId, Trim(txtName.Text), cboGroup.Text, faxNum) Then
             txtName.Text = ""
             txtFaxNum.Text = ""
             RefAddr()
@@ -88,14 +72,14 @@ Public Class frmUserbook
     Private Sub btnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDel.Click
         If dgvAddr.CurrentRow Is Nothing Then Exit Sub
         Dim row As DataRowView = dgvAddr.CurrentRow.DataBoundItem
-        RunSql("delete from addrs where user_id=? and CONTACTOR_ID=? and FAX_NUM=?", Gv.UserId, row.Item(0).ToString, row.Item(2).ToString)
+        DbCls.OperateBySQL(Gv.dbConn, "delete from addrs where user_id=? and CONTACTOR_ID=? and FAX_NUM=?", Gv.UserId, row.Item(0).ToString, row.Item(2).ToString)
         RefAddr()
     End Sub
 
     Private Sub btnAddGroup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddGroup.Click
         Dim name As String = Trim(txtGroup.Text)
         If name = "" Or lstGroup.Items.Contains(name) Then Exit Sub
-        RunSql("insert into addrs_GRouP (user_id, TROOP_ID) values (?,?)", Gv.UserId, name)
+        DbCls.OperateBySQL(Gv.dbConn, "insert into addrs_GRouP (user_id, TROOP_ID) values (?,?)", Gv.UserId, name)
         txtGroup.Text = ""
         RefGroup()
     End Sub
@@ -105,7 +89,7 @@ Public Class frmUserbook
     ''' </summary>
     Private Sub btnDelGroup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelGroup.Click
         If lstGroup.SelectedIndex < 0 Then Exit Sub
-        RunSql("delete from addrs_GRouP where user_id=? and TROOP_ID=?", Gv.UserId, lstGroup.Text)
+        DbCls.OperateBySQL(Gv.dbConn, "delete from addrs_GRouP where user_id=? and TROOP_ID=?", Gv.UserId, lstGroup.Text)
         RefGroup()
     End Sub
 
@@ -142,14 +126,14 @@ Public Class frmUserbook
         Dim ds As DataSet = DbCls.ExcelToDataset(copy)
         Dim count As Integer = 0
         ' CODE is the list's AutoNumber, which its numbers carry.
-        RunSql("insert into Fax_Multi_Addrs (TITLE, user_id) values (?,?)", aTitle, Gv.UserId)
+        DbCls.OperateBySQL(Gv.dbConn, "insert into Fax_Multi_Addrs (TITLE, user_id) values (?,?)", aTitle, Gv.UserId)
         Dim code As Object = GetTable("select max(CODE) as CODE from Fax_Multi_Addrs where TITLE=? and user_id=?", aTitle, Gv.UserId).Rows(0).Item("CODE")
         For Each row As DataRow In ds.Tables(0).Rows
             Dim faxNum As String = Trim(row.Item(0).ToString)
             Dim contactor As String = ""
             If ds.Tables(0).Columns.Count > 1 Then contactor = Trim(row.Item(1).ToString)
             If faxNum <> "" Then
-                RunSql("insert into Fax_MultiAddress_Detail (CODE, FAX_NUMBER, contactor) values (?,?,?)", code, faxNum, contactor)
+                DbCls.OperateBySQL(Gv.dbConn, "insert into Fax_MultiAddress_Detail (CODE, FAX_NUMBER, contactor) values (?,?,?)", code, faxNum, contactor)
                 count = count + 1
             End If
         Next
@@ -159,8 +143,8 @@ Public Class frmUserbook
     Private Sub btnDelMulti_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelMulti.Click
         If lstMulti.SelectedIndex < 0 Then Exit Sub
         For Each row As DataRow In GetTable("select CODE from Fax_Multi_Addrs where TITLE=? and user_id=?", lstMulti.Text, Gv.UserId).Rows
-            RunSql("delete from Fax_MultiAddress_Detail where CODE=?", row.Item("CODE"))
-            RunSql("delete from Fax_Multi_Addrs where CODE=?", row.Item("CODE"))
+            DbCls.OperateBySQL(Gv.dbConn, "delete from Fax_MultiAddress_Detail where CODE=?", row.Item("CODE"))
+            DbCls.OperateBySQL(Gv.dbConn, "delete from Fax_Multi_Addrs where CODE=?", row.Item("CODE"))
         Next
         RefMulti()
     End Sub
