@@ -25,11 +25,6 @@ Public Class ScreensDbTests
         Directory.Delete(dir, True)
     End Sub
 
-    ' A control or method the form keeps to itself.
-    Private Shared Function Ctl(ByVal f As Object, ByVal name As String) As Object
-        Return f.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f, Nothing)
-    End Function
-
     Private Shared Function Items(ByVal c As Object) As String
         Dim l As New List(Of String)
         For Each o As Object In c.Items

@@ -12,8 +12,7 @@ Public Class SendRecvTests
     Implements IDisposable
 
     Private ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "zrsend" & Guid.NewGuid.ToString("N"))
-    Private ReadOnly Messages As New List(Of String)
-    Private WithEvents Closer As New Timer With {.Interval = 100}
+    Private ReadOnly Boxes As New MessageBoxes
     Private Host As ServiceHost
 
     Public Sub New()
@@ -26,11 +25,10 @@ Public Class SendRecvTests
         Gv.Passwd = "pw"
         Gv.CanServer = True
         Gv.NewRecvFlag = False
-        Closer.Start()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Closer.Stop()
+        Boxes.Dispose()
         If Host IsNot Nothing Then Host.Dispose()
         Gv.dbConn.Close()
         Directory.Delete(Dir, True)
@@ -42,23 +40,9 @@ Public Class SendRecvTests
         Assert.True(DbCls.Open_AccessDb(Gv.DataBaseFile, Gv.dbConn))
     End Sub
 
-    Private Sub Closer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Closer.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
-            If f.GetType.Name = "MessageBoxForm" Then
-                Messages.Add(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
-                f.Close()
-            End If
-        Next
-    End Sub
-
     Private Function StartHost() As ServiceHost
         Host = New ServiceHost(Gv.UserId, Gv.Passwd, "55500000")
         Return Host
-    End Function
-
-    ''' <summary>A control or tool strip item of a form by its name.</summary>
-    Private Shared Function Ctl(ByVal frm As Form, ByVal name As String) As Object
-        Return frm.GetType.GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(frm)
     End Function
 
     Private Shared Function Rows(ByVal sql As String) As DataRowCollection
@@ -109,7 +93,7 @@ Public Class SendRecvTests
         Ctl(frm, "txtNum2").Visible = True
         Ctl(frm, "txtNum2").Text = "55507002"
         Send(frm)
-        Assert.Contains("提交成功! 请到发件箱中查看!", Messages)
+        Assert.Contains("提交成功! 请到发件箱中查看!", Boxes.Texts)
         Dim sent As DataRowCollection = Rows("select * from sendfax order by fax_num")
         Assert.Equal(2, sent.Count)
         Assert.Equal("55507001", sent(0).Item("fax_num"))
@@ -261,16 +245,15 @@ Public Class SendRecvTests
         frm = NewFax(Dir & "/big.pdf")
         Ctl(frm, "txtNum1").Text = "55507008"
         Send(frm)
-        Assert.Equal(New String() {"请填写传真号码！", "页眉超长！", "文件总大小超过3M，提交失败!"}, Messages.ToArray)
+        Assert.Equal(New String() {"请填写传真号码！", "页眉超长！", "文件总大小超过3M，提交失败!"}, Boxes.Texts.ToArray)
         Assert.Empty(Rows("select id from sendfax"))
 
         ' No service answers: the upload is marked failed and no success is reported.
-        Dim settings As System.Configuration.ApplicationSettingsBase = Type.GetType("ZenroRel.My.MySettings, ZenroRel").GetProperty("Default").GetValue(Nothing)
-        settings("ZenroRel_YtFaxWebService_Service_YtFaxClientService") = "http://127.0.0.1:9/YtFaxClientService.asmx"
+        UseService("http://127.0.0.1:9/YtFaxClientService.asmx")
         frm = NewFax(Dir & "/e.pdf")
         Ctl(frm, "txtNum1").Text = "55507008"
         Send(frm)
         Assert.Equal("13", Rows("select send_status from sendfax")(0).Item("send_status").ToString)
-        Assert.Equal(3, Messages.Count)
+        Assert.Equal(3, Boxes.Texts.Count)
     End Sub
 End Class

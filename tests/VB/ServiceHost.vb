@@ -24,9 +24,7 @@ Public Class ServiceHost
         File.WriteAllText(cfg, File.ReadAllText(cfg).Replace("value=""8090""", "value=""" & port & """"))
         Run("adduser " & user & " " & pwd & " " & faxNum).WaitForExit()
         proc = Run("")
-        Dim url As String = "http://127.0.0.1:" & port & "/YtFaxClientService.asmx"
-        Dim settings As System.Configuration.ApplicationSettingsBase = Type.GetType("ZenroRel.My.MySettings, ZenroRel").GetProperty("Default").GetValue(Nothing)
-        settings("ZenroRel_YtFaxWebService_Service_YtFaxClientService") = url
+        UseService("http://127.0.0.1:" & port & "/YtFaxClientService.asmx")
         For i As Integer = 1 To 50
             If ZenroRel.basZenroRel.ServiceAnswers() Then Exit For
             Threading.Thread.Sleep(200)

@@ -14,27 +14,6 @@ Public Class VelnoRexJobsTests
         Return d
     End Function
 
-    ''' <summary>
-    ''' Runs act while a timer closes each message box it opens; returns the texts they held.
-    ''' </summary>
-    Private Function MessagesShownBy(ByVal act As Action) As String
-        Dim seen As String = ""
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In New System.Collections.ArrayList(Application.OpenForms)
-                                   If Not f.Modal Then Continue For
-                                   For Each fi As System.Reflection.FieldInfo In f.GetType().GetFields(System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
-                                       If fi.FieldType Is GetType(String) Then seen &= CStr(fi.GetValue(f)) & vbLf
-                                   Next
-                                   f.Close()
-                               Next
-                           End Sub
-        t.Start()
-        act()
-        t.Dispose()
-        Return seen
-    End Function
-
     <Fact>
     Public Sub ClientStringHelpers()
         Dim name As String = ""
@@ -143,8 +122,10 @@ Public Class VelnoRexJobsTests
 
     <Fact>
     Public Sub SendOnClosedPortReportsFailure()
-        Dim f As New frmHy100Comm
-        Assert.Contains("端口没有打开", MessagesShownBy(Sub() f.CommSendData(New Byte() {1, 3})))
+        Using boxes As New MessageBoxes
+            Call New frmHy100Comm().CommSendData(New Byte() {1, 3})
+            Assert.Contains("端口没有打开", String.Join(vbLf, boxes.Texts))
+        End Using
     End Sub
 
     ' V6

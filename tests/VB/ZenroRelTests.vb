@@ -33,26 +33,6 @@ Public Class ZenroRelTests
         Return DbCls.GetDataSetbySql(Gv.dbConn, "t", sql).Tables(0).Rows(0).Item(0).ToString
     End Function
 
-    ''' <summary>
-    ''' Answers the next message box with its Yes (or OK) button, as a user would.
-    ''' </summary>
-    Private Sub AnswerNextMessageBox()
-        Dim t As New Timer
-        t.Interval = 200
-        AddHandler t.Tick, Sub()
-                               Dim yes As Button = Nothing
-                               For Each f As Form In Application.OpenForms
-                                   For Each c As Control In f.Controls
-                                       If f.Modal AndAlso TypeOf c Is Button AndAlso (c.Text = "Yes" Or c.Text = "OK") Then yes = c
-                                   Next
-                               Next
-                               If yes Is Nothing Then Exit Sub
-                               t.Stop()
-                               yes.PerformClick()
-                           End Sub
-        t.Start()
-    End Sub
-
     Private Function ListTags(ByVal f As frmMDIMain) As String
         Dim lv As ListView = f.Controls.Find("listView1", True)(0)
         Dim s As String = ""
@@ -115,13 +95,14 @@ Public Class ZenroRelTests
             Dim tree As TreeView = f.Controls.Find("tvwMain", True)(0)
             Dim lv As ListView = f.Controls.Find("listView1", True)(0)
             Dim del As ToolStripItem = lv.ContextMenuStrip.Items("StripMenuItemdel")
-            For Each key As String In New String() {"recvfax", "recvfax-del"}
-                tree.SelectedNode = tree.Nodes.Find(key, True)(0)
-                Application.DoEvents()
-                lv.Items(0).Selected = True
-                AnswerNextMessageBox()
-                del.PerformClick()
-            Next
+            Using New MessageBoxes
+                For Each key As String In New String() {"recvfax", "recvfax-del"}
+                    tree.SelectedNode = tree.Nodes.Find(key, True)(0)
+                    Application.DoEvents()
+                    lv.Items(0).Selected = True
+                    del.PerformClick()
+                Next
+            End Using
             Assert.Equal("2", Scalar("select delete_mark from recvfax where fax_file='r1.tif'"))
             f.Close()
         End Using
@@ -132,11 +113,10 @@ Public Class ZenroRelTests
         Exec("insert into recvfax (fax_file, delete_mark) values ('r1.tif', 0)")
         SRec.SelType = "recv"
         SRec.SelFaxFile = "r1.tif"
-        Using f As New FrmRecvDes
+        Using f As New FrmRecvDes, boxes As New MessageBoxes
             f.Show()
-            f.Controls.Find("TextBox1", True)(0).Text = "call back"
-            AnswerNextMessageBox()
-            CType(f.Controls.Find("Button1", True)(0), Button).PerformClick()
+            Ctl(f, "TextBox1").Text = "call back"
+            Ctl(f, "Button1").PerformClick()
         End Using
         Assert.Equal("call back", Scalar("select [DESCRIBE] from recvfax where fax_file='r1.tif'"))
     End Sub
