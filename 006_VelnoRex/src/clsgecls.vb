@@ -674,6 +674,7 @@ Err_Handler:
         End If
     End Function
     Public Function FileNameFileExists(ByRef FileName As String) As Boolean
+        FileNameFileExists = System.IO.File.Exists(FileName)
     End Function
 
 #Region "Common"
@@ -1098,7 +1099,7 @@ Next_Mark:
         iVal = Math.Abs(iVal) Mod 100
         ' Only the last two digits of the absolute value are kept, so -1234 gives &H34.
         ' Int32.MinValue raises an overflow in Math.Abs.
-        Return Chr_8Bit(iVal Mod 10 + iVal \ 10 * 16)
+        Return Chr_8Bit(iVal Mod 10 + (iVal \ 10) * 16)
     End Function
 
     ''' <summary>

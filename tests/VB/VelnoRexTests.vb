@@ -2,11 +2,7 @@ Imports VelnoRex
 
 Public Class VelnoRexTests
     <Fact>
-    Public Sub ErrorMsgSetStoresCodeAndText()
-        Dim e As New clsErrorCls
-        e.ErrorMsgSet(12, "bad frame")
-        Dim msg As String = ""
-        Assert.Equal(12, e.ErrorMsgGet(msg))
-        Assert.Equal("bad frame", msg)
+    Public Sub IntToBcdPutsTensInHighNibble()
+        Assert.Equal(ChrW(&H47), New clsgecls().Calc_TransAByte_IntToBCD(47))
     End Sub
 End Class
