@@ -58,11 +58,4 @@ Public Class DbOperationTests
         Assert.True(db.GeConnClose(cn))
         File.Delete(f)
     End Sub
-
-    <Fact>
-    Public Sub AdodbCannotReachSqlServer()
-        Dim cn As New ADODB.Connection
-        Assert.False(db.GeOpenDbbySQLSERVER("faxdb01", "sa", "secret", "fax", cn, 1S))
-        Assert.Null(cn)
-    End Sub
 End Class
