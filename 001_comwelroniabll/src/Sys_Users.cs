@@ -299,6 +299,7 @@ namespace com.welronia.bll
 			com.welronia.Model.Reg_User model = new com.welronia.Model.Reg_User();
 
 			model.username = _model.USER_ID;
+			model.password = _model.PASSWD;
 			model.tel = _model.tel_num;
 			model.mobilenum = _model.MOBILE_NUM;
 			model.email = _model.EMAIL_ADDR;

@@ -71,6 +71,18 @@ public class ServiceTests : IDisposable
     }
 
     [Fact]
+    public void TestAccountLogsInWithItsPassword()
+    {
+        com.welronia.Model.Sys_User acc = new com.welronia.Model.Sys_User();
+        acc.USER_ID = "tina";
+        acc.PASSWD = "t1";
+        Sys_Users bll = new Sys_Users();
+        Assert.Equal(1, bll.OpenTestUser("", acc));
+        Assert.Equal(1, bll.CheckSysUser("", "tina", "t1"));
+        Assert.Equal(10, bll.CheckSysUser("", "tina", ""));
+    }
+
+    [Fact]
     public void AccountInfoRepliesForLoginAndBalance()
     {
         Open("bob", "pw", "55501234");
