@@ -154,7 +154,8 @@ namespace com.welronia.WebService
 		}
 
 		/// <summary>
-		/// 群发：通讯列表(TXLInfo)、文件、模板，再按批次号生成每个号码的传真，应答它们的状态
+		/// 群发：通讯列表(TXLInfo)、文件、模板，再按批次号生成每个号码的传真，应答它们的状态；
+		/// 发送服务器同单发，每个号码一份文件(通讯列表编号_文件名)，发送服务器按文件名回报各自的状态
 		/// </summary>
 		private string MultiSend(XmlNode root, string appcode, string agent, string user, string pw)
 		{
@@ -181,7 +182,7 @@ namespace com.welronia.WebService
 				item.COMPANY = Text(t, "ToCompany");
 				item.FAX_NUMBER = Text(t, "Fax_Num");
 				item.OrderID = Int(t, "OrderID");
-				bll.AddDetailInfo(item);
+				StoreFile(files[0], bll.AddDetailInfo(item) + "_" + xls.Code, "Send");
 			}
 			com.welronia.Model.Fax_MultiSend_FaxTemplate model = new com.welronia.Model.Fax_MultiSend_FaxTemplate();
 			model.USER_ID = user;
@@ -196,6 +197,10 @@ namespace com.welronia.WebService
 			model.AddrID = addrid;
 			model.AppCode = appcode;
 			model.SEND_TIME = Text(root, "FaxInfo/Send_Time");
+			string serverip = "";
+			int count = 0;
+			new com.welronia.bll.Fax_Send().GetSingleSendServer(ref serverip, ref count);
+			model.SENDSERVERNAME = serverip;
 			model.BatchNo = bll.AddTemplate(model);
 			if (model.BatchNo == "")
 				return ErrInfo.GetErrInfo("传真提交失败", "200");

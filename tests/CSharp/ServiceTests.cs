@@ -169,6 +169,41 @@ public class ServiceTests : IDisposable
     }
 
     [Fact]
+    public void GroupFaxGoesToItsServerAndEachRecipientKeepsItsState()
+    {
+        Open("ivy", "pw", "55504444");
+        sendfax fax = new sendfax();
+        fax.USER_ID = "ivy";
+        fax.PassWord = "pw";
+        fax.ActionCode = ActionCodes.MultiSend;
+        fax99file f = new fax99file();
+        f.ScrName = "m.tif";
+        f.FileContent = Convert.ToBase64String(new byte[] { 0x49, 0x49, 0x2A, 0 });
+        f.FileSize = 4;
+        fax.SetFileItem(f);
+        for (int i = 1; i <= 2; i++)
+        {
+            txl t = new txl();
+            t.Fax_Num = "5550000" + i;
+            fax.SetTXLItem(t);
+        }
+        YtFaxClientService svc = new YtFaxClientService();
+        fax.BatchNo = ErrInfo.XlmToDataSet(svc.YtDoAction(new RenlaTor().MultiSend(fax))).Tables["FaxInfo"].Rows[0]["BatchNo"].ToString();
+        Fax_Send bll = new Fax_Send();
+        DataRowCollection items = bll.GetTranFileListByServerIP("127.0.0.1").Tables[0].Rows;
+        Assert.Equal(2, items.Count);
+        string file = items[0]["FAX_FILE"].ToString();
+        Assert.True(File.Exists("D:/faxdir/" + DateTime.Now.ToString("yyyyMM'/'dd") + "/Send/" + file));
+        Assert.Equal(1, bll.SetTranFileStatus(file, "/remote/" + file, 0, 0, 1));
+        Assert.Equal(file, bll.GetWaitSendListByServerIP("127.0.0.1").Tables[0].Rows[0]["FAX_FILE"]);
+        Assert.Equal(1, bll.SetTranSendStatus(file));
+        fax.ActionCode = ActionCodes.FaxStatus;
+        DataRowCollection states = ErrInfo.XlmToDataSet(svc.YtDoAction(new RenlaTor().GetFaxStatus(fax))).Tables["FaxInfo"].Rows;
+        Assert.Equal("1", states[0]["Send_Status"]);
+        Assert.Equal("0", states[1]["Send_Status"]);
+    }
+
+    [Fact]
     public void ReceivedFaxListItemAndBlacklistFilter()
     {
         Open("fred", "pw", "55502222");
