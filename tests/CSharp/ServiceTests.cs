@@ -10,6 +10,7 @@ using MainDAC = com.welronia.SQLServerDAL.MainDAC;
 using MultiDAC = com.welronia.SQLServerDAL.MultiDAC;
 using com.welronia.WebService;
 using com.welronia.XML;
+using Mono.Data.Sqlite;
 using Xunit;
 
 /// <summary>The fax service's jobs (S1-S12) through the bll and the web service, each on a fresh SQLite database.</summary>
@@ -25,6 +26,19 @@ public class ServiceTests : IDisposable
     public void Dispose()
     {
         File.Delete(db);
+    }
+
+    /// <summary>SQL on the test's database with its values as parameters @p0, @p1, ...; the first column of the first row.</summary>
+    object Sql(string sql, params object[] values)
+    {
+        using (SqliteConnection cn = new SqliteConnection("Data Source=" + db))
+        using (SqliteCommand cmd = new SqliteCommand(sql, cn))
+        {
+            for (int i = 0; i < values.Length; i++)
+                cmd.Parameters.AddWithValue("@p" + i, values[i]);
+            cn.Open();
+            return cmd.ExecuteScalar();
+        }
     }
 
     static void Open(string user, string pw, string faxnum)
@@ -126,6 +140,10 @@ public class ServiceTests : IDisposable
         Assert.Equal("B1_0.tif", bll.GetTranFileListByServerIP("127.0.0.1").Tables[0].Rows[0]["FAX_FILE"]);
         string err = "";
         Assert.Equal("0", bll.GetSingleFaxInfo(" ", "pw", "dave", id.ToString(), 1, ref err).Tables[0].Rows[0]["SEND_STATUS"].ToString());
+        Assert.Equal(1, bll.SetTranFileStatus("B1_0.tif", "/remote/B1_0.tif", 0, 0, 3));
+        Assert.Equal("B1_0.tif", bll.GetWaitSendListByServerIP("127.0.0.1").Tables[0].Rows[0]["FAX_FILE"]);
+        Assert.Equal(1, bll.SetTranSendStatus("B1_0.tif"));
+        Assert.Empty(bll.GetWaitSendListByServerIP("127.0.0.1").Tables[0].Rows);
         Assert.Equal(1, bll.SetTranFileStatus("B1_0.tif", "/remote/B1_0.tif", 2, 0, 3));
         sendfax req = new sendfax();
         req.USER_ID = "dave";
@@ -169,6 +187,26 @@ public class ServiceTests : IDisposable
     }
 
     [Fact]
+    public void TodayAndHistoryListsAndDeleteBox()
+    {
+        Fax_Send bll = new Fax_Send();
+        int today = bll.Add(Fax("lena", "L_0.tif"));
+        com.welronia.Model.Fax_Send old = Fax("lena", "L_1.tif");
+        old.SUBMIT_TIME = DateTime.Now.AddDays(-2).ToString("yyyy-MM-dd HH:mm:ss");
+        bll.Add(old);
+        int rows = 0, pages = 0;
+        Assert.Equal(today.ToString(), bll.GetTotayList("", "lena", 25, 0, 10, 1, ref rows, ref pages).Tables[0].Rows[0]["ID"].ToString());
+        Assert.Equal(1, rows);
+        Assert.Empty(bll.GetTotayList("", "lena", 10, 0, 10, 1, ref rows, ref pages).Tables[0].Rows);
+        bll.GetHistoryList("", "lena", 35, 3, 10, 1, "", ref rows, ref pages);
+        Assert.Equal(2, rows);
+        Sql("update sendfax set DELETE_MARK = 1 where USER_ID = @p0", "lena");
+        Assert.Equal(1, bll.Do_DelFrom_DelBox_ByUserID("", "lena", 1, 0, 0, "", 0, 0));
+        Assert.Equal(today.ToString(), bll.GetHistoryList("", "lena", 35, 3, 10, 1, "", ref rows, ref pages).Tables[0].Rows[0]["ID"].ToString());
+        Assert.Equal(1, rows);
+    }
+
+    [Fact]
     public void GroupFaxGoesToItsServerAndEachRecipientKeepsItsState()
     {
         Open("ivy", "pw", "55504444");
@@ -204,11 +242,65 @@ public class ServiceTests : IDisposable
     }
 
     [Fact]
+    public void SendServerIsTheLeastBusyAndInnerFaxGoesToTheInbox()
+    {
+        Open("kim", "pw", "55506666");
+        com.welronia.Model.SysCommonServerList server = new com.welronia.Model.SysCommonServerList();
+        server.ServerID = 2;
+        server.ClsID = 1;
+        server.AppUrl = "10.0.0.2";
+        com.welronia.SQLServerDAL.SysCommonServerList servers = new com.welronia.SQLServerDAL.SysCommonServerList();
+        servers.Add("", "", server);
+        Fax_Send bll = new Fax_Send();
+        com.welronia.Model.Fax_Send inner = Fax("jack", "J_0.tif");
+        inner.FAX_NUM = "55506666";
+        int id = bll.Add(inner);
+        string ip = "";
+        int count = 0;
+        bll.GetSingleSendServer(ref ip, ref count);
+        Assert.Equal("10.0.0.2", ip);
+        server.Sts = 0;
+        Assert.Equal(1, servers.Update("", "", server));
+        bll.GetSingleSendServer(ref ip, ref count);
+        Assert.Equal("127.0.0.1", ip);
+        Assert.Equal(1, count);
+        Assert.True(bll.Do_CheckInnerSend("55506666") > 0);
+        Assert.Equal(0, bll.Do_CheckInnerSend("55507777"));
+        Assert.True(bll.Do_InnerSend(id) > 0);
+        Assert.Single(bll.Get_Fax99Clinet_RecvFaxList("kim", "", "", 2).Tables[0].Rows);
+        Assert.Equal("2", bll.Get_Fax99Clinet_FaxInfo("jack", "", id.ToString()).Tables[0].Rows[0]["SEND_STATUS"].ToString());
+    }
+
+    [Fact]
+    public void CodeTableNumbersAndChargeLog()
+    {
+        com.welronia.Model.SysCommonCode code = new com.welronia.Model.SysCommonCode();
+        code.ClsID = 4;
+        code.Prefix = "M";
+        code.IVal = 41;
+        new com.welronia.SQLServerDAL.SysCommonCode().Add(code);
+        Assert.Equal("M" + DateTime.Now.ToString("yyyyMMdd") + "4000042", new Fax_Send().GetCommonCode("gina", 4));
+        com.welronia.Model.SysUserAgentChargeLog log = new com.welronia.Model.SysUserAgentChargeLog();
+        log.GUID = Guid.NewGuid().ToString();
+        log.User_ID = "gina";
+        log.Total_Value = 100;
+        com.welronia.SQLServerDAL.SysUserAgentChargeLog logs = new com.welronia.SQLServerDAL.SysUserAgentChargeLog();
+        Assert.Equal(log.GUID, logs.Add(log));
+        log.CheckMan = "root";
+        log.Sts = 1;
+        Assert.Equal(1, logs.Update(log));
+        com.welronia.Model.SysUserAgentChargeLog back = logs.GetModel(log.GUID);
+        Assert.Equal(100, back.Total_Value);
+        Assert.Equal("root", back.CheckMan);
+        Assert.Equal(1, back.Sts);
+    }
+
+    [Fact]
     public void ReceivedFaxListItemAndBlacklistFilter()
     {
         Open("fred", "pw", "55502222");
         Fax_Send bll = new Fax_Send();
-        bll.ExecuteSQL("insert into recvfax (USER_ID, FAX_FILE, LINE_NUM, CALLER_ID, RECV_PAGES) values ('fred', 'r1', '55502222', '5550', 1), ('fred', 'r2', '55502222', '6660', 2)");
+        Sql("insert into recvfax (USER_ID, FAX_FILE, LINE_NUM, CALLER_ID, RECV_PAGES) values (@p0, @p1, @p2, @p3, 1), (@p0, @p4, @p2, @p5, 2)", "fred", "r1", "55502222", "5550", "r2", "6660");
         Assert.Equal(2, bll.Get_Fax99Clinet_RecvFaxList("fred", "", "", 2).Tables[0].Rows.Count);
         string day = DateTime.Now.ToString("yyyyMM") + "/" + DateTime.Now.ToString("dd");
         Directory.CreateDirectory("D:/faxdir/" + day + "/Recv");
@@ -238,8 +330,8 @@ public class ServiceTests : IDisposable
         sms.Content = "hello";
         new SMS().Add(sms);
         Admin_User admin = new Admin_User();
-        Assert.Equal("hello", admin.GetTabDate_List("Sms_Multi", "Content", " where User_ID='gina'", "").Tables[0].Rows[0]["Content"]);
-        admin.ExecuteSQL("insert into tabuser (uid, pwd) values ('root', 'pw')");
+        Assert.Equal("hello", Sql("select Content from Sms_Multi where User_ID = @p0", "gina"));
+        Sql("insert into tabuser (uid, pwd) values (@p0, @p1)", "root", "pw");
         Assert.False(admin.IsAdmin_User("root", "pw").Sts);
         Assert.True(admin.IsAdmin_User("root", "bad").Sts);
         string first = admin.GetCommonCode("gina", 1);

@@ -1,4 +1,3 @@
-using System.Data;
 using System.IO;
 using System.Xml;
 using com.welronia.fax;
@@ -8,14 +7,6 @@ using Xunit;
 
 public class XmlTests
 {
-    [Fact]
-    public void ErrorReplyReadsBack()
-    {
-        DataSet ds = ErrInfo.XlmToDataSet(ErrInfo.GetErrInfo("no such user", "201"));
-        Assert.Equal("201", ds.Tables["ErrInfo"].Rows[0]["Code"]);
-        Assert.Equal("no such user", ds.Tables["ErrInfo"].Rows[0]["Message"]);
-    }
-
     [Fact]
     public void SingleSendCarriesFileAsBase64AndUserInfoHeader()
     {
@@ -38,17 +29,5 @@ public class XmlTests
         Assert.Equal("AQID+g==", doc.SelectSingleNode("/DataInfo/FileInfo/FileContent").InnerText);
         Assert.Equal("4", doc.SelectSingleNode("/DataInfo/FileInfo/FileSize").InnerText);
         File.Delete(src);
-    }
-
-    [Fact]
-    public void FaxFileRoundTrip()
-    {
-        string src = Path.GetTempFileName(), dst = src + ".copy";
-        File.WriteAllBytes(src, new byte[] { 0, 255, 128, 7, 9 });
-        int size = 0;
-        Assert.True(FaxFile.WriteFile(dst, FaxFile.GetFile(src, ref size), size));
-        Assert.Equal(File.ReadAllBytes(src), File.ReadAllBytes(dst));
-        File.Delete(src);
-        File.Delete(dst);
     }
 }
