@@ -217,8 +217,8 @@ Public Class FrmSendMsg
 
         Dim SQL As String
         Dim i1 As Integer
-        For i1 = 0 To (Len(Content) / 60)
-            SQL = "insert into SENDMSGM ([user_id],[type],[count],[mobilenum],[msgcontent]) values ('" & SqlText(Gv.UserId) & "',0," & CStr(SndNum) & ",'" & SqlText(FaxTarget) & "','" & SqlText(Microsoft.VisualBasic.Left(Content, 60)) & "')"
+        For i1 = 0 To (Len(Content) - 1) \ 60
+            SQL = "insert into SENDMSGM ([user_id],[type],[count],[mobilenum],[msgcontent]) values ('" & SqlText(Gv.UserId) & "',0," & CStr(SndNum) & ",'" & SqlText(FaxTarget) & "','" & SqlText(Mid(Content, i1 * 60 + 1, 60)) & "')"
             DbCls.OperateBySQL(Gv.dbConn, SQL)
         Next
 

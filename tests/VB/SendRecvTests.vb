@@ -232,6 +232,17 @@ Public Class SendRecvTests
     End Sub
 
     <Fact>
+    Public Sub LongSmsIsQueuedSixtyCharactersARow()
+        Dim sms As New FrmSendMsg
+        sms.Show()
+        Ctl(sms, "TextBoxTarget").Text = "13800000001"
+        Ctl(sms, "TxtContent").Text = New String("a"c, 60) & New String("b"c, 60) & New String("c"c, 10)
+        Send(sms, "Button1")
+        Dim pieces As DataRowCollection = Rows("select msgcontent from SENDMSGM order by id")
+        Assert.Equal({New String("a"c, 60), New String("b"c, 60), New String("c"c, 10)}, pieces.Cast(Of DataRow).Select(Function(r) r.Item("msgcontent").ToString))
+    End Sub
+
+    <Fact>
     Public Sub SendRefusesBadInputAndMarksAFailedUpload()
         Dim frm As frmNewSendFax = NewFax(MakePdf("e.pdf"))
         Send(frm)
