@@ -189,10 +189,13 @@ Namespace Global.Fax99XML
 
         ''' <summary>
         ''' Uploads one queued row with its file (SingleSend) and returns the service's number for
-        ''' the fax, 0 when there is no file or the service refuses or does not answer.
+        ''' the fax, 0 when there is no file or the service refuses or does not answer. A voice notice
+        ''' of several files lists them in fax_file and user_file (X-1.wav,X-2_.wav; X-1.wav,X-2.wav):
+        ''' each is uploaded from the send folder, where frmSendWav copied it.
         ''' </summary>
         Public Function SingleSend(ByVal aRow As DataRow, ByVal aFile() As Byte) As Long
-            If aFile Is Nothing Then Return 0
+            Dim names() As String = Split(aRow.Item("fax_file").ToString, ",")
+            If aFile Is Nothing AndAlso names.Length = 1 Then Return 0
             Try
                 Dim obj As New sendfax
                 obj.USER_ID = Gv.UserId
@@ -209,11 +212,14 @@ Namespace Global.Fax99XML
                 obj.RESEND_TIMES = Val(aRow.Item("resend_times").ToString)
                 obj.RESEND_DELAY = Val(aRow.Item("resend_delay").ToString)
                 obj.addflag = Val(aRow.Item("addflag").ToString)
-                Dim f As New fax99file
-                f.ScrName = aRow.Item("fax_file").ToString
-                f.FileSize = aFile.Length
-                f.FileContent = Convert.ToBase64String(aFile)
-                obj.SetFileItem(f)
+                For i As Integer = 0 To names.Length - 1
+                    If names.Length > 1 Then aFile = File.ReadAllBytes(Gv.SysFilePath & "\send\" & Split(aRow.Item("user_file").ToString, ",")(i))
+                    Dim f As New fax99file
+                    f.ScrName = names(i)
+                    f.FileSize = aFile.Length
+                    f.FileContent = Convert.ToBase64String(aFile)
+                    obj.SetFileItem(f)
+                Next
                 Dim doc As XmlDocument = DoAction(New RenlaTor().SingleSend(obj))
                 If doc Is Nothing Then Return 0
                 Return Val(NodeText(doc, "DataInfo/FaxInfo/ID"))

@@ -243,6 +243,25 @@ Public Class SendRecvTests
     End Sub
 
     <Fact>
+    Public Sub VoiceNoticeOfTwoFilesUploadsBoth()
+        StartHost()
+        Dim wav As New FrmSendWav
+        wav.Show()
+        CType(Ctl(wav, "RadioButton2"), RadioButton).Checked = True
+        For Each name As String In {"one.wav", "two.wav"}
+            File.WriteAllText(Gv.SysFilePath & "/send/" & name, "RIFF " & name)
+            CType(Ctl(wav, "ListViewFaxFile"), ListView).Items.Add(name)
+        Next
+        Ctl(wav, "TextBoxTarget").Text = "55507009"
+        Send(wav)
+        Assert.Equal("11", Rows("select send_status from sendfax")(0).Item("send_status").ToString)
+        Dim day As String = Path.Combine(Host.Dir, "faxstore/D:/faxdir/" & Now.ToString("yyyyMM") & "/" & Now.ToString("dd") & "/Send/")
+        Dim stored As DataRowCollection = Service("select FAX_FILE from sendfax order by ID").Rows
+        Assert.Equal("RIFF one.wav", File.ReadAllText(day & stored(0).Item("FAX_FILE").ToString))
+        Assert.Equal("RIFF two.wav", File.ReadAllText(day & stored(1).Item("FAX_FILE").ToString))
+    End Sub
+
+    <Fact>
     Public Sub SendRefusesBadInputAndMarksAFailedUpload()
         Dim frm As frmNewSendFax = NewFax(MakePdf("e.pdf"))
         Send(frm)
