@@ -137,7 +137,7 @@ Partial Public Class frmMDIMain
             Next
             listView1.EndUpdate()
             Dim nodes() As TreeNode = tvwMain.Nodes.Find(aKey, True)
-            lblFaxInfo.Text = "文件夹:" & IIf(nodes.Length > 0, nodes(nodes.Length - 1).Text, aKey) & "，" & listView1.Items.Count & "个项目"
+            lblFaxInfo.Text = "文件夹:" & If(nodes.Length > 0, nodes(nodes.Length - 1).Text, aKey) & "，" & listView1.Items.Count & "个项目"
         Catch ex As Exception
             listView1.EndUpdate()
         End Try
