@@ -63,12 +63,15 @@ Public Class clsDBOperation
 
     ''' <summary>
     ''' The result table is named TableName. Fill opens and closes conn itself if it is closed. Any
-    ''' failure returns Nothing.
+    ''' failure returns Nothing. aValues fill the query's ? marks in order.
     ''' </summary>
-    Public Function GetDataSetbySql(ByRef conn As OleDbConnection, ByVal TableName As String, ByVal sqlstr As String) As DataSet
+    Public Function GetDataSetbySql(ByRef conn As OleDbConnection, ByVal TableName As String, ByVal sqlstr As String, ByVal ParamArray aValues() As Object) As DataSet
         Try
             Dim dsqlstr As String = sqlstr 'in form:select * from table1
             Dim dtdyc As New OleDb.OleDbDataAdapter(dsqlstr, conn)
+            For Each v As Object In aValues
+                dtdyc.SelectCommand.Parameters.AddWithValue("?", v)
+            Next
             Dim myds As New DataSet
             dtdyc.Fill(myds, TableName)
             Return (myds)

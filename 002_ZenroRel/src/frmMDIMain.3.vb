@@ -80,6 +80,7 @@ Partial Public Class frmMDIMain
                 SendRecv()
             End If
             Dim strsql As String
+            Dim values() As Object = {}
             Dim isRecv As Boolean = aKey.StartsWith("recv")
             If isRecv Then
                 strsql = "select * from recvfax where " & IIf(aKey = "recvfax-del", "delete_mark=1", "(delete_mark=0 or delete_mark is null)") & " order by recv_time desc"
@@ -90,11 +91,12 @@ Partial Public Class frmMDIMain
                 ' The 发送成功 and 发送失败 nodes (12, 13) also hold the faxes the service reports sent (100) or failed (200).
                 If aKey.StartsWith("sendfax-") Then
                     Dim st As Integer = Val(aKey.Substring(8))
-                    strsql = strsql & " and send_status in (" & st & "," & IIf(st = 12, 100, IIf(st = 13, 200, st)) & ")"
+                    strsql = strsql & " and send_status in (?,?)"
+                    values = New Object() {st, IIf(st = 12, 100, IIf(st = 13, 200, st))}
                 End If
                 strsql = strsql & " order by id desc"
             End If
-            Dim ds As DataSet = DbCls.GetDataSetbySql(Gv.dbConn, "list", strsql)
+            Dim ds As DataSet = DbCls.GetDataSetbySql(Gv.dbConn, "list", strsql, values)
 
             listView1.BeginUpdate()
             listView1.Clear()
