@@ -66,15 +66,22 @@ Partial Public Class frmMDIMain
 
     ''' <summary>
     ''' Fills listView1 for a tree node: "recvfax" received faxes, "recvfax-del" the trash,
-    ''' "sendfax" sent faxes, "sendfax-N" sent faxes of status N, "sendvoice"/"voice" voice notices,
-    ''' "" the selected node. Each item's Tag is its fax_file. With Gv.ConnNow = 1 the queue is
-    ''' exchanged with the service first.
+    ''' "sendfax" sent faxes, "sendfax-N" sent faxes of status N, "sendfax-del" their trash,
+    ''' "sendvoice"/"voice" voice notices, "" the selected node. Each item's Tag is its fax_file.
+    ''' With Gv.ConnNow = 1 the queue is exchanged with the service first.
     ''' </summary>
     Public Sub RefNodeAndList(ByVal aKey As String)
         Try
             If aKey = "" Then
                 If tvwMain.SelectedNode Is Nothing Then aKey = "recvfax" Else aKey = tvwMain.SelectedNode.Name
             End If
+            ' frmDestination names its folders its own way; these are the main tree's keys.
+            Select Case aKey
+                Case "recvdax", "recvfax-1" : aKey = "recvfax"
+                Case "recvfax-2" : aKey = "recvfax-del"
+                Case "sendfax-09" : aKey = "sendfax-9"
+                Case "sendfax-44" : aKey = "sendfax-del"
+            End Select
             If Gv.ConnNow = 1 Then
                 Gv.ConnNow = 0
                 SendRecv()
@@ -87,9 +94,9 @@ Partial Public Class frmMDIMain
             ElseIf aKey = "sendvoice" Or aKey = "voice" Then
                 strsql = "select * from sendfax where addflag=1 and (delete_mark=0 or delete_mark is null) order by id desc"
             Else
-                strsql = "select * from sendfax where (addflag is null or addflag<>1) and (delete_mark=0 or delete_mark is null)"
+                strsql = "select * from sendfax where (addflag is null or addflag<>1) and " & IIf(aKey = "sendfax-del", "delete_mark=1", "(delete_mark=0 or delete_mark is null)")
                 ' The 发送成功 and 发送失败 nodes (12, 13) also hold the faxes the service reports sent (100) or failed (200).
-                If aKey.StartsWith("sendfax-") Then
+                If aKey.StartsWith("sendfax-") And aKey <> "sendfax-del" Then
                     Dim st As Integer = Val(aKey.Substring(8))
                     strsql = strsql & " and send_status in (?,?)"
                     values = New Object() {st, IIf(st = 12, 100, IIf(st = 13, 200, st))}

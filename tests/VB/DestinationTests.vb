@@ -1,0 +1,36 @@
+Imports System.Reflection
+Imports ZenroRel
+
+''' <summary>
+''' 转到文件夹 (frmDestination, C20) as the File menu opens it over the program's main window, on
+''' ZenroRelTests' fresh database (this part of the class shares its fixture and collection).
+''' </summary>
+Partial Public Class ZenroRelTests
+    <Fact>
+    Public Sub DestinationFolderListsItsRows()
+        Exec("insert into recvfax (fax_file, delete_mark) values ('r1', 0), ('r2', 1)")
+        Exec("insert into sendfax (fax_file, send_status, delete_mark) values ('s9', 9, 0), ('s11', 11, 0), ('s12', 100, 0), ('s13', 200, 0), ('s55', 55, 0), ('s44', 11, 1)")
+        ' The main window that Main runs and that frmDestination's OK fills: My.Forms.frmMDIMain.
+        Dim main As frmMDIMain = Ctl(Type.GetType("ZenroRel.My.MyProject, ZenroRel").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), "frmMDIMain")
+        main.Show()
+        Dim goToFolder As ToolStripItem = CType(Ctl(main, "FileMainMenu"), ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "转到文件夹")
+        Dim pick As String = ""
+        Using picker As New Timer With {.Interval = 100}
+            AddHandler picker.Tick, Sub()
+                                        Dim d As frmDestination = Application.OpenForms.OfType(Of frmDestination).FirstOrDefault(Function(f) f.Visible)
+                                        If d Is Nothing Then Exit Sub
+                                        Dim tree As TreeView = Ctl(d, "tvwDestination")
+                                        tree.SelectedNode = tree.Nodes.Find(pick, True)(0)
+                                        CType(Ctl(d, "cmdOK"), Button).PerformClick()
+                                    End Sub
+            picker.Start()
+            For Each folder In {("recvdax", "r1;"), ("recvfax-1", "r1;"), ("recvfax-2", "r2;"), ("sendfax", "s11;s12;s13;s55;s9;"),
+                                ("sendfax-09", "s9;"), ("sendfax-11", "s11;"), ("sendfax-12", "s12;"), ("sendfax-13", "s13;"), ("sendfax-55", "s55;"), ("sendfax-44", "s44;")}
+                pick = folder.Item1
+                goToFolder.PerformClick()
+                Assert.Equal(folder.Item2, ListTags(main))
+            Next
+        End Using
+        main.Close()
+    End Sub
+End Class
