@@ -65,7 +65,7 @@ int ConvertDoc(const char *SFile, const char *DFile)
              || !strcmp(ext, "jpeg") || !strcmp(ext, "gif") || !strcmp(ext, "png"))
     {
         char *argv[] = { "convert", src, "-background", "white", "-alpha", "remove", "-alpha", "off",
-                         "-monochrome", "-compress", "Group4", dst, NULL };
+                         "-resize", "1728x", "-monochrome", "-compress", "Group4", dst, NULL };
         rc = run(argv);
     }
     else
