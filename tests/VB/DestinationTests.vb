@@ -10,8 +10,12 @@ Partial Public Class ZenroRelTests
     Public Sub DestinationFolderListsItsRows()
         Exec("insert into recvfax (fax_file, delete_mark) values ('r1', 0), ('r2', 1)")
         Exec("insert into sendfax (fax_file, send_status, delete_mark) values ('s9', 9, 0), ('s11', 11, 0), ('s12', 100, 0), ('s13', 200, 0), ('s55', 55, 0), ('s44', 11, 1)")
-        ' The main window that Main runs and that frmDestination's OK fills: My.Forms.frmMDIMain.
-        Dim main As frmMDIMain = Ctl(Type.GetType("ZenroRel.My.MyProject, ZenroRel").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), "frmMDIMain")
+        ' The main window that Main runs and that frmDestination's OK fills (My.Forms.frmMDIMain), made
+        ' afresh: one that an earlier test left (the send forms refresh it) throws in Mono's WebBrowser
+        ' when ShowDialog disables it, once other main windows have been disposed.
+        Dim forms As Object = Type.GetType("ZenroRel.My.MyProject, ZenroRel").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        forms.frmMDIMain = Nothing
+        Dim main As frmMDIMain = forms.frmMDIMain
         main.Show()
         Dim goToFolder As ToolStripItem = CType(Ctl(main, "FileMainMenu"), ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "转到文件夹")
         Dim pick As String = ""
