@@ -105,6 +105,8 @@ Public Class FrmFirstRun
     End Sub
 
     Private Sub ButSMPRINT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButSMPRINT.Click
-        Shell(Gv.SysApppath & "\setupsmartprint.exe", AppWinStyle.MinimizedFocus)
+        ' As Tools' 安装/卸载: the printer's settings are written once its installer has ended.
+        Shell(Gv.SysApppath & "\setupsmartprint.exe", AppWinStyle.MinimizedFocus, True, -1)
+        FaxCls.WritePrintIni()
     End Sub
 End Class
