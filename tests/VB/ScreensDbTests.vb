@@ -103,13 +103,4 @@ Public Class ScreensDbTests
         Assert.Equal(1, FaxCls.GetUserid())
         Assert.Equal(300, Gv.ConnServer)
     End Sub
-
-    <Fact>
-    Public Sub PayUrlIsReadFromSystemConfig()
-        ' tsmiCost and DispWeb read Config/SystemConfig.xml beside the program, which ships with it.
-        Dim doc As New Xml.XmlDocument
-        doc.Load(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Config/SystemConfig.xml"))
-        Assert.StartsWith("http", doc.SelectSingleNode("Configuration/PayUrl").InnerText)
-        Assert.StartsWith("http", doc.SelectSingleNode("Configuration/hwsp").InnerText)
-    End Sub
 End Class

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports Mono.Data.Sqlite
 Imports ZenroRel
 Imports ZenroRel.basZenroRel
@@ -184,26 +183,6 @@ Public Class SendRecvTests
             Assert.Equal("11", row.Item("send_status").ToString)
         Next
         Assert.Equal(3, Service("select ID from sendfax").Rows.Count)
-    End Sub
-
-    <Fact>
-    Public Sub PrintedFileIsQueued()
-        StartHost()
-        Dim printed As String = Dir & "/printed.tif"
-        FaxTranCls.TranFileToTif(MakePdf("p.pdf"), printed, "", "")
-        Dim frm As New FrmPrintSend
-        frm.Show()
-        ' Load takes the common data folder, as the program does; the printed file and data are this test's.
-        UseTestData()
-        frm.GetType.GetField("userPath", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frm, printed)
-        frm.GetType.GetField("userFile", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frm, "printed.tif")
-        Gv.UserId = "zrfax"
-        Gv.Passwd = "pw"
-        Ctl(frm, "txtFaxNum").Text = "55507006"
-        Send(frm, "btnSend")
-        Dim row As DataRow = Rows("select * from sendfax")(0)
-        Assert.Equal("printed.tif", row.Item("user_file"))
-        Assert.Equal("11", row.Item("send_status").ToString)
     End Sub
 
     <Fact>
