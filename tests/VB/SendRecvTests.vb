@@ -44,15 +44,27 @@ Public Class SendRecvTests
         Return Host
     End Function
 
-    Private Shared Function Rows(ByVal sql As String) As DataRowCollection
-        Return DbCls.GetDataSetbySql(Gv.dbConn, "t", sql).Tables(0).Rows
+    ''' <summary>The local database's rows for sql, its ? placeholders taking values in order.</summary>
+    Private Shared Function Rows(ByVal sql As String, ByVal ParamArray values() As Object) As DataRowCollection
+        Dim adapter = DbCls.GetDataAdapterbysql(Gv.dbConn, sql)
+        For Each v As Object In values
+            adapter.SelectCommand.Parameters.AddWithValue("?", v)
+        Next
+        Dim t As New DataTable
+        adapter.Fill(t)
+        Return t.Rows
     End Function
 
-    Private Function Service(ByVal sql As String) As DataTable
+    ''' <summary>The service database's rows for sql, its ? placeholders taking values in order.</summary>
+    Private Function Service(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
         Using c As New SqliteConnection("Data Source=" & Path.Combine(Host.Dir, "faxstore/faxservice.db"))
             c.Open()
+            Dim cmd As New SqliteCommand(sql, c)
+            For Each v As Object In values
+                cmd.Parameters.AddWithValue(Nothing, v)
+            Next
             Dim t As New DataTable
-            t.Load(New SqliteCommand(sql, c).ExecuteReader())
+            t.Load(cmd.ExecuteReader())
             Return t
         End Using
     End Function
@@ -103,18 +115,18 @@ Public Class SendRecvTests
             Assert.True(File.Exists(Gv.SysFilePath & "/send/" & row.Item("fax_file").ToString))
         Next
         Assert.Equal(2, Service("select ID from sendfax").Rows.Count)
-        Dim svc As DataTable = Service("select * from sendfax where ID=" & sent(0).Item("send_id").ToString)
+        Dim svc As DataTable = Service("select * from sendfax where ID=?", sent(0).Item("send_id"))
         Assert.Equal("55507001", svc.Rows(0).Item("FAX_NUM"))
         Dim stored As String = Path.Combine(Host.Dir, "faxstore/D:/faxdir/" & Now.ToString("yyyyMM") & "/" & Now.ToString("dd") & "/Send/" & svc.Rows(0).Item("FAX_FILE").ToString)
         Assert.Equal(File.ReadAllBytes(Gv.SysFilePath & "/sendb/" & sent(0).Item("fax_file").ToString), File.ReadAllBytes(stored))
 
-        DbCls.OperateBySQL(Gv.dbConn, "insert into addrs_GRouP (user_id, TROOP_ID) values ('zrfax', 'g1')")
-        DbCls.OperateBySQL(Gv.dbConn, "insert into addrs (user_id, CONTACTOR_ID, COMPANY_ID, FAX_NUM) values ('zrfax', 'a', 'g1', '55508001'), ('zrfax', 'b', 'g1', '55508002')")
+        DbCls.OperateBySQL(Gv.dbConn, "insert into addrs_GRouP (user_id, TROOP_ID) values (?, ?)", "zrfax", "g1")
+        DbCls.OperateBySQL(Gv.dbConn, "insert into addrs (user_id, CONTACTOR_ID, COMPANY_ID, FAX_NUM) values (?, ?, ?, ?), (?, ?, ?, ?)", "zrfax", "a", "g1", "55508001", "zrfax", "b", "g1", "55508002")
         frm = NewFax(Dir & "/note.txt")
         CType(Ctl(frm, "ToolStripButtonRecvGroup"), ToolStripButton).PerformClick()
         Ctl(frm, "CombGroup").Text = "g1"
         Send(frm)
-        Dim group As DataRowCollection = Rows("select * from sendfax where multi_send>=20 and send_status=11 order by multi_send")
+        Dim group As DataRowCollection = Rows("select * from sendfax where multi_send>=? and send_status=? order by multi_send", 20, 11)
         Assert.Equal(2, group.Count)
         Assert.Equal("55508002", group(1).Item("fax_num"))
         Assert.Equal(group(0).Item("fax_file"), group(1).Item("fax_file"))
@@ -136,7 +148,7 @@ Public Class SendRecvTests
         Ctl(frm, "txtNum1").Text = "55507003"
         Send(frm)
         Dim id As String = Rows("select send_id from sendfax")(0).Item("send_id").ToString
-        Service("update sendfax set SEND_STATUS=2, SENT_PAGES=2, SECONDS=40 where ID=" & id)
+        Service("update sendfax set SEND_STATUS=?, SENT_PAGES=?, SECONDS=? where ID=?", 2, 2, 40, id)
         FaxCls.UpdSendFaxStatus()
         Dim row As DataRow = Rows("select * from sendfax")(0)
         Assert.Equal("发送成功", FaxCls.GetSendStatusStr(row.Item("send_status").ToString))
@@ -149,7 +161,7 @@ Public Class SendRecvTests
         Dim day As String = Path.Combine(Host.Dir, "faxstore/D:/faxdir/" & Now.ToString("yyyyMM") & "/" & Now.ToString("dd") & "/Recv")
         Directory.CreateDirectory(day)
         FaxTranCls.TranFileToTif(MakePdf("r.pdf"), day & "/r1.tif", "", "")
-        Service("insert into recvfax (USER_ID, FAX_FILE, LINE_NUM, CALLER_ID, RECV_PAGES) values ('zrfax', 'r1', '55500000', '55509999', 2)")
+        Service("insert into recvfax (USER_ID, FAX_FILE, LINE_NUM, CALLER_ID, RECV_PAGES) values (?, ?, ?, ?, ?)", "zrfax", "r1", "55500000", "55509999", 2)
         Assert.True(FaxCls.RecvFaxInServer())
         Dim row As DataRow = Rows("select * from recvfax")(0)
         Assert.Equal("r1.tif", row.Item("fax_file"))
@@ -172,9 +184,9 @@ Public Class SendRecvTests
         fwd.Show()
         Ctl(fwd, "TextBoxTarget").Text = "55507005"
         Send(fwd)
-        DbCls.OperateBySQL(Gv.dbConn, "update sendfax set send_status=200 where fax_file='" & first & "'")
+        DbCls.OperateBySQL(Gv.dbConn, "update sendfax set send_status=? where fax_file=?", 200, first)
         Assert.True(FaxCls.InsertSendfaxResend(first))
-        Dim copies As DataRowCollection = Rows("select * from sendfax where fax_file<>'" & first & "' order by id")
+        Dim copies As DataRowCollection = Rows("select * from sendfax where fax_file<>? order by id", first)
         Assert.Equal(2, copies.Count)
         Assert.Equal("55507005", copies(0).Item("fax_num"))
         Assert.Equal("55507004", copies(1).Item("fax_num"))
