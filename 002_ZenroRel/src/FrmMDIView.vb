@@ -630,7 +630,7 @@ Partial Public Class FrmMDIView
         objDimension = New Imaging.FrameDimension(objNewDimension)
 
         TifCls.objImage.SelectActiveFrame(objDimension, TifCls.curF)
-        picImage.Image = TifCls.objImage
+        picImage.Image = New Bitmap(TifCls.objImage)
         picImage.SizeMode = PictureBoxSizeMode.StretchImage
         cboFrameNo.Text = (TifCls.totFrame).ToString & " - " & (TifCls.curF + 1).ToString
     End Sub
