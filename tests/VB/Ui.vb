@@ -18,20 +18,42 @@ Public Module Ui
 End Module
 
 ''' <summary>
-''' While it lives, every message box is answered with its Yes (or OK) button and its text kept.
+''' While it lives, every message box is answered with its Yes (or OK) button and its text kept, and
+''' a dialog it is told of is handed to what the test does with it.
 ''' </summary>
 Public Class MessageBoxes
     Implements IDisposable
 
     Public ReadOnly Texts As New List(Of String)
+    Private ReadOnly Dialogs As New Dictionary(Of Type, Action(Of Form))
     Private WithEvents Answerer As New Timer With {.Interval = 100}
 
     Public Sub New()
         Answerer.Start()
     End Sub
 
+    ''' <summary>
+    ''' The next form of type T that shows (a dialog the code opens with ShowDialog) is handed to the
+    ''' action and then closed, outside this timer's tick so that the dialogs and boxes the action
+    ''' opens are answered too; what the action throws is kept in Texts.
+    ''' </summary>
+    Public Sub Answer(Of T As Form)(ByVal action As Action(Of T))
+        Dialogs(GetType(T)) = Sub(f As Form)
+                                  Try
+                                      action(f)
+                                  Catch ex As Exception
+                                      Texts.Add(ex.ToString)
+                                  End Try
+                                  f.Close()
+                              End Sub
+    End Sub
+
     Private Sub Answerer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Answerer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
+            If f.Visible AndAlso Dialogs.ContainsKey(f.GetType) Then
+                f.BeginInvoke(Dialogs(f.GetType), f)
+                Dialogs.Remove(f.GetType)
+            End If
             If f.GetType.Name <> "MessageBoxForm" Then Continue For
             Texts.Add(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
             Dim answer As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Yes" Or b.Text = "OK")
