@@ -417,15 +417,9 @@ Partial Public Class frmMDIMain
     End Sub
     Private Sub ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem.Click, listView1.MouseDoubleClick
         Try
-            If InStr(tvwMain.SelectedNode.Name, "send") <> 0 Then
-                SRec.SelType = "send"
-            Else
-                SRec.SelType = "recv"
-            End If
-            If InStr(tvwMain.SelectedNode.Name, "voice") <> 0 Then SRec.SelType = "voice"
+            SetSelRecord()
             ' Opens the viewer only when a record is selected; the first selection is shown.
             If listView1.SelectedItems.Count > 0 Then
-                SRec.SelFaxFile = listView1.SelectedItems(0).Tag.ToString()
                 FrmMDIView.StartPosition = FormStartPosition.CenterScreen
                 FrmMDIView.ShowDialog(Me)
             End If
@@ -434,6 +428,20 @@ Partial Public Class frmMDIMain
         End Try
 
 
+    End Sub
+
+    ''' <summary>
+    ''' SRec names the selected fax for the viewer and the note: its type by the tree node, its file
+    ''' by the first selected row.
+    ''' </summary>
+    Private Sub SetSelRecord()
+        If InStr(tvwMain.SelectedNode.Name, "send") <> 0 Then
+            SRec.SelType = "send"
+        Else
+            SRec.SelType = "recv"
+        End If
+        If InStr(tvwMain.SelectedNode.Name, "voice") <> 0 Then SRec.SelType = "voice"
+        If listView1.SelectedItems.Count > 0 Then SRec.SelFaxFile = listView1.SelectedItems(0).Tag.ToString()
     End Sub
     Private Sub 个人信息ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 个人信息ToolStripMenuItem.Click, PrintToolStripButton.Click
         frmUserInfo.ShowDialog()

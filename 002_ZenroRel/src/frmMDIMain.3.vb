@@ -191,10 +191,11 @@ Partial Public Class frmMDIMain
     End Sub
 
     ''' <summary>
-    ''' Previews the selected fax in the picture box.
+    ''' Previews the selected fax in the picture box; SRec names it for the note and the viewer.
     ''' </summary>
     Private Sub listView1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles listView1.SelectedIndexChanged
         If listView1.SelectedItems.Count = 0 Then Exit Sub
+        SetSelRecord()
         Dim faxFile As String = listView1.SelectedItems(0).Tag.ToString
         If InStr(tvwMain.SelectedNode.Name, "recv") <> 0 Then
             Gv.DispTifName = Gv.SysFilePath & "\recv\" & faxFile

@@ -110,15 +110,18 @@ Public Class ZenroRelTests
 
     <Fact>
     Public Sub NoteLandsInDescribe()
-        Exec("insert into recvfax (fax_file, delete_mark) values ('r1.tif', 0)")
-        SRec.SelType = "recv"
-        SRec.SelFaxFile = "r1.tif"
-        Using f As New FrmRecvDes, boxes As New MessageBoxes
+        Exec("insert into recvfax (fax_file, delete_mark) values ('n1.tif', 0)")
+        Using f As New frmMDIMain, boxes As New MessageBoxes
             f.Show()
-            Ctl(f, "TextBox1").Text = "call back"
-            Ctl(f, "Button1").PerformClick()
+            CType(Ctl(f, "listView1"), ListView).Items(0).Selected = True
+            boxes.Answer(Of FrmRecvDes)(Sub(d)
+                                            Ctl(d, "TextBox1").Text = "call back"
+                                            Ctl(d, "Button1").PerformClick()
+                                        End Sub)
+            CType(Ctl(f, "添加备注ToolStripMenuItem"), ToolStripItem).PerformClick()
+            f.Close()
         End Using
-        Assert.Equal("call back", Scalar("select [DESCRIBE] from recvfax where fax_file='r1.tif'"))
+        Assert.Equal("call back", Scalar("select [DESCRIBE] from recvfax where fax_file='n1.tif'"))
     End Sub
 
     <Fact>
