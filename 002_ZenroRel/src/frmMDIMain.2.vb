@@ -270,9 +270,15 @@ Partial Public Class frmMDIMain
     ''' A double-click restores to normal size; the tray menu's return item restores maximised.
     ''' </summary>
     Private Sub NotifyIcon1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NotifyIcon1.MouseDoubleClick
+        Gv.NewRecvFlag = False
         Me.ShowInTaskbar = True
-        Me.Show()
+        ' Mono takes a window hidden while minimised for minimised still, and Resize would hide it
+        ' again as it shows: the window manager restores it first, and the tool strips, left
+        ' unpainted while it was hidden, paint again.
         Me.WindowState = FormWindowState.Normal
+        Do While Me.WindowState = FormWindowState.Minimized : Application.DoEvents() : Loop
+        Me.Show()
+        Me.Refresh()
     End Sub
 
     ''' <summary>
@@ -453,8 +459,7 @@ Partial Public Class frmMDIMain
 
     End Sub
     Private Sub MuntIconReturn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MuntIconReturn.Click
-        Me.ShowInTaskbar = True
-        Me.Show()
+        NotifyIcon1_MouseDoubleClick(sender, Nothing)
         Me.WindowState = FormWindowState.Maximized
     End Sub
     Private Sub menuItemExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItemExit.Click

@@ -187,6 +187,8 @@ Partial Public Class frmMDIMain
     End Sub
 
     Private Sub tvwMain_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles tvwMain.AfterSelect
+        ' Opening the received faxes ends the tray icon's new-fax blink.
+        If e.Node.Name = "recvfax" Then Gv.NewRecvFlag = False
         RefNodeAndList(e.Node.Name)
     End Sub
 
