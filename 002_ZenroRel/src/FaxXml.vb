@@ -325,7 +325,7 @@ Namespace Global.Fax99XML
             Try
                 Dim dir As String = AutoRunDir()
                 Directory.CreateDirectory(dir)
-                File.WriteAllText(Path.Combine(dir, "ZenroRel.desktop"), "[Desktop Entry]" & vbLf & "Type=Application" & vbLf & "Name=" & PRODUCT_NAME & vbLf & "Exec=mono """ & Application.ExecutablePath & """" & vbLf)
+                File.WriteAllText(Path.Combine(dir, "ZenroRel.desktop"), "[Desktop Entry]" & vbLf & "Type=Application" & vbLf & "Name=" & PRODUCT_NAME & vbLf & "Exec=env MONO_IOMAP=all mono """ & Application.ExecutablePath & """" & vbLf)
             Catch ex As Exception
             End Try
         End Sub

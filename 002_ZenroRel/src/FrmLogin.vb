@@ -47,6 +47,8 @@ Public Class FrmLogin
                 MessageBox.Show("密码不正确！", _
                     MSGBOXTITLE, MessageBoxButtons.OK)
             Else
+                Gv.UserId = txtuser_id.Text
+                Gv.Passwd = txtpasswd.Text
                 Me.Close()
             End If
             

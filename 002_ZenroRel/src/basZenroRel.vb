@@ -94,7 +94,7 @@ Public Module basZenroRel
         FaxCls.AutoLogin()
         Gv.CanServer = ServiceAnswers()
         If Gv.AutoLogin = 1 And Gv.CanServer Then
-            If Not FaxXml.GetUserInfo(Gv.UserId, Gv.Passwd) Then Gv.AutoLogin = 0
+            If Not FaxXml.GetUserInfo(Gv.UserId, Gv.Passwd) Then Gv.AutoLogin = 0 : Gv.UserId = ""
         End If
         If Gv.NewVer = 1 Or Gv.SmPrint = 0 Then
             FrmFirstRun.ShowDialog()

@@ -3,9 +3,47 @@ Imports ZenroRel
 Imports ZenroRel.basZenroRel
 
 ''' <summary>
-''' The tray (C21), on SendRecvTests' data folder, database, service host and message-box answerer.
+''' The login form (C2) and the tray (C21), on SendRecvTests'
+''' data folder, database, service host and message-box answerer.
 ''' </summary>
 Partial Public Class SendRecvTests
+    <Fact>
+    Public Sub LoginFormChecksThePasswordAtTheService()
+        StartHost()
+        Gv.UserId = ""
+        Gv.Caller_num = ""
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Dir)
+        Dim login As New FrmLogin
+        login.Show()
+        Ctl(login, "txtuser_id").Text = "zrfax"
+        Ctl(login, "txtpasswd").Text = "wrong"
+        Send(login, "cmd")
+        Assert.Equal("", Gv.UserId)
+        Ctl(login, "txtpasswd").Text = "pw"
+        CType(Ctl(login, "CheckAutoRun"), CheckBox).Checked = True
+        Send(login, "cmd")
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Nothing)
+        Assert.Equal(New String() {"用户名或密码不正确！"}, Boxes.Texts.ToArray)
+        Assert.Contains("Exec=env MONO_IOMAP=all mono ", File.ReadAllText(Dir & "/autostart/ZenroRel.desktop"))
+        Using main As New frmMDIMain
+            main.Show()
+            Assert.Equal("用户名:zrfax", Ctl(main, "tssUserName").Text)
+            Assert.Equal("传真号:55500000", Ctl(main, "tssFaxNum").Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OfflineLoginTakesTheSavedUser()
+        Gv.CanServer = False
+        Gv.UserId = ""
+        FaxCls.SavePara("user_id", "zroff")
+        FaxCls.SavePara("passwd", "pw1")
+        Dim login As New FrmLogin
+        login.Show()
+        Send(login, "cmd")
+        Assert.Equal("zroff", Gv.UserId)
+    End Sub
+
     <Fact>
     Public Sub TrayHidesTheMinimisedWindowAndRestoresIt()
         Using f As New frmMDIMain
