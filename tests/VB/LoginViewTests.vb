@@ -3,7 +3,7 @@ Imports ZenroRel
 Imports ZenroRel.basZenroRel
 
 ''' <summary>
-''' The login form (C2) and the tray (C21), on SendRecvTests'
+''' The login form (C2), the details window and its grid (C6) and the tray (C21), on SendRecvTests'
 ''' data folder, database, service host and message-box answerer.
 ''' </summary>
 Partial Public Class SendRecvTests
@@ -42,6 +42,37 @@ Partial Public Class SendRecvTests
         login.Show()
         Send(login, "cmd")
         Assert.Equal("zroff", Gv.UserId)
+    End Sub
+
+    <Fact>
+    Public Sub DetailsWindowShowsTheFaxPagesAndTheGroupGrid()
+        ' Page one is black, page two blank.
+        Process.Start("gs", "-q -dNOPAUSE -dBATCH -dSAFER -sDEVICE=tiffg4 -r204x196 -sOutputFile=" & Gv.SysFilePath & "/recv/v1.tif -c ""clippath fill showpage showpage""").WaitForExit()
+        DbCls.OperateBySQL(Gv.dbConn, "insert into recvfax (fax_file, delete_mark) values ('v1.tif', 0)")
+        DbCls.OperateBySQL(Gv.dbConn, "insert into sendfax (fax_file, fax_num, used_value) values ('g1.tif', '55507011', 0), ('g1.tif', '55507012', 0)")
+        Dim seen As New List(Of String)
+        Dim page = Function(v As Form) Ctl(v, "cboFrameNo").Text & " " & CType(Ctl(v, "picImage").Image, Bitmap).GetPixel(100, 100).R
+        Using f As New frmMDIMain
+            f.Show()
+            Dim lv As ListView = Ctl(f, "listView1")
+            lv.Items(0).Selected = True
+            Boxes.Answer(Of FrmMDIView)(Sub(v)
+                                            seen.Add(page(v))
+                                            CType(Ctl(v, "btnNext"), Button).PerformClick()
+                                            seen.Add(page(v))
+                                        End Sub)
+            CType(Ctl(f, "ToolStripMenuItem"), ToolStripItem).PerformClick()
+            Dim tree As TreeView = Ctl(f, "tvwMain")
+            tree.SelectedNode = tree.Nodes.Find("sendfax", True)(0)
+            lv.Items(0).Selected = True
+            Boxes.Answer(Of FrmMDIView)(Sub(v)
+                                            Boxes.Answer(Of FrmMSendFaxInfo)(Sub(g) seen.Add(CType(Ctl(g, "DataGridView1").DataSource, DataTable).Rows.Count & " rows"))
+                                            CType(Ctl(v, "tsbDetail"), ToolStripItem).PerformClick()
+                                        End Sub)
+            CType(Ctl(f, "ToolStripMenuItem"), ToolStripItem).PerformClick()
+            f.Close()
+        End Using
+        Assert.Equal(New String() {"2 - 1 0", "2 - 2 255", "2 rows"}, seen.ToArray)
     End Sub
 
     <Fact>
