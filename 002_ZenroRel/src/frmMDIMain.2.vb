@@ -270,9 +270,15 @@ Partial Public Class frmMDIMain
     ''' A double-click restores to normal size; the tray menu's return item restores maximised.
     ''' </summary>
     Private Sub NotifyIcon1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NotifyIcon1.MouseDoubleClick
+        Gv.NewRecvFlag = False
         Me.ShowInTaskbar = True
-        Me.Show()
+        ' Mono takes a window hidden while minimised for minimised still, and Resize would hide it
+        ' again as it shows: the window manager restores it first, and the tool strips, left
+        ' unpainted while it was hidden, paint again.
         Me.WindowState = FormWindowState.Normal
+        Do While Me.WindowState = FormWindowState.Minimized : Application.DoEvents() : Loop
+        Me.Show()
+        Me.Refresh()
     End Sub
 
     ''' <summary>
@@ -417,15 +423,9 @@ Partial Public Class frmMDIMain
     End Sub
     Private Sub ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem.Click, listView1.MouseDoubleClick
         Try
-            If InStr(tvwMain.SelectedNode.Name, "send") <> 0 Then
-                SRec.SelType = "send"
-            Else
-                SRec.SelType = "recv"
-            End If
-            If InStr(tvwMain.SelectedNode.Name, "voice") <> 0 Then SRec.SelType = "voice"
+            SetSelRecord()
             ' Opens the viewer only when a record is selected; the first selection is shown.
             If listView1.SelectedItems.Count > 0 Then
-                SRec.SelFaxFile = listView1.SelectedItems(0).Tag.ToString()
                 FrmMDIView.StartPosition = FormStartPosition.CenterScreen
                 FrmMDIView.ShowDialog(Me)
             End If
@@ -434,6 +434,20 @@ Partial Public Class frmMDIMain
         End Try
 
 
+    End Sub
+
+    ''' <summary>
+    ''' SRec names the selected fax for the viewer and the note: its type by the tree node, its file
+    ''' by the first selected row.
+    ''' </summary>
+    Private Sub SetSelRecord()
+        If InStr(tvwMain.SelectedNode.Name, "send") <> 0 Then
+            SRec.SelType = "send"
+        Else
+            SRec.SelType = "recv"
+        End If
+        If InStr(tvwMain.SelectedNode.Name, "voice") <> 0 Then SRec.SelType = "voice"
+        If listView1.SelectedItems.Count > 0 Then SRec.SelFaxFile = listView1.SelectedItems(0).Tag.ToString()
     End Sub
     Private Sub 个人信息ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 个人信息ToolStripMenuItem.Click, PrintToolStripButton.Click
         frmUserInfo.ShowDialog()
@@ -445,8 +459,7 @@ Partial Public Class frmMDIMain
 
     End Sub
     Private Sub MuntIconReturn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MuntIconReturn.Click
-        Me.ShowInTaskbar = True
-        Me.Show()
+        NotifyIcon1_MouseDoubleClick(sender, Nothing)
         Me.WindowState = FormWindowState.Maximized
     End Sub
     Private Sub menuItemExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItemExit.Click

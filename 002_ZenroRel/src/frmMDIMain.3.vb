@@ -196,14 +196,17 @@ Partial Public Class frmMDIMain
     End Sub
 
     Private Sub tvwMain_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles tvwMain.AfterSelect
+        ' Opening the received faxes ends the tray icon's new-fax blink.
+        If e.Node.Name = "recvfax" Then Gv.NewRecvFlag = False
         RefNodeAndList(e.Node.Name)
     End Sub
 
     ''' <summary>
-    ''' Previews the selected fax in the picture box.
+    ''' Previews the selected fax in the picture box; SRec names it for the note and the viewer.
     ''' </summary>
     Private Sub listView1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles listView1.SelectedIndexChanged
         If listView1.SelectedItems.Count = 0 Then Exit Sub
+        SetSelRecord()
         Dim faxFile As String = listView1.SelectedItems(0).Tag.ToString
         If InStr(tvwMain.SelectedNode.Name, "recv") <> 0 Then
             Gv.DispTifName = Gv.SysFilePath & "\recv\" & faxFile
