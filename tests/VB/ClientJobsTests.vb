@@ -40,21 +40,6 @@ Public Class ClientJobsTests
         Return f
     End Function
 
-    ''' <summary>Runs open (a menu click, the program's Main) and acts on the form of type T once it shows; then closes it.</summary>
-    Private Shared Sub WithForm(Of T As Form)(ByVal act As Action(Of Form), ByVal open As Action)
-        Using tick As New Timer With {.Interval = 100}
-            AddHandler tick.Tick, Sub()
-                                      Dim f As Form = Application.OpenForms.OfType(Of T).FirstOrDefault
-                                      If f Is Nothing OrElse Not f.Visible Then Return
-                                      tick.Stop()
-                                      act(f)
-                                      If Not f.IsDisposed AndAlso f.Visible Then f.Close()
-                                  End Sub
-            tick.Start()
-            open()
-        End Using
-    End Sub
-
     Private Shared Function ListTags(ByVal f As frmMDIMain) As String
         Return String.Join(";", CType(Ctl(f, "listView1"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Tag.ToString))
     End Function
@@ -153,11 +138,12 @@ Public Class ClientJobsTests
                 ' clientprint.exe's start: the program with the printed file's path on its command line.
                 mono_runtime_set_main_args(2, New String() {Gv.SysApppath & "/clientprint.exe", Dir & "/printed.tif"})
                 Dim shown As String = ""
-                WithForm(Of FrmPrintSend)(Sub(frm)
-                                              shown = Ctl(frm, "txtFaxFile").Text
-                                              Ctl(frm, "txtFaxNum").Text = "55507006"
-                                              Ctl(frm, "btnSend").PerformClick()
-                                          End Sub, AddressOf Main)
+                Boxes.Answer(Of FrmPrintSend)(Sub(frm)
+                                                  shown = Ctl(frm, "txtFaxFile").Text
+                                                  Ctl(frm, "txtFaxNum").Text = "55507006"
+                                                  Ctl(frm, "btnSend").PerformClick()
+                                              End Sub)
+                Main()
                 Assert.Equal("printed.tif", shown)
                 Dim row As DataRow = DbCls.GetDataSetbySql(Gv.dbConn, "t", "select * from sendfax").Tables(0).Rows(0)
                 Assert.Equal("printed.tif", row.Item("user_file"))
@@ -180,7 +166,8 @@ Public Class ClientJobsTests
     Public Sub AboutBoxAndHelpWithoutItsFile()
         Using f As frmMDIMain = MainWindow()
             Dim about As String = ""
-            WithForm(Of AboutBox)(Sub(box) about = box.Text & " " & Ctl(box, "LabelVersion").Text, Sub() Ctl(f, "HelpAboutToolStripMenuItem").PerformClick())
+            Boxes.Answer(Of AboutBox)(Sub(box) about = box.Text & " " & Ctl(box, "LabelVersion").Text)
+            Ctl(f, "HelpAboutToolStripMenuItem").PerformClick()
             Assert.Equal("关于 " & PRODUCT_NAME & " 版本 " & CLIENT_VERSION, about)
             Ctl(f, "HelpTocToolStripMenuItem").PerformClick()
         End Using
@@ -218,11 +205,12 @@ Public Class ClientJobsTests
     End Sub
 
     ''' <summary>With the service up (the host returned), the main window's menu item opens the form of type T and act fills and saves it.</summary>
-    Private Shared Function SaveFromMenu(Of T As Form)(ByVal menu As String, ByVal act As Action(Of Form)) As ServiceHost
+    Private Function SaveFromMenu(Of T As Form)(ByVal menu As String, ByVal act As Action(Of T)) As ServiceHost
         Dim host As New ServiceHost(Gv.UserId, Gv.Passwd, "55502222")
         Gv.CanServer = True
         Using f As frmMDIMain = MainWindow()
-            WithForm(Of T)(act, Sub() Ctl(f, menu).PerformClick())
+            Boxes.Answer(Of T)(act)
+            Ctl(f, menu).PerformClick()
         End Using
         Return host
     End Function

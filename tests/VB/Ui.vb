@@ -44,7 +44,7 @@ Public Class MessageBoxes
                                   Catch ex As Exception
                                       Texts.Add(ex.ToString)
                                   End Try
-                                  f.Close()
+                                  If Not f.IsDisposed Then f.Close()
                               End Sub
     End Sub
 
