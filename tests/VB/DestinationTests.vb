@@ -18,22 +18,18 @@ Partial Public Class ZenroRelTests
         Dim main As frmMDIMain = forms.frmMDIMain
         main.Show()
         Dim goToFolder As ToolStripItem = CType(Ctl(main, "FileMainMenu"), ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "转到文件夹")
-        Dim pick As String = ""
-        Using picker As New Timer With {.Interval = 100}
-            AddHandler picker.Tick, Sub()
-                                        Dim d As frmDestination = Application.OpenForms.OfType(Of frmDestination).FirstOrDefault(Function(f) f.Visible)
-                                        If d Is Nothing Then Exit Sub
-                                        Dim tree As TreeView = Ctl(d, "tvwDestination")
-                                        tree.SelectedNode = tree.Nodes.Find(pick, True)(0)
-                                        CType(Ctl(d, "cmdOK"), Button).PerformClick()
-                                    End Sub
-            picker.Start()
+        Using boxes As New MessageBoxes
             For Each folder In {("recvdax", "r1;"), ("recvfax-1", "r1;"), ("recvfax-2", "r2;"), ("sendfax", "s11;s12;s13;s55;s9;"),
                                 ("sendfax-09", "s9;"), ("sendfax-11", "s11;"), ("sendfax-12", "s12;"), ("sendfax-13", "s13;"), ("sendfax-55", "s55;"), ("sendfax-44", "s44;")}
-                pick = folder.Item1
+                boxes.Answer(Of frmDestination)(Sub(d)
+                                                    Dim tree As TreeView = Ctl(d, "tvwDestination")
+                                                    tree.SelectedNode = tree.Nodes.Find(folder.Item1, True)(0)
+                                                    Ctl(d, "cmdOK").PerformClick()
+                                                End Sub)
                 goToFolder.PerformClick()
                 Assert.Equal(folder.Item2, ListTags(main))
             Next
+            Assert.Empty(boxes.Texts)
         End Using
         main.Close()
     End Sub
