@@ -40,10 +40,6 @@ Public Class ClientJobsTests
         Return f
     End Function
 
-    Private Shared Function ListTags(ByVal f As frmMDIMain) As String
-        Return String.Join(";", CType(Ctl(f, "listView1"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Tag.ToString))
-    End Function
-
     <Fact>
     Public Sub FirstRunPrinterSetupWritesThePrinterSettings()
         Dim windir As String = Environment.GetEnvironmentVariable("KERNEL32_WINDIR")
@@ -72,9 +68,9 @@ Public Class ClientJobsTests
             Dim lv As ListView = Ctl(f, "listView1")
             Dim onColumnClick As MethodInfo = GetType(ListView).GetMethod("OnColumnClick", BindingFlags.NonPublic Or BindingFlags.Instance)
             onColumnClick.Invoke(lv, New Object() {New ColumnClickEventArgs(1)})
-            Assert.Equal("r5551.tif;r5552.tif;r5553.tif", ListTags(f))
+            Assert.Equal("r5551.tif;r5552.tif;r5553.tif;", ListTags(f))
             onColumnClick.Invoke(lv, New Object() {New ColumnClickEventArgs(1)})
-            Assert.Equal("r5553.tif;r5552.tif;r5551.tif", ListTags(f))
+            Assert.Equal("r5553.tif;r5552.tif;r5551.tif;", ListTags(f))
         End Using
     End Sub
 

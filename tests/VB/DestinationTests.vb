@@ -8,8 +8,8 @@ Imports ZenroRel
 Partial Public Class ZenroRelTests
     <Fact>
     Public Sub DestinationFolderListsItsRows()
-        Exec("insert into recvfax (fax_file, delete_mark) values ('r1', 0), ('r2', 1)")
-        Exec("insert into sendfax (fax_file, send_status, delete_mark) values ('s9', 9, 0), ('s11', 11, 0), ('s12', 100, 0), ('s13', 200, 0), ('s55', 55, 0), ('s44', 11, 1)")
+        Exec("insert into recvfax (fax_file, delete_mark) values (?, 0), (?, 1)", "r1", "r2")
+        Exec("insert into sendfax (fax_file, send_status, delete_mark) values (?, 9, 0), (?, 11, 0), (?, 100, 0), (?, 200, 0), (?, 55, 0), (?, 11, 1)", "s9", "s11", "s12", "s13", "s55", "s44")
         ' The main window that Main runs and that frmDestination's OK fills (My.Forms.frmMDIMain), made
         ' afresh: one that an earlier test left (the send forms refresh it) throws in Mono's WebBrowser
         ' when ShowDialog disables it, once other main windows have been disposed.

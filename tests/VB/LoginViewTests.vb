@@ -48,8 +48,8 @@ Partial Public Class SendRecvTests
     Public Sub DetailsWindowShowsTheFaxPagesAndTheGroupGrid()
         ' Page one is black, page two blank.
         Process.Start("gs", "-q -dNOPAUSE -dBATCH -dSAFER -sDEVICE=tiffg4 -r204x196 -sOutputFile=" & Gv.SysFilePath & "/recv/v1.tif -c ""clippath fill showpage showpage""").WaitForExit()
-        DbCls.OperateBySQL(Gv.dbConn, "insert into recvfax (fax_file, delete_mark) values ('v1.tif', 0)")
-        DbCls.OperateBySQL(Gv.dbConn, "insert into sendfax (fax_file, fax_num, used_value) values ('g1.tif', '55507011', 0), ('g1.tif', '55507012', 0)")
+        DbCls.OperateBySQL(Gv.dbConn, "insert into recvfax (fax_file, delete_mark) values (?, 0)", "v1.tif")
+        DbCls.OperateBySQL(Gv.dbConn, "insert into sendfax (fax_file, fax_num, used_value) values (?, ?, 0), (?, ?, 0)", "g1.tif", "55507011", "g1.tif", "55507012")
         Dim seen As New List(Of String)
         Dim page = Function(v As Form) Ctl(v, "cboFrameNo").Text & " " & CType(Ctl(v, "picImage").Image, Bitmap).GetPixel(100, 100).R
         Using f As New frmMDIMain

@@ -10,6 +10,11 @@ Public Module Ui
         Return frm.GetType.GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(frm)
     End Function
 
+    ''' <summary>The fax files (the items' tags) that the main window's list shows, each followed by ";".</summary>
+    Public Function ListTags(ByVal f As ZenroRel.frmMDIMain) As String
+        Return String.Concat(CType(Ctl(f, "listView1"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Tag.ToString & ";"))
+    End Function
+
     ''' <summary>The client's service URL (My.Settings), as ZenroRel.exe.config sets it.</summary>
     Public Sub UseService(ByVal url As String)
         Dim settings As System.Configuration.ApplicationSettingsBase = Type.GetType("ZenroRel.My.MySettings, ZenroRel").GetProperty("Default").GetValue(Nothing)

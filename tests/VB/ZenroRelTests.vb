@@ -25,21 +25,12 @@ Public Class ZenroRelTests
         File.Delete(dbFile)
     End Sub
 
-    Private Sub Exec(ByVal sql As String)
-        Assert.True(DbCls.OperateBySQL(Gv.dbConn, sql))
+    Private Sub Exec(ByVal sql As String, ByVal ParamArray values() As Object)
+        Assert.True(DbCls.OperateBySQL(Gv.dbConn, sql, values))
     End Sub
 
-    Private Function Scalar(ByVal sql As String) As String
-        Return DbCls.GetDataSetbySql(Gv.dbConn, "t", sql).Tables(0).Rows(0).Item(0).ToString
-    End Function
-
-    Private Function ListTags(ByVal f As frmMDIMain) As String
-        Dim lv As ListView = f.Controls.Find("listView1", True)(0)
-        Dim s As String = ""
-        For Each item As ListViewItem In lv.Items
-            s &= item.Tag.ToString & ";"
-        Next
-        Return s
+    Private Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As String
+        Return DbCls.GetDataSetbySql(Gv.dbConn, "t", sql, values).Tables(0).Rows(0).Item(0).ToString
     End Function
 
     <Fact>
@@ -75,10 +66,9 @@ Public Class ZenroRelTests
 
     <Fact>
     Public Sub RefNodeAndListShowsTheNodesRows()
-        Exec("insert into sendfax (fax_file, fax_num, send_status, delete_mark) values ('a.tif', '5551', 9, 0)")
-        Exec("insert into sendfax (fax_file, fax_num, send_status, delete_mark) values ('b.tif', '5552', 11, 0)")
-        Exec("insert into recvfax (fax_file, delete_mark) values ('r1.tif', 0)")
-        Exec("insert into recvfax (fax_file, delete_mark) values ('r2.tif', 1)")
+        Exec("insert into sendfax (fax_file, fax_num, send_status, delete_mark) values (?, ?, 9, 0)", "a.tif", "5551")
+        Exec("insert into sendfax (fax_file, fax_num, send_status, delete_mark) values (?, ?, 11, 0)", "b.tif", "5552")
+        Exec("insert into recvfax (fax_file, delete_mark) values (?, 0), (?, 1)", "r1.tif", "r2.tif")
         Using f As New frmMDIMain
             f.RefNodeAndList("sendfax-9")
             Assert.Equal("a.tif;", ListTags(f))
@@ -89,7 +79,7 @@ Public Class ZenroRelTests
 
     <Fact>
     Public Sub DeleteMarksTheRowAndDeleteForGoodFromTheTrash()
-        Exec("insert into recvfax (fax_file, delete_mark) values ('r1.tif', 0)")
+        Exec("insert into recvfax (fax_file, delete_mark) values (?, 0)", "r1.tif")
         Using f As New frmMDIMain
             f.Show()
             Dim tree As TreeView = f.Controls.Find("tvwMain", True)(0)
@@ -103,14 +93,14 @@ Public Class ZenroRelTests
                     del.PerformClick()
                 Next
             End Using
-            Assert.Equal("2", Scalar("select delete_mark from recvfax where fax_file='r1.tif'"))
+            Assert.Equal("2", Scalar("select delete_mark from recvfax where fax_file=?", "r1.tif"))
             f.Close()
         End Using
     End Sub
 
     <Fact>
     Public Sub NoteLandsInDescribe()
-        Exec("insert into recvfax (fax_file, delete_mark) values ('n1.tif', 0)")
+        Exec("insert into recvfax (fax_file, delete_mark) values (?, 0)", "n1.tif")
         Using f As New frmMDIMain, boxes As New MessageBoxes
             f.Show()
             CType(Ctl(f, "listView1"), ListView).Items(0).Selected = True
@@ -121,12 +111,12 @@ Public Class ZenroRelTests
             CType(Ctl(f, "添加备注ToolStripMenuItem"), ToolStripItem).PerformClick()
             f.Close()
         End Using
-        Assert.Equal("call back", Scalar("select [DESCRIBE] from recvfax where fax_file='n1.tif'"))
+        Assert.Equal("call back", Scalar("select [DESCRIBE] from recvfax where fax_file=?", "n1.tif"))
     End Sub
 
     <Fact>
     Public Sub GetFaxFileNameCountsUp()
-        Exec("update recordnum set sendnum=41")
+        Exec("update recordnum set sendnum=?", 41)
         Assert.Equal("W41", FaxCls.GetFaxFileName())
         Assert.Equal("W42", FaxCls.GetFaxFileName())
     End Sub
@@ -136,7 +126,7 @@ Public Class ZenroRelTests
         Assert.True(FaxCls.SavePara("zrtest", "1"))
         Assert.True(FaxCls.SavePara("zrtest", "2"))
         Assert.Equal("2", FaxCls.GetPara("zrtest"))
-        Assert.Equal("1", Scalar("select count(*) from faxpara where pname='zrtest'"))
+        Assert.Equal("1", Scalar("select count(*) from faxpara where pname=?", "zrtest"))
     End Sub
 
     <Fact>
