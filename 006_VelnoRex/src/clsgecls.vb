@@ -12,7 +12,7 @@ Public Class clsgecls
     ''' </summary>
     Private Declare Function GetCurrentTime Lib "kernel32" Alias "GetTickCount" () As Int32
     Private Declare Function GetTickCount Lib "kernel32" () As Int32
-    Declare Auto Function PlaySound Lib "winmm.dll" Alias "PlaySound" (ByVal name As String, ByVal hmod As Int32, ByVal flags As Int32) As Int32
+    Declare Auto Function PlaySound Lib "winmm.dll" Alias "PlaySound" (<Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.LPStr)> ByVal name As String, ByVal hmod As Int32, ByVal flags As Int32) As Int32
 
 
     Private Declare Function Ibc32UseGetWeekOfDate Lib "ibc32.dll" (ByVal aYear As Int32, ByVal aMonth As Int32, ByVal aDay As Int32) As Int32

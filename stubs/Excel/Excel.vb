@@ -56,6 +56,7 @@ Namespace Excel
         Public Application As Application
         Private FileName As String
         Private Book As IWorkbook
+        Private DateCells As ICellStyle
 
         Public Sub New(ByVal FileName As String)
             Using s As New FileStream(FileName, FileMode.Open, FileAccess.Read)
@@ -81,6 +82,17 @@ Namespace Excel
         ''' </summary>
         Public Function Worksheets(ByVal Index As Integer) As Worksheet
             Return New Worksheet(Me, Book.GetSheetAt(Index - 1))
+        End Function
+
+        ''' <summary>
+        ''' The one style of the date cells, made at first use: a date set through Value shows as a date.
+        ''' </summary>
+        Friend Function DateStyle() As ICellStyle
+            If DateCells Is Nothing Then
+                DateCells = Book.CreateCellStyle()
+                DateCells.DataFormat = Book.CreateDataFormat().GetFormat("m/d/yy h:mm")
+            End If
+            Return DateCells
         End Function
 
         Friend Sub Save()
@@ -119,7 +131,7 @@ Namespace Excel
         End Sub
 
         ''' <summary>
-        ''' Numbers, dates and booleans keep their type, other values go in as text; Nothing, DBNull
+        ''' Numbers, dates (in a date format) and booleans keep their type, other values go in as text; Nothing, DBNull
         ''' and "" empty the cell. The workbook file is saved.
         ''' </summary>
         Public WriteOnly Property Value() As Object
@@ -132,6 +144,7 @@ Namespace Excel
                     c.SetCellValue(CBool(v))
                 ElseIf TypeOf v Is Date Then
                     c.SetCellValue(CDate(v))
+                    c.CellStyle = Book.DateStyle()
                 ElseIf TypeOf v IsNot String AndAlso IsNumeric(v) Then
                     c.SetCellValue(CDbl(v))
                 Else

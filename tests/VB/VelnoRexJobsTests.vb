@@ -140,13 +140,16 @@ Public Class VelnoRexJobsTests
         Dim t As New DataTable
         t.Columns.Add("name")
         t.Columns.Add("n", GetType(Integer))
-        t.Rows.Add("a", 5)
-        t.Rows.Add("b", 7)
+        t.Columns.Add("d", GetType(Date))
+        t.Rows.Add("a", 5, #3/1/2024 9:30:00 AM#)
+        t.Rows.Add("b", 7, #3/2/2024#)
         Assert.Equal(0, New clsDataExcel().PrintDataFromGridToExcel(xls, t, 1, 0))
         Using s As New FileStream(xls, FileMode.Open, FileAccess.Read)
             Dim sheet As NPOI.SS.UserModel.ISheet = NPOI.SS.UserModel.WorkbookFactory.Create(s).GetSheetAt(0)
             Assert.Equal("a", sheet.GetRow(1).GetCell(0).StringCellValue)
             Assert.Equal(7.0, sheet.GetRow(2).GetCell(1).NumericCellValue)
+            Assert.True(NPOI.SS.UserModel.DateUtil.IsCellDateFormatted(sheet.GetRow(1).GetCell(2)))
+            Assert.Equal(#3/1/2024 9:30:00 AM#, sheet.GetRow(1).GetCell(2).DateCellValue.Value)
         End Using
     End Sub
 
@@ -172,7 +175,7 @@ Public Class VelnoRexJobsTests
         Dim dir As String = NewTempDir()
         File.WriteAllText(Path.Combine(dir, "aplay"), "#!/bin/sh" & vbLf & "echo ""$1"" > """ & dir & "/played""" & vbLf)
         Process.Start("/bin/chmod", "+x """ & Path.Combine(dir, "aplay") & """").WaitForExit()
-        Dim wav As String = Path.Combine(dir, "ring.wav")
+        Dim wav As String = Path.Combine(dir, "新 传真.wav")
         File.WriteAllBytes(wav, New Byte(43) {})
         Dim oldPath As String = Environment.GetEnvironmentVariable("PATH")
         Environment.SetEnvironmentVariable("PATH", dir & ":" & oldPath)
