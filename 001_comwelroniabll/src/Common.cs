@@ -65,7 +65,7 @@ namespace com.welronia.bll
 				SqlParameter[] parameters = { 
 					new SqlParameter( "@tabName" , SqlDbType.VarChar,50) , 
 					new SqlParameter( "@displycol", SqlDbType.VarChar,500) , 
-					new SqlParameter( "@whereSQL", SqlDbType.VarChar,200) , 
+					new SqlParameter( "@whereSQL", SqlDbType.VarChar) , 
 					new SqlParameter( "@orderSQL", SqlDbType.VarChar,200) }; 			
  				parameters[0].Value = tabName;			
  				parameters[1].Value = displycol;			
