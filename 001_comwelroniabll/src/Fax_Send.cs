@@ -117,7 +117,10 @@ namespace com.welronia.bll
 				}
 
 				rows = objA.CheckAgentUser( _agent , _pw , _user_id , 1 );
-				condition = " where id in("+CheckIDList( _id )+") and user_id='"+SysCls.Common.CheckSQL( _user_id )+"'";
+				if( CheckIDList( _id ).Equals("") )
+					condition = " where user_id='"+SysCls.Common.CheckSQL( _user_id )+"'";
+				else
+					condition = " where id in("+CheckIDList( _id )+") and user_id='"+SysCls.Common.CheckSQL( _user_id )+"'";
 				switch( rows )
 				{
 					case 1:

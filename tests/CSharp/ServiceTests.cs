@@ -140,6 +140,7 @@ public class ServiceTests : IDisposable
         Assert.Equal("B1_0.tif", bll.GetTranFileListByServerIP("127.0.0.1").Tables[0].Rows[0]["FAX_FILE"]);
         string err = "";
         Assert.Equal("0", bll.GetSingleFaxInfo(" ", "pw", "dave", id.ToString(), 1, ref err).Tables[0].Rows[0]["SEND_STATUS"].ToString());
+        Assert.Equal(id.ToString(), bll.GetSingleFaxInfo(" ", "pw", "dave", "", 1, ref err).Tables[0].Rows[0]["ID"].ToString());
         Assert.Equal(1, bll.SetTranFileStatus("B1_0.tif", "/remote/B1_0.tif", 0, 0, 3));
         Assert.Equal("B1_0.tif", bll.GetWaitSendListByServerIP("127.0.0.1").Tables[0].Rows[0]["FAX_FILE"]);
         Assert.Equal(1, bll.SetTranSendStatus("B1_0.tif"));
