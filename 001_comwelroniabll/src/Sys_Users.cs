@@ -49,7 +49,7 @@ namespace com.welronia.bll
 			}
 			catch( Exception )
 			{
-				return -1;
+				return 0;
 			}
 		}
 
@@ -176,6 +176,10 @@ namespace com.welronia.bll
 					}
 					else
 					{
+						if( _info == null )
+						{
+							_info = new com.welronia.Model.UserInfo();
+						}
 						_info.Balance = model.BALANCE;
 						_info.Total_Recharge_Value = model.TOTAL_RECHARGE_VALUE;
 						_info.TOTAL_USED_VALUE=model.TOTAL_USED_VALUE;
@@ -338,7 +342,7 @@ namespace com.welronia.bll
 		public com.welronia.Model.UserInfo GetUserInfo( string _appcode , string _user_id , string _pw )
 		{
 			_result = DALA.DoCredit( _user_id , _pw );
-			if( _result > 1 )
+			if( _result != 1 )
 			{
 				return null;
 			}
@@ -358,7 +362,7 @@ namespace com.welronia.bll
 		public com.welronia.Model.UserInfo GetUserInfo( string _appcode , string _user_id , string _pw , string _actioncode )
 		{
 			_result = DALA.DoCredit( _user_id , _pw );
-			if( _result > 1 )
+			if( _result != 1 )
 			{
 				return null;
 			}
