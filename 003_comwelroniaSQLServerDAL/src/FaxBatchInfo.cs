@@ -66,14 +66,14 @@ namespace com.welronia.SQLServerDAL
             {
                 MainDAC.RunProcedure("UP_Sys_Common_Code_Get_New", parameters, out result);
                 // If the procedure leaves the output as DBNull, this cast throws, and the catch
-                // below returns that exception text.
+                // below passes that exception on to the caller.
                 return (string)parameters[1].Value;
             }
-            catch (Exception err)
+            catch (Exception)
             {
-                // Failures come back as the full exception text in place of a batch number, so the
-                // return type alone cannot tell callers which one they got.
-                return err.ToString();
+                // Failures are passed on to the caller as exceptions, so a returned string is
+                // always a batch number.
+                throw;
             }
         }
         #endregion
