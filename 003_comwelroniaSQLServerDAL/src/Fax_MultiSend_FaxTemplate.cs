@@ -81,7 +81,7 @@ namespace com.welronia.SQLServerDAL
             parameters[4].Value = userModel.LINE_NUM;
             parameters[5].Value = model.SEND_STATUS;
             parameters[6].Value = model.REMOTE_CSID;
-            parameters[7].Value = model.RECEIVER;
+            parameters[7].Value = model.SENDER;
             parameters[8].Value = model.FROM_COMPANY;
             parameters[9].Value = model.RESEND_TIMES;
             parameters[10].Value = model.RESEND_DELAY;

@@ -179,7 +179,9 @@ public class ServiceTests : IDisposable
         t.USER_ID = "erin";
         t.FAX_FILE = "m.tif";
         t.AddrID = addr;
+        t.SENDER = "Erin";
         t.BatchNo = bll.AddTemplate(t);
+        Assert.Equal("Erin", Sql("select SENDER from sendfax_multi where BatchNo = @p0", t.BatchNo));
         Assert.Equal(2, new com.welronia.SQLServerDAL.Fax_MultiSend_FaxTemplate().BatchAdd(t));
         string err = "";
         DataSet items = new Fax_Send().GetMultiFaxInfo(" ", "pw", "erin", t.BatchNo, "", 2, ref err);
