@@ -68,8 +68,10 @@ namespace Update
 						}
 						stream.Close();
 						fileStream.Close();
+						return true;
 					}	
-					return true;
+					stream.Close();
+					return false;
 				}
 				else
 				{

@@ -117,5 +117,12 @@ public class UpdateTests : IDisposable
 		});
 		Assert.False(result);
 		Assert.Equal(1, shown);
+		shown = MessageBoxesClosed(delegate
+		{
+			result = new HttpDownLoad().httpDownFile("http://127.0.0.1:" + port + "/update/setup.exe",
+				Path.Combine(dir, "no such folder/setup.exe"), new ProgressBar(), new Label());
+		});
+		Assert.False(result);
+		Assert.Equal(1, shown);
 	}
 }
