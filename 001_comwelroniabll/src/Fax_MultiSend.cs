@@ -64,7 +64,6 @@ namespace com.welronia.bll
 		public string AddMainInfo_Ex(com.welronia.Model.Fax_MultiSend_AddXls model)
 		{
 			string strExt="";
-			int rows=0;
 			
 			BatchNo = objBatch.CreateNewBatchNo( model.USER_ID , 5 );
 			model.Code = BatchNo;			
@@ -75,8 +74,7 @@ namespace com.welronia.bll
 				model.SysFile = BatchNo;
 				model.Sts = 1;
 				
-				rows = objXls.Add( model );	
-				if( rows  > 0 )
+				if( objXls.Add( model ) > 0 )
 				{
 					return BatchNo; //返回批次号
 				}
@@ -92,8 +90,7 @@ namespace com.welronia.bll
 				{
 					model.SysFile =  BatchNo+"." + strExt;
 										
-					rows = objXls.Add( model );		
-					if( rows  > 0 )
+					if( objXls.Add( model ) > 0 )
 					{
 						return BatchNo; //返回批次号
 					}

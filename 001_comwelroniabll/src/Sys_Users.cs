@@ -127,8 +127,7 @@ namespace com.welronia.bll
 			}
 			else
 			{
-				rows = DALB.DoActive( _model );
-				return rows;
+				return DALB.DoActive( _model );
 			}
 		}
 
@@ -137,10 +136,7 @@ namespace com.welronia.bll
 		/// </summary>
 		public int DoFornal( string _userid )
 		{
-			int rows=0;
-			
-			rows = DALA.DoFornal( _userid );
-			return rows;
+			return DALA.DoFornal( _userid );
 		}
 
 		/// <summary>
@@ -231,10 +227,7 @@ namespace com.welronia.bll
 		/// <returns>返回''空标示分机账户不可用 非空是直播户</returns>
 		public string CheckAgentUserReturnUserID( string _agent , string _pw , string _user_id , int cls )
 		{
-			int result=0;
-			
-			result = DALC.CheckAgentUser( _agent , _pw , _user_id , cls );
-			if( result.Equals(1) )
+			if( DALC.CheckAgentUser( _agent , _pw , _user_id , cls ).Equals(1) )
 			{
 				if( cls.Equals(1) )
 					return _user_id; //如果是直播户，则直接返回账号

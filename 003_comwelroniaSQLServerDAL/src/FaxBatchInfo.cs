@@ -36,12 +36,7 @@ namespace com.welronia.SQLServerDAL
             parameters[4].Value = model.TName;
             parameters[5].Value = model.AddrID;
 
-            int result;
-            // The value returned by RunProcedure is stored last, so it replaces whatever was
-            // written to result through the out argument, and that return value is what Add hands
-            // back.
-            result = MultiDAC.RunProcedure("UP_Fax_Batch_Logs_ADD", parameters, out result);
-            return result;
+            return MultiDAC.RunProcedure("UP_Fax_Batch_Logs_ADD", parameters, out _);
         }
         #endregion
 
@@ -52,7 +47,6 @@ namespace com.welronia.SQLServerDAL
         /// </summary>
         public string CreateNewBatchNo(string user_id, int clsid)
         {
-            int result;
             SqlParameter[] parameters = {
 					new SqlParameter("@ClsID", SqlDbType.Int,4),
 					new SqlParameter("@BatchNo", SqlDbType.VarChar,50)
@@ -64,7 +58,7 @@ namespace com.welronia.SQLServerDAL
             parameters[1].Direction = ParameterDirection.Output;
             try
             {
-                MainDAC.RunProcedure("UP_Sys_Common_Code_Get_New", parameters, out result);
+                MainDAC.RunProcedure("UP_Sys_Common_Code_Get_New", parameters, out _);
                 // If the procedure leaves the output as DBNull, this cast throws, and the catch
                 // below passes that exception on to the caller.
                 return (string)parameters[1].Value;

@@ -22,7 +22,6 @@ namespace com.welronia.SQLServerDAL
         {
                       
             
-            int rowsAffected;
             
             SqlParameter[] parameters = {  
 					new SqlParameter("@username", SqlDbType.NVarChar),		
@@ -76,7 +75,7 @@ namespace com.welronia.SQLServerDAL
                     
             
         
-        return MainDAC.RunProcedure("UP_Reg_User_ADD",parameters,out rowsAffected);
+        return MainDAC.RunProcedure("UP_Reg_User_ADD",parameters,out _);
 			
 		}			
 		
@@ -85,7 +84,6 @@ namespace com.welronia.SQLServerDAL
 		/// </summary>
 		public void Update(com.welronia.Model.Reg_User model)
 		{
-            int rowsAffected;
 			
 
 			
@@ -154,7 +152,7 @@ namespace com.welronia.SQLServerDAL
 			parameters[31].Value = model.UserCode2;			
 					
         
-        MainDAC.RunProcedure("UP_users_Update",parameters,out rowsAffected);
+        MainDAC.RunProcedure("UP_users_Update",parameters,out _);
 		}
 
 		/// <summary>
@@ -162,18 +160,16 @@ namespace com.welronia.SQLServerDAL
 		/// </summary>
 		public void Delete(int id)
 		{
-            int rowsAffected;
             SqlParameter[] parameters = {
 					new SqlParameter("@id", SqlDbType.Int,4)			};
 			parameters[0].Value = id;
 
-            MainDAC.RunProcedure("UP_users_Delete", parameters, out rowsAffected);
+            MainDAC.RunProcedure("UP_users_Delete", parameters, out _);
 		}
 
 
         public int DoActive(com.welronia.Model.Sys_User model)
         {
-            int rowsAffected;
             SqlParameter[] parameters ={
 					new SqlParameter("@AppCode", SqlDbType.VarChar,20),
 					new SqlParameter("@User_ID", SqlDbType.VarChar,80),       
@@ -199,7 +195,7 @@ namespace com.welronia.SQLServerDAL
 
             try
             {
-                MainDAC.RunProcedure("UP_Sys_User_DoActive", parameters, out rowsAffected);
+                MainDAC.RunProcedure("UP_Sys_User_DoActive", parameters, out _);
                 return int.Parse(parameters[9].Value.ToString());
             }
             catch
@@ -380,7 +376,6 @@ namespace com.welronia.SQLServerDAL
 
         public int IsCanDoActive(string _appcode, int _user_type, string _user_id, string _checkcode, string _line_num)
         {
-            int rowsAffected;
             SqlParameter[] parameters ={
 					new SqlParameter("@AppCode", SqlDbType.VarChar,20),
 					new SqlParameter("@User_ID", SqlDbType.VarChar,80),       
@@ -397,7 +392,7 @@ namespace com.welronia.SQLServerDAL
             parameters[5].Direction = ParameterDirection.Output;
             try
             {
-                MainDAC.RunProcedure("UP_Sys_User_IsCanDoActive", parameters, out rowsAffected);
+                MainDAC.RunProcedure("UP_Sys_User_IsCanDoActive", parameters, out _);
                 return int.Parse(parameters[5].Value.ToString());
             }
             catch

@@ -42,8 +42,7 @@ namespace com.welronia.SQLServerDAL
 			parameters[8].Value = model.IsNew;
 			parameters[9].Value = model.IsPrefix;
 
-            int result;
-            MainDAC.RunProcedure("UP_Sys_Common_Code_ADD", parameters, out result);
+            MainDAC.RunProcedure("UP_Sys_Common_Code_ADD", parameters, out _);
             // @ClsID is an input parameter here, so this returns the ClsID that was set on the
             // model, not a value from the procedure.
             return (int)parameters[0].Value;
@@ -53,7 +52,6 @@ namespace com.welronia.SQLServerDAL
 		/// </summary>
 		public void Update(com.welronia.Model.SysCommonCode model)
 		{
-            int result;
 			// This has the same order and sizes as Add; the index assignments below depend on that
 			// order.
 			SqlParameter[] parameters = {
@@ -78,7 +76,7 @@ namespace com.welronia.SQLServerDAL
 			parameters[8].Value = model.IsNew;
 			parameters[9].Value = model.IsPrefix;
 
-            MainDAC.RunProcedure("UP_Sys_Common_Code_Update", parameters, out result);
+            MainDAC.RunProcedure("UP_Sys_Common_Code_Update", parameters, out _);
 		}
 
 		/// <summary>
@@ -86,12 +84,11 @@ namespace com.welronia.SQLServerDAL
 		/// </summary>
 		public void Delete(int ClsID)
 		{
-            int result;
 			SqlParameter[] parameters = {
 					new SqlParameter("@ClsID", SqlDbType.Int,4)};
 			parameters[0].Value = ClsID;
 
-            MainDAC.RunProcedure("UP_Sys_Common_Code_Delete", parameters, out result);
+            MainDAC.RunProcedure("UP_Sys_Common_Code_Delete", parameters, out _);
 		}
 
 		/// <summary>

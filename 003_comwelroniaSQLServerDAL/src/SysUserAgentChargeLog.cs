@@ -64,10 +64,9 @@ namespace com.welronia.SQLServerDAL
 			parameters[18].Value = model.Remark;
 			parameters[19].Value = model.CrMan;
 			parameters[20].Value = model.Sts;
-			int n=0;
             // The out count is taken but not used; Add reports only the GUID, never how many rows
             // changed.
-            MainDAC.RunProcedure("UP_Sys_User_AgentCharge_Log_ADD", parameters, out n);
+            MainDAC.RunProcedure("UP_Sys_User_AgentCharge_Log_ADD", parameters, out _);
             // The key is read back from the @GUID parameter after the call, so the returned GUID
             // can only differ from model.GUID if the procedure sets it; the cast fails if the
             // value is DBNull.

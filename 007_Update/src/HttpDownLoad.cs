@@ -137,8 +137,7 @@ namespace Update
 				{
 					File.Delete(fileName);
 				}
-				Stream stream=File.Create(fileName);
-				stream.Close();
+				File.Create(fileName).Close();
 				return true;
 			}
 			catch (Exception e)
