@@ -168,7 +168,7 @@ namespace com.welronia.XML
                 fax99file o = null;
                 for (int i = 0; i < n1; i++)
                 {
-                    o = (fax99file)obj.GetFileItem(i);
+                    o = obj.GetFileItem(i);
                     xe1 = xmlDoc.CreateElement("FileInfo");
                     xe2 = xmlDoc.CreateElement("SrcName");
                     xe2.InnerXml = GetFileName(o.ScrName);
@@ -285,7 +285,7 @@ namespace com.welronia.XML
                 fax99file o = null;
                 for (int i = 0; i < n1; i++)
                 {
-                    o = (fax99file)obj.GetFileItem(i);
+                    o = obj.GetFileItem(i);
                     xe1 = xmlDoc.CreateElement("FileInfo");
                     xe2 = xmlDoc.CreateElement("SrcName");
                     xe2.InnerXml = GetFileName(o.ScrName);
@@ -308,7 +308,7 @@ namespace com.welronia.XML
                 txl o = null;
                 for (int i = 0; i < n1; i++)
                 {
-                    o = (txl)obj.GetTXLItem(i);
+                    o = obj.GetTXLItem(i);
                     xe1 = xmlDoc.CreateElement("TXLInfo");
                     xe2 = xmlDoc.CreateElement("Receiver");
                     xe2.InnerXml = o.Receiver;
@@ -493,7 +493,7 @@ namespace com.welronia.XML
                 StatusInfo o = new StatusInfo();
                 for (int i = 0; i < n; i++)
                 {
-                    o = (StatusInfo)obj.GetStsItem(i);
+                    o = obj.GetStsItem(i);
                     xe1 = xmlDoc.CreateElement("FaxInfo");
                     xe2 = xmlDoc.CreateElement("ID");
                     xe2.InnerText = o.ID;
@@ -557,7 +557,7 @@ namespace com.welronia.XML
                 StatusInfo o = new StatusInfo();
                 for (int i = 0; i < n; i++)
                 {
-                    o = (StatusInfo)obj.GetStsItem(i);
+                    o = obj.GetStsItem(i);
                     xe1 = xmlDoc.CreateElement("FaxInfo");
                     xe2 = xmlDoc.CreateElement("ID");
                     xe2.InnerText = o.ID;
@@ -589,8 +589,7 @@ namespace com.welronia.XML
                     root.AppendChild(xe1);
                 }
                 #region 读取文件
-                string[] l = o.NewFaxFile.Split('.');
-                string fax_old = l[0].ToString();
+                string fax_old = o.NewFaxFile.Split('.')[0];
 
                 o1.ScrName = GetFaxDirPath(@"D:\faxdir\" + o.Submit_Time.Substring(0, 4) + o.Submit_Time.Substring(5, 2) + @"\" + o.Submit_Time.Substring(8, 2) + @"\Send\" + fax_old + "_.tif");
 
@@ -637,7 +636,7 @@ namespace com.welronia.XML
                 StatusInfo o = new StatusInfo();
                 for (int i = 0; i < n; i++)
                 {
-                    o = (StatusInfo)obj.GetStsItem(i);
+                    o = obj.GetStsItem(i);
                     xe1 = xmlDoc.CreateElement("FaxInfo");
                     xe2 = xmlDoc.CreateElement("ID");
                     xe2.InnerText = o.ID;
@@ -992,7 +991,7 @@ namespace com.welronia.XML
             switch (actioncode)
             {
                 
-                case "6":
+                case ActionCodes.Login:
                     xe1 = xmlDoc.CreateElement("User_ID");
                     xe1.InnerXml = obj.User_ID.ToString();
                     n.AppendChild(xe1);
@@ -1037,7 +1036,7 @@ namespace com.welronia.XML
                     n.AppendChild(xe1);
                     root.AppendChild(n);
                     break;
-                case "2":
+                case ActionCodes.Balance:
                     xe1 = xmlDoc.CreateElement("Balance");
                     xe1.InnerXml = obj.Balance.ToString();
                     n.AppendChild(xe1);
@@ -1055,7 +1054,7 @@ namespace com.welronia.XML
                     n.AppendChild(xe1);
                     root.AppendChild(xe1);
                     break;
-                case "3":
+                case ActionCodes.PersonalInfo:
                     xe1 = xmlDoc.CreateElement("Sender");
                     xe1.InnerXml = obj.Sender;
                     n.AppendChild(xe1);
@@ -1094,7 +1093,7 @@ namespace com.welronia.XML
                     n.AppendChild(xe1);
                     root.AppendChild(n);
                     break;
-                case "4":
+                case ActionCodes.SmsSettings:
                     xe1 = xmlDoc.CreateElement("Mobile");
                     xe1.InnerXml = obj.MobileNum;
                     n.AppendChild(xe1);
@@ -1115,7 +1114,7 @@ namespace com.welronia.XML
                     n.AppendChild(xe1);
                     root.AppendChild(n);
                     break;
-                case"5":
+                case ActionCodes.EmailSettings:
                     xe1 = xmlDoc.CreateElement("ClsID");
                     xe1.InnerXml = obj.Email_Need.ToString();
                     n.AppendChild(xe1);
