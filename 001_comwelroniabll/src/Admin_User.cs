@@ -12,7 +12,7 @@ namespace com.welronia.bll
 	/// </summary>
 	public class Admin_User : Common
 	{
-		private com.welronia.Model.ReturnInfo ErrInfo = null;
+		private com.welronia.Model.ReturnInfo _result = null;
 
 		public Admin_User()
 		{
@@ -23,23 +23,23 @@ namespace com.welronia.bll
 		/// </summary>
 		public com.welronia.Model.ReturnInfo IsAdmin_User( string _user_id , string _pw )
 		{
-			ErrInfo = new com.welronia.Model.ReturnInfo();
+			_result = new com.welronia.Model.ReturnInfo();
 			if( _user_id.Equals("") || _pw.Equals("") )
 			{
-				ErrInfo.Sts = true;
-				ErrInfo.ErrInfo = "用户名或密码不能为空！";
-				return ErrInfo;
+				_result.Sts = true;
+				_result.ErrInfo = "用户名或密码不能为空！";
+				return _result;
 			}
 
 			StrWhere = " where uid='"+SysCls.Common.CheckSQL( _user_id )+"' and pwd='"+SysCls.Common.CheckSQL( _pw )+"'";
 			if( !MainDAC.Aft_Exists( "tabuser" , StrWhere ) )
 			{
-				ErrInfo.Sts = true;
-				ErrInfo.ErrInfo = "用户名或密码不正确！";
-				return ErrInfo;
+				_result.Sts = true;
+				_result.ErrInfo = "用户名或密码不正确！";
+				return _result;
 			}
 
-			return ErrInfo;
+			return _result;
 		}
 	}
 }

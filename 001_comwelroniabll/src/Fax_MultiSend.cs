@@ -195,9 +195,9 @@ namespace com.welronia.bll
 		/// <summary>
 		/// 获取传真列表
 		/// </summary>
-		public DataSet GetList( string user_id , int sts , int isaotu)
+		public DataSet GetList( string user_id , int sts , int isAuto)
 		{
-			return objXls.GetList( user_id , sts , isaotu );
+			return objXls.GetList( user_id , sts , isAuto );
 		}
 
 		/// <summary>

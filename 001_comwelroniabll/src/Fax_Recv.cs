@@ -49,7 +49,7 @@ namespace com.welronia.bll
 		{
 			DataSet ds=null;
 			Sys_Users objA = new Sys_Users();  //用户资料
-			int rows=0; //结果行
+			int agentStatus=0; //账户状态
 			string condition="";
 			string tablename="recvfax";
 			
@@ -71,7 +71,7 @@ namespace com.welronia.bll
 					}
 				}
 
-				rows = objA.CheckAgentUser( _agent , _pw , _user_id , 1 );
+				agentStatus = objA.CheckAgentUser( _agent , _pw , _user_id , 1 );
 				condition = " where user_id='"+SysCls.Common.CheckSQL( _user_id )+"'";
 				if( !_caller_num.Equals("") )
 					condition = condition +" and caller_id='"+SysCls.Common.CheckSQL( _caller_num )+"'";
@@ -80,7 +80,7 @@ namespace com.welronia.bll
 				if( !endtime.Equals("") )
 					condition = condition +" and recv_time <='"+ SysCls.Common.CheckSQL( endtime )+"'";
 				
-				switch( rows )
+				switch( agentStatus )
 				{
 					case 1:
 						ds = GetTabDate_List( tablename , "ID,Line_Num,Caller_ID,IsNull(Recv_Pages,0) as Recv_Pages,Recv_Time" , condition , "" );

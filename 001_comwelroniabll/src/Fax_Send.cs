@@ -105,7 +105,7 @@ namespace com.welronia.bll
 		{
 			DataSet ds=null;
 			Sys_Users objA = new Sys_Users();  //用户资料
-			int rows=0; //结果行
+			int agentStatus=0; //账户状态
 			string condition="";
 
 			try
@@ -116,12 +116,12 @@ namespace com.welronia.bll
 					return null;
 				}
 
-				rows = objA.CheckAgentUser( _agent , _pw , _user_id , 1 );
+				agentStatus = objA.CheckAgentUser( _agent , _pw , _user_id , 1 );
 				if( CheckIDList( _id ).Equals("") )
 					condition = " where user_id='"+SysCls.Common.CheckSQL( _user_id )+"'";
 				else
 					condition = " where id in("+CheckIDList( _id )+") and user_id='"+SysCls.Common.CheckSQL( _user_id )+"'";
-				switch( rows )
+				switch( agentStatus )
 				{
 					case 1:
 						ds = GetTabDate_List( "sendfax" , "ID,USER_FILE,isnull(SENT_PAGES,0) as SENT_PAGES,isnull(SECONDS,0) as SECONDS,isnull(USED_VALUE,0) as USED_VALUE,SEND_STATUS,isnull(FAILED_REASON,0) as FAILED_REASON,AppCode,BatchNo,OrderID" , condition ,"" );
@@ -157,7 +157,7 @@ namespace com.welronia.bll
 		{
 			DataSet ds=null;
 			Sys_Users objA = new Sys_Users();  //用户资料
-			int rows=0; //结果行
+			int agentStatus=0; //账户状态
 			string condition="";
 			string tablename="sendfax";  //缺省为单发表
 			
@@ -169,7 +169,7 @@ namespace com.welronia.bll
 					return null;
 				}
 
-				rows = objA.CheckAgentUser( _agent , _pw , _user_id , 1 );
+				agentStatus = objA.CheckAgentUser( _agent , _pw , _user_id , 1 );
 				switch( _clsid )
 				{
 					case 1:
@@ -189,7 +189,7 @@ namespace com.welronia.bll
 				{
 					condition = " where OrderID in("+CheckIDList( _id )+") and user_id='"+SysCls.Common.CheckSQL( _user_id )+"' and BatchNo='"+SysCls.Common.CheckSQL( _batchno )+"'";
 				}
-				switch( rows )
+				switch( agentStatus )
 				{
 					case 1:
 						ds = GetTabDate_List( tablename , "ID,USER_FILE,isnull(SENT_PAGES,0) as SENT_PAGES,isnull(SECONDS,0) as SECONDS,isnull(USED_VALUE,0) as USED_VALUE,SEND_STATUS,isnull(FAILED_REASON,0) as FAILED_REASON,AppCode,BatchNo,OrderID" , condition ,"" );
@@ -289,19 +289,19 @@ namespace com.welronia.bll
 		/// <summary>
 		/// 获取并发数据
 		/// </summary>
-		public void GetSingleSendServer( ref string serverip , ref int rows )
+		public void GetSingleSendServer( ref string serverip , ref int fileCount )
 		{
 			DataSet ds = null;
 			try
 			{
 				ds = DALA.GetSingleSendServer();
 				serverip = ds.Tables[0].Rows[0]["AppUrl"].ToString();
-				rows = int.Parse(ds.Tables[0].Rows[0]["FileCount"].ToString());
+				fileCount = int.Parse(ds.Tables[0].Rows[0]["FileCount"].ToString());
 			}
 			catch
 			{
 				serverip = "";
-				rows = 0;
+				fileCount = 0;
 			}
 		}
 		

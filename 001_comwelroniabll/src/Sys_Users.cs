@@ -158,11 +158,11 @@ namespace com.welronia.bll
 		/// <param name="_pw">密码</param>
 		public com.welronia.Model.UserInfo GetUserBanlance( string _agent , string _pw , string _user_id , string appcode , string serveraddr)
 		{
-			int rows=0;
+			int agentStatus=0;
 			com.welronia.Model.Sys_User model = new com.welronia.Model.Sys_User();
 			
-			rows = CheckAgentUser( _agent , _pw , _user_id , 1 );
-			switch( rows )
+			agentStatus = CheckAgentUser( _agent , _pw , _user_id , 1 );
+			switch( agentStatus )
 			{
 				case 1:
 					model = DALA.GetModel( _user_id );

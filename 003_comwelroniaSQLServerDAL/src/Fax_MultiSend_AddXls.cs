@@ -100,7 +100,7 @@ namespace com.welronia.SQLServerDAL
 		/// <summary>
 		/// 按状态和是否自动获取列表
 		/// </summary>
-		public DataSet GetList(string user_id, int sts, int isaotu)
+		public DataSet GetList(string user_id, int sts, int isAuto)
 		{
 			SqlParameter[] parameters = {
 					new SqlParameter("@User_ID", SqlDbType.VarChar,80),
@@ -108,7 +108,7 @@ namespace com.welronia.SQLServerDAL
 					new SqlParameter("@IsAuto", SqlDbType.Int,4)};
 			parameters[0].Value = user_id;
 			parameters[1].Value = sts;
-			parameters[2].Value = isaotu;
+			parameters[2].Value = isAuto;
 			return MultiDAC.RunProcedure("UP_Fax_MultiSend_AddXls_GetList", parameters, "ds");
 		}
 

@@ -14,7 +14,7 @@ namespace com.welronia.SQLServerDAL
         /// carries no state between calls.
         /// </summary>
         com.welronia.Model.Sys_User userModel = null;
-        Sys_User userDAl = null;
+        Sys_User userDal = null;
         /// <summary>
         /// Each instance builds its own user lookup, which Add uses to fill in per-user sending
         /// settings.
@@ -22,7 +22,7 @@ namespace com.welronia.SQLServerDAL
         public Fax_MultiSend_FaxTemplate()
 		{
             userModel = new com.welronia.Model.Sys_User();
-            userDAl = new SQLServerDAL.Sys_User();
+            userDal = new SQLServerDAL.Sys_User();
 		}
         #region  BasicMethod
 
@@ -70,7 +70,7 @@ namespace com.welronia.SQLServerDAL
             // Looked up before the parameters are filled because CALLER_NUM and SEND_VOICE are
             // taken from it. If GetModel returns null for an unknown USER_ID, lines 69 and 81
             // throw NullReferenceException.
-            userModel = userDAl.GetModel(model.USER_ID);
+            userModel = userDal.GetModel(model.USER_ID);
            // ID is output-only. Its value is set by UP_Fax_MultiSend_AddTemplate and read back
            // after the call.
            parameters[0].Direction = ParameterDirection.Output;

@@ -276,11 +276,11 @@ namespace com.welronia.SQLServerDAL
 		}
 
 
-        public com.welronia.Model.Reg_User GetModelByCode(string code)
+        public com.welronia.Model.Reg_User GetModelByCode(string userName)
         {
             SqlParameter[] parameters = {
 					new SqlParameter("@UserName", SqlDbType.NVarChar,50)			};
-            parameters[0].Value = code;
+            parameters[0].Value = userName;
 
             com.welronia.Model.Reg_User model = new com.welronia.Model.Reg_User();
             DataSet ds = MainDAC.RunProcedure("UP_users_GetModel_ByCode", parameters, "ds");

@@ -36,7 +36,7 @@ namespace Update
 
 			try
 			{
-				fileLength=this.getDownLength(url);
+				fileLength=this.getRemoteFileLength(url);
 				downLength=0;
 
 				if(fileLength>0)
@@ -109,7 +109,7 @@ namespace Update
 				MessageBox.Show(e.Message);
 			}
 		}
-		private long getDownLength(string url)
+		private long getRemoteFileLength(string url)
 		{
 			try
 			{

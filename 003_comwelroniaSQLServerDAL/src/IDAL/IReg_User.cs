@@ -12,7 +12,7 @@ namespace com.welronia.IDAL
 		void Delete(int id);
 		int DoActive(com.welronia.Model.Sys_User model);
 		com.welronia.Model.Reg_User GetModelByID(int id);
-		com.welronia.Model.Reg_User GetModelByCode(string code);
+		com.welronia.Model.Reg_User GetModelByCode(string userName);
 		DataSet GetList();
 		DataSet GetList(int PageSize, int PageIndex, string strWhere);
 		int IsCanDoActive(string _appcode, int _user_type, string _user_id, string _checkcode, string _line_num);

@@ -21,32 +21,32 @@ namespace com.welronia.XML
         public string Get_Param_SmsAdd(User_Msg obj)
         {
             XmlNode root = null;
-            XmlNode n = null;
+            XmlNode userInfo = null;
             XmlElement xe1 = null;
             XmlElement xe2 = null;
             this.xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
             root = xmlDoc.SelectSingleNode(obj.Root);
             xe1 = xmlDoc.CreateElement("UserInfo");
             root.AppendChild(xe1);
-            n = root.SelectSingleNode("UserInfo");
+            userInfo = root.SelectSingleNode("UserInfo");
             xe1 = xmlDoc.CreateElement("AppCode");
             xe1.InnerXml = obj.AppCode;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("Key");
             xe1.InnerXml = obj.Key;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("Agent");
             xe1.InnerXml = obj.Agent;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("UserName");
             xe1.InnerXml = obj.User_ID;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("PassWord");
             xe1.InnerXml = obj.PassWord;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("ActionCode");
             xe1.InnerXml = obj.ActionCode;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
 
             xe1 = xmlDoc.CreateElement("MsgInfo");
             xe2 = xmlDoc.CreateElement("SmsType");//短信类型
@@ -75,33 +75,33 @@ namespace com.welronia.XML
         public string SingleSend(sendfax obj)
         {
             XmlNode root = null;
-            XmlNode n = null;
+            XmlNode userInfo = null;
             XmlElement xe1 = null;
             XmlElement xe2 = null;
-            int n1 = 0;
+            int count = 0;
             xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
             root = xmlDoc.SelectSingleNode(obj.Root);
             xe1 = xmlDoc.CreateElement("UserInfo");
             root.AppendChild(xe1);
-            n = root.SelectSingleNode("UserInfo");
+            userInfo = root.SelectSingleNode("UserInfo");
             xe1 = xmlDoc.CreateElement("AppCode");
             xe1.InnerXml = obj.AppCode;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("Key");
             xe1.InnerXml = obj.Key;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("Agent");
             xe1.InnerXml = obj.Agent;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("UserName");
             xe1.InnerXml = obj.USER_ID;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("PassWord");
             xe1.InnerXml = obj.PassWord;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("ActionCode");
             xe1.InnerXml = obj.ActionCode;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("FaxInfo");
             xe2 = xmlDoc.CreateElement("AppCode");
             xe2.InnerXml = obj.AppCode;
@@ -162,11 +162,11 @@ namespace com.welronia.XML
             xe1.AppendChild(xe2);    
             root.AppendChild(xe1);
 
-            n1 = obj.GetFileCount();
-            if (n1 > 0)
+            count = obj.GetFileCount();
+            if (count > 0)
             {
                 fax99file o = null;
-                for (int i = 0; i < n1; i++)
+                for (int i = 0; i < count; i++)
                 {
                     o = obj.GetFileItem(i);
                     xe1 = xmlDoc.CreateElement("FileInfo");
@@ -191,33 +191,33 @@ namespace com.welronia.XML
         public string MultiSend(sendfax obj)
         {
             XmlNode root = null;
-            XmlNode n = null;
+            XmlNode userInfo = null;
             XmlElement xe1 = null;
             XmlElement xe2 = null;
-            int n1 = 0;
+            int count = 0;
             xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
             root = xmlDoc.SelectSingleNode(obj.Root);
             xe1 = xmlDoc.CreateElement("UserInfo");
             root.AppendChild(xe1);
-            n = root.SelectSingleNode("UserInfo");
+            userInfo = root.SelectSingleNode("UserInfo");
             xe1 = xmlDoc.CreateElement("AppCode");
             xe1.InnerXml = obj.AppCode;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("Key");
             xe1.InnerXml = obj.Key;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("Agent");
             xe1.InnerXml = obj.Agent;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("UserName");
             xe1.InnerXml = obj.USER_ID;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("PassWord");
             xe1.InnerXml = obj.PassWord;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("ActionCode");
             xe1.InnerXml = obj.ActionCode;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("FaxInfo");
             xe2 = xmlDoc.CreateElement("AppCode");
             xe2.InnerXml = obj.AppCode;
@@ -279,11 +279,11 @@ namespace com.welronia.XML
             root.AppendChild(xe1);
            
 
-            n1 = obj.GetFileCount();
-            if (n1 > 0)
+            count = obj.GetFileCount();
+            if (count > 0)
             {
                 fax99file o = null;
-                for (int i = 0; i < n1; i++)
+                for (int i = 0; i < count; i++)
                 {
                     o = obj.GetFileItem(i);
                     xe1 = xmlDoc.CreateElement("FileInfo");
@@ -302,11 +302,11 @@ namespace com.welronia.XML
                     root.AppendChild(xe1);
                 }
             }
-            n1 = obj.GetTXLCount();
-            if (n1 > 0)
+            count = obj.GetTXLCount();
+            if (count > 0)
             {
                 txl o = null;
-                for (int i = 0; i < n1; i++)
+                for (int i = 0; i < count; i++)
                 {
                     o = obj.GetTXLItem(i);
                     xe1 = xmlDoc.CreateElement("TXLInfo");
@@ -335,32 +335,32 @@ namespace com.welronia.XML
         public string GetFaxStatus(sendfax obj)
         {
             XmlNode root = null;
-            XmlNode n = null;
+            XmlNode userInfo = null;
             XmlElement xe1 = null;
             XmlElement xe2 = null;
             this.xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
             root = xmlDoc.SelectSingleNode(obj.Root);
             xe1 = xmlDoc.CreateElement("UserInfo");
             root.AppendChild(xe1);
-            n = root.SelectSingleNode("UserInfo");
+            userInfo = root.SelectSingleNode("UserInfo");
             xe1 = xmlDoc.CreateElement("AppCode");
             xe1.InnerXml = obj.AppCode;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("Key");
             xe1.InnerXml = obj.Key;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("Agent");
             xe1.InnerXml = obj.Agent;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("UserName");
             xe1.InnerXml = obj.USER_ID;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("PassWord");
             xe1.InnerXml = obj.PassWord;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("ActionCode");
             xe1.InnerXml = obj.ActionCode;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("FaxInfo");
             xe2 = xmlDoc.CreateElement("AppCode");
             xe2.InnerXml = obj.AppCode;
@@ -383,32 +383,32 @@ namespace com.welronia.XML
         public string GetFaxRecvList(sendfax obj)
         {
             XmlNode root = null;
-            XmlNode n = null;
+            XmlNode userInfo = null;
             XmlElement xe1 = null;
             XmlElement xe2 = null;
             this.xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
             root = xmlDoc.SelectSingleNode(obj.Root);
             xe1 = xmlDoc.CreateElement("UserInfo");
             root.AppendChild(xe1);
-            n = root.SelectSingleNode("UserInfo");
+            userInfo = root.SelectSingleNode("UserInfo");
             xe1 = xmlDoc.CreateElement("AppCode");
             xe1.InnerXml = obj.AppCode;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("Key");
             xe1.InnerXml = obj.Key;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("Agent");
             xe1.InnerXml = obj.Agent;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("UserName");
             xe1.InnerXml = obj.USER_ID;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("PassWord");
             xe1.InnerXml = obj.PassWord;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("ActionCode");
             xe1.InnerXml = obj.ActionCode;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("FaxInfo");
             xe2 = xmlDoc.CreateElement("AppCode");
             xe2.InnerXml = obj.AppCode;
@@ -434,32 +434,32 @@ namespace com.welronia.XML
         public string GetFaxRecvItem(sendfax obj)
         {
             XmlNode root = null;
-            XmlNode n = null;
+            XmlNode userInfo = null;
             XmlElement xe1 = null;
             XmlElement xe2 = null;
             this.xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
             root = xmlDoc.SelectSingleNode(obj.Root);
             xe1 = xmlDoc.CreateElement("UserInfo");
             root.AppendChild(xe1);
-            n = root.SelectSingleNode("UserInfo");
+            userInfo = root.SelectSingleNode("UserInfo");
             xe1 = xmlDoc.CreateElement("AppCode");
             xe1.InnerXml = obj.AppCode;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("Key");
             xe1.InnerXml = obj.Key;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("Agent");
             xe1.InnerXml = obj.Agent;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("UserName");
             xe1.InnerXml = obj.USER_ID;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("PassWord");
             xe1.InnerXml = obj.PassWord;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("ActionCode");
             xe1.InnerXml = obj.ActionCode;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("FaxInfo");
             xe2 = xmlDoc.CreateElement("ID");
             xe2.InnerXml = obj.ID.ToString();
@@ -535,8 +535,8 @@ namespace com.welronia.XML
             XmlElement xe1 = null;
             XmlElement xe2 = null;
             int n = 0;
-            fax99file o1 = new fax99file();
-            int n1 = 0;
+            fax99file faxFile = new fax99file();
+            int fileSize = 0;
             xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
             root = xmlDoc.SelectSingleNode(obj.Root);
             n = obj.GetStsCount();
@@ -591,16 +591,16 @@ namespace com.welronia.XML
                 #region 读取文件
                 string fax_old = o.NewFaxFile.Split('.')[0];
 
-                o1.ScrName = GetFaxDirPath(@"D:\faxdir\" + o.Submit_Time.Substring(0, 4) + o.Submit_Time.Substring(5, 2) + @"\" + o.Submit_Time.Substring(8, 2) + @"\Send\" + fax_old + "_.tif");
+                faxFile.ScrName = GetFaxDirPath(@"D:\faxdir\" + o.Submit_Time.Substring(0, 4) + o.Submit_Time.Substring(5, 2) + @"\" + o.Submit_Time.Substring(8, 2) + @"\Send\" + fax_old + "_.tif");
 
-                o1.FileContent = com.welronia.file.FaxFile.GetFile(o1.ScrName, ref n1);//读取新文件
-                o1.FileSize = n1;
+                faxFile.FileContent = com.welronia.file.FaxFile.GetFile(faxFile.ScrName, ref fileSize);//读取新文件
+                faxFile.FileSize = fileSize;
 
                 xe2 = xmlDoc.CreateElement("FileContent");
-                xe2.InnerText = o1.FileContent;
+                xe2.InnerText = faxFile.FileContent;
                 xe1.AppendChild(xe2);
                 xe2 = xmlDoc.CreateElement("FileSize");
-                xe2.InnerText = o1.FileSize.ToString();
+                xe2.InnerText = faxFile.FileSize.ToString();
                 xe1.AppendChild(xe2);
                 root.AppendChild(xe1);
                 #endregion
@@ -760,32 +760,32 @@ namespace com.welronia.XML
         public string Get_Xml_UserPassWord(User_Pwd obj)
         {
             XmlNode root = null;
-            XmlNode n = null;
+            XmlNode userInfo = null;
             XmlElement xe1 = null;
             XmlElement xe2 = null;
             this.xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
             root = xmlDoc.SelectSingleNode(obj.Root);
             xe1 = xmlDoc.CreateElement("UserInfo");
             root.AppendChild(xe1);
-            n = root.SelectSingleNode("UserInfo");
+            userInfo = root.SelectSingleNode("UserInfo");
             xe1 = xmlDoc.CreateElement("AppCode");
             xe1.InnerXml = obj.AppCode;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("Key");
             xe1.InnerXml = obj.Key;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("Agent");
             xe1.InnerXml = obj.Agent;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("UserName");
             xe1.InnerXml = obj.User_ID;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("PassWord");
             xe1.InnerXml = obj.PassWord;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("ActionCode");
             xe1.InnerXml = obj.ActionCode;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("UserConfig");
             xe2 = xmlDoc.CreateElement("PassWord");
             xe2.InnerXml = obj.NewPwd;
@@ -796,32 +796,32 @@ namespace com.welronia.XML
         public string Get_Xml_UserSms(User_Sms obj)
         {
             XmlNode root = null;
-            XmlNode n = null;
+            XmlNode userInfo = null;
             XmlElement xe1 = null;
             XmlElement xe2 = null;
             this.xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
             root = xmlDoc.SelectSingleNode(obj.Root);
             xe1 = xmlDoc.CreateElement("UserInfo");
             root.AppendChild(xe1);
-            n = root.SelectSingleNode("UserInfo");
+            userInfo = root.SelectSingleNode("UserInfo");
             xe1 = xmlDoc.CreateElement("AppCode");
             xe1.InnerXml = obj.AppCode;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("Key");
             xe1.InnerXml = obj.Key;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("Agent");
             xe1.InnerXml = obj.Agent;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("UserName");
             xe1.InnerXml = obj.User_ID;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("PassWord");
             xe1.InnerXml = obj.PassWord;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("ActionCode");
             xe1.InnerXml = obj.ActionCode;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
 
             xe1 = xmlDoc.CreateElement("UserConfig");
             xe2 = xmlDoc.CreateElement("Mobile");
@@ -856,32 +856,32 @@ namespace com.welronia.XML
         public string Get_Xml_UserEmail(User_Email obj)
         {
             XmlNode root = null;
-            XmlNode n = null;
+            XmlNode userInfo = null;
             XmlElement xe1 = null;
             XmlElement xe2 = null;
             this.xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
             root = xmlDoc.SelectSingleNode(obj.Root);
             xe1 = xmlDoc.CreateElement("UserInfo");
             root.AppendChild(xe1);
-            n = root.SelectSingleNode("UserInfo");
+            userInfo = root.SelectSingleNode("UserInfo");
             xe1 = xmlDoc.CreateElement("AppCode");
             xe1.InnerXml = obj.AppCode;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("Key");
             xe1.InnerXml = obj.Key;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("Agent");
             xe1.InnerXml = obj.Agent;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("UserName");
             xe1.InnerXml = obj.User_ID;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("PassWord");
             xe1.InnerXml = obj.PassWord;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("ActionCode");
             xe1.InnerXml = obj.ActionCode;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
 
             xe1 = xmlDoc.CreateElement("UserConfig");
             xe2 = xmlDoc.CreateElement("Email");
@@ -899,32 +899,32 @@ namespace com.welronia.XML
         public string Get_Xml_UserInfo(User_Info obj)
         {
             XmlNode root = null;
-            XmlNode n = null;
+            XmlNode userInfo = null;
             XmlElement xe1 = null;
             XmlElement xe2 = null;
             this.xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><" + obj.Root + "></" + obj.Root + ">");
             root = xmlDoc.SelectSingleNode(obj.Root);
             xe1 = xmlDoc.CreateElement("UserInfo");
             root.AppendChild(xe1);
-            n = root.SelectSingleNode("UserInfo");
+            userInfo = root.SelectSingleNode("UserInfo");
             xe1 = xmlDoc.CreateElement("AppCode");
             xe1.InnerXml = obj.AppCode;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("Key");
             xe1.InnerXml = obj.Key;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("Agent");
             xe1.InnerXml = obj.Agent;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("UserName");
             xe1.InnerXml = obj.User_ID;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("PassWord");
             xe1.InnerXml = obj.PassWord;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
             xe1 = xmlDoc.CreateElement("ActionCode");
             xe1.InnerXml = obj.ActionCode;
-            n.AppendChild(xe1);
+            userInfo.AppendChild(xe1);
 
             xe1 = xmlDoc.CreateElement("UserConfig");
             xe2 = xmlDoc.CreateElement("UserNames");
@@ -981,147 +981,147 @@ namespace com.welronia.XML
         public string Get_Xml_UserInfo(UserInfo obj, string actioncode)
         {
             XmlNode root = null;
-            XmlNode n = null;
+            XmlNode userInfo = null;
             XmlElement xe1 = null;
             this.xmlDoc.LoadXml("<?xml version=\"1.0\" encoding=\"utf-8\" ?><DataInfo></DataInfo>");
             root = xmlDoc.SelectSingleNode("DataInfo");
             xe1 = xmlDoc.CreateElement("UserInfo");
             root.AppendChild(xe1);
-            n = root.SelectSingleNode("UserInfo");
+            userInfo = root.SelectSingleNode("UserInfo");
             switch (actioncode)
             {
                 
                 case ActionCodes.Login:
                     xe1 = xmlDoc.CreateElement("User_ID");
                     xe1.InnerXml = obj.User_ID.ToString();
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("UserType");
                     xe1.InnerXml = obj.UserType.ToString();
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("AreaID");
                     xe1.InnerXml = obj.AreaID.ToString();
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("FaxNum");
                     xe1.InnerXml = obj.FaxNum.ToString();
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("FaxNum_EX");
                     xe1.InnerXml = obj.FaxNum_EX.ToString();
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("OpenDate");
                     xe1.InnerXml = obj.OpenDate.ToString();
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("EndDate");
                     xe1.InnerXml = obj.EndDate.ToString();
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("MobileNum");
                     xe1.InnerXml = obj.MobileNum.ToString();
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("Email");
                     xe1.InnerXml = obj.Email.ToString();
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("Tel_Num");
                     xe1.InnerXml = obj.Tel_Num.ToString();
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("Address");
                     xe1.InnerXml = obj.Address.ToString();
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("Total_Recharge_Value");
                     xe1.InnerXml = obj.Total_Recharge_Value.ToString();
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("Balance");
                     xe1.InnerXml = obj.Balance.ToString();
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("TOTAL_USED_VALUE");
                     xe1.InnerXml = obj.TOTAL_USED_VALUE.ToString();
-                    n.AppendChild(xe1);
-                    root.AppendChild(n);
+                    userInfo.AppendChild(xe1);
+                    root.AppendChild(userInfo);
                     break;
                 case ActionCodes.Balance:
                     xe1 = xmlDoc.CreateElement("Balance");
                     xe1.InnerXml = obj.Balance.ToString();
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("Freeze");
                     xe1.InnerXml = obj.Freeze.ToString();
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("UserNames");
                     xe1.InnerXml = obj.True_Name;
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("Total_Recharge_Value");
                     xe1.InnerXml = obj.Total_Recharge_Value.ToString();
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("Total_Recharge_Value");
                     xe1.InnerXml = obj.Total_Recharge_Value.ToString();
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     root.AppendChild(xe1);
                     break;
                 case ActionCodes.PersonalInfo:
                     xe1 = xmlDoc.CreateElement("Sender");
                     xe1.InnerXml = obj.Sender;
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("SenderCompany");
                     xe1.InnerXml = obj.SenderCompany;
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("UserNames");
                     xe1.InnerXml = obj.True_Name;
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("Tel");
                     xe1.InnerXml = obj.Tel_Num;
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("MobileNum");
                     xe1.InnerXml = obj.MobileNum;
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("Email");
                     xe1.InnerXml = obj.Email;
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("City");
                     xe1.InnerXml = obj.City;
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("PostCord");
                     xe1.InnerXml = obj.PostCord;
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("Address");
                     xe1.InnerXml = obj.Address;
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("Company");
                     xe1.InnerXml = obj.Company;
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("UserCode1");
                     xe1.InnerXml = obj.UserCode1;
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("UserCode2");
                     xe1.InnerXml = obj.UserCode2;
-                    n.AppendChild(xe1);
-                    root.AppendChild(n);
+                    userInfo.AppendChild(xe1);
+                    root.AppendChild(userInfo);
                     break;
                 case ActionCodes.SmsSettings:
                     xe1 = xmlDoc.CreateElement("Mobile");
                     xe1.InnerXml = obj.MobileNum;
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("Flag1");
                     xe1.InnerXml = obj.Flag1.ToString();
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("Flag2");
                     xe1.InnerXml = obj.Flag2.ToString();
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("Flag3");
                     xe1.InnerXml = obj.Flag3.ToString();
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("Flag4");
                     xe1.InnerXml = obj.Flag4.ToString();
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("Flag5");
                     xe1.InnerXml = obj.Flag5.ToString();
-                    n.AppendChild(xe1);
-                    root.AppendChild(n);
+                    userInfo.AppendChild(xe1);
+                    root.AppendChild(userInfo);
                     break;
                 case ActionCodes.EmailSettings:
                     xe1 = xmlDoc.CreateElement("ClsID");
                     xe1.InnerXml = obj.Email_Need.ToString();
-                    n.AppendChild(xe1);
+                    userInfo.AppendChild(xe1);
                     xe1 = xmlDoc.CreateElement("Email");
                     xe1.InnerXml = obj.Email;
-                    n.AppendChild(xe1);
-                    root.AppendChild(n);
+                    userInfo.AppendChild(xe1);
+                    root.AppendChild(userInfo);
                     break;
             }
             return this.xmlDoc.OuterXml;

@@ -97,9 +97,9 @@ namespace com.welronia.fax
 		private string _root="DataInfo";
 
 		//文件
-		private ArrayList al=new ArrayList();
-		private ArrayList altxl=new ArrayList();
-		private ArrayList alsts=new ArrayList();//记录状态
+		private ArrayList _files=new ArrayList();
+		private ArrayList _addressEntries=new ArrayList();
+		private ArrayList _statuses=new ArrayList();//记录状态
 
 		//成员属性
 		public string downfile
@@ -434,7 +434,7 @@ namespace com.welronia.fax
 		{
 			try 
 			{
-				return (fax99file)al[index];
+				return (fax99file)_files[index];
 			}
 			catch 
 			{
@@ -448,12 +448,12 @@ namespace com.welronia.fax
 		/// </summary>
 		public void SetFileItem(fax99file Item) 
 		{
-			al.Add(Item);
+			_files.Add(Item);
 		}
 
 		public int GetFileCount() 
 		{
-			return al.Count;
+			return _files.Count;
 		}
 
 		/// <summary>
@@ -463,7 +463,7 @@ namespace com.welronia.fax
 		{
 			try 
 			{
-				return (txl)altxl[index];
+				return (txl)_addressEntries[index];
 			}
 			catch 
 			{
@@ -473,12 +473,12 @@ namespace com.welronia.fax
 		
 		public void SetTXLItem(txl Item) 
 		{
-			altxl.Add(Item);
+			_addressEntries.Add(Item);
 		}
 
 		public int GetTXLCount() 
 		{
-			return altxl.Count;
+			return _addressEntries.Count;
 		}
 
 		/// <summary>
@@ -488,7 +488,7 @@ namespace com.welronia.fax
 		{
 			try 
 			{
-				return (StatusInfo)alsts[index];
+				return (StatusInfo)_statuses[index];
 			}
 			catch 
 			{
@@ -498,12 +498,12 @@ namespace com.welronia.fax
 		
 		public void SetStsItem(StatusInfo Item) 
 		{
-			alsts.Add(Item);
+			_statuses.Add(Item);
 		}
 
 		public int GetStsCount() 
 		{
-			return alsts.Count;
+			return _statuses.Count;
 		}
 	}
 	

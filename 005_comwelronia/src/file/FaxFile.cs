@@ -22,11 +22,11 @@ namespace com.welronia.file
 				System.IO.FileStream mstream = System.IO.File.OpenRead(filename);
 				// The cast to int allows files only up to int.MaxValue bytes.
 				filesize=(int) mstream.Length;
-				System.IO.BinaryReader b = new System.IO.BinaryReader(mstream);  
+				System.IO.BinaryReader reader = new System.IO.BinaryReader(mstream);  
     
 				// Read the page into a field. 
-				filestrem = System.Convert.ToBase64String(b.ReadBytes((int) mstream.Length),0,filesize);
-				b.Close();
+				filestrem = System.Convert.ToBase64String(reader.ReadBytes((int) mstream.Length),0,filesize);
+				reader.Close();
 				mstream.Close();
 				return filestrem;
 			}
@@ -48,8 +48,8 @@ namespace com.welronia.file
 			//生成文件
 			try 
 			{
-				System.IO.FileInfo dfn=new System.IO.FileInfo(filename);
-				dfn.Delete();
+				System.IO.FileInfo oldFile=new System.IO.FileInfo(filename);
+				oldFile.Delete();
 				fs = System.IO.File.Open(filename,System.IO.FileMode.Create,System.IO.FileAccess.Write);
 				fs.Write(System.Convert.FromBase64String(filecontent), 0, filesize);
 				fs.Close();
