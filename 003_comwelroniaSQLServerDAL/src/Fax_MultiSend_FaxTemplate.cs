@@ -68,8 +68,8 @@ namespace com.welronia.SQLServerDAL
 
                                         };
             // Looked up before the parameters are filled because CALLER_NUM and SEND_VOICE are
-            // taken from it. If GetModel returns null for an unknown USER_ID, lines 69 and 81
-            // throw NullReferenceException.
+            // taken from it. If GetModel returns null for an unknown USER_ID, the CALLER_NUM and
+            // SEND_VOICE assignments below throw NullReferenceException.
             userModel = userDal.GetModel(model.USER_ID);
            // ID is output-only. Its value is set by UP_Fax_MultiSend_AddTemplate and read back
            // after the call.
