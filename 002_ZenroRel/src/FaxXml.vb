@@ -352,7 +352,7 @@ Namespace Global.Fax99XML
         ''' <summary>
         ''' Fills a request's header with the logged-in account and the action.
         ''' </summary>
-        Private Sub SetHeader(ByVal obj As [mybase], ByVal aAction As String)
+        Private Sub SetHeader(ByVal obj As RequestBase, ByVal aAction As String)
             obj.User_ID = Gv.UserId
             obj.PassWord = Gv.Passwd
             obj.ActionCode = aAction

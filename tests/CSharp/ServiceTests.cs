@@ -101,10 +101,10 @@ public class ServiceTests : IDisposable
     {
         Open("bob", "pw", "55501234");
         YtFaxClientService svc = new YtFaxClientService();
-        DataSet login = ErrInfo.XlmToDataSet(svc.YtDoAction(Request("bob", "pw", ActionCodes.Login)));
+        DataSet login = ErrInfo.XmlToDataSet(svc.YtDoAction(Request("bob", "pw", ActionCodes.Login)));
         Assert.Equal("bob", login.Tables["UserInfo"].Rows[0]["User_ID"]);
         Assert.Equal("55501234", login.Tables["UserInfo"].Rows[0]["FaxNum"]);
-        DataSet balance = ErrInfo.XlmToDataSet(svc.YtDoAction(Request("bob", "pw", ActionCodes.Balance)));
+        DataSet balance = ErrInfo.XmlToDataSet(svc.YtDoAction(Request("bob", "pw", ActionCodes.Balance)));
         Assert.Equal("0", balance.Tables["UserInfo"].Rows[0]["Balance"]);
     }
 
@@ -121,7 +121,7 @@ public class ServiceTests : IDisposable
         Assert.Equal("13800000000", info.MobileNum);
         Assert.Equal(1, info.Flag5);
         Assert.Equal("c@example.org", info.Email);
-        DataSet sms = ErrInfo.XlmToDataSet(new RenlaTor().Get_Xml_UserInfo(info, ActionCodes.SmsSettings));
+        DataSet sms = ErrInfo.XmlToDataSet(new RenlaTor().Get_Xml_UserInfo(info, ActionCodes.SmsSettings));
         Assert.Equal("1", sms.Tables["UserInfo"].Rows[0]["Flag5"]);
         com.welronia.Model.Sys_User_BlackBook black = new com.welronia.Model.Sys_User_BlackBook();
         black.User_ID = "carol";
@@ -151,7 +151,7 @@ public class ServiceTests : IDisposable
         req.PassWord = "pw";
         req.ActionCode = ActionCodes.FaxStatus;
         req.BatchNo = "B1";
-        DataRow row = ErrInfo.XlmToDataSet(new YtFaxClientService().YtDoAction(new RenlaTor().GetFaxStatus(req))).Tables["FaxInfo"].Rows[0];
+        DataRow row = ErrInfo.XmlToDataSet(new YtFaxClientService().YtDoAction(new RenlaTor().GetFaxStatus(req))).Tables["FaxInfo"].Rows[0];
         Assert.Equal("2", row["Send_Status"]);
         Assert.Equal("3", row["Sent_Pages"]);
     }
@@ -229,7 +229,7 @@ public class ServiceTests : IDisposable
             fax.SetTXLItem(t);
         }
         YtFaxClientService svc = new YtFaxClientService();
-        fax.BatchNo = ErrInfo.XlmToDataSet(svc.YtDoAction(new RenlaTor().MultiSend(fax))).Tables["FaxInfo"].Rows[0]["BatchNo"].ToString();
+        fax.BatchNo = ErrInfo.XmlToDataSet(svc.YtDoAction(new RenlaTor().MultiSend(fax))).Tables["FaxInfo"].Rows[0]["BatchNo"].ToString();
         Fax_Send bll = new Fax_Send();
         DataRowCollection items = bll.GetTranFileListByServerIP("127.0.0.1").Tables[0].Rows;
         Assert.Equal(2, items.Count);
@@ -239,7 +239,7 @@ public class ServiceTests : IDisposable
         Assert.Equal(file, bll.GetWaitSendListByServerIP("127.0.0.1").Tables[0].Rows[0]["FAX_FILE"]);
         Assert.Equal(1, bll.SetTranSendStatus(file));
         fax.ActionCode = ActionCodes.FaxStatus;
-        DataRowCollection states = ErrInfo.XlmToDataSet(svc.YtDoAction(new RenlaTor().GetFaxStatus(fax))).Tables["FaxInfo"].Rows;
+        DataRowCollection states = ErrInfo.XmlToDataSet(svc.YtDoAction(new RenlaTor().GetFaxStatus(fax))).Tables["FaxInfo"].Rows;
         Assert.Equal("1", states[0]["Send_Status"]);
         Assert.Equal("0", states[1]["Send_Status"]);
     }
@@ -313,7 +313,7 @@ public class ServiceTests : IDisposable
         req.PassWord = "pw";
         req.ActionCode = ActionCodes.RecvItem;
         req.ID = 1;
-        DataSet item = ErrInfo.XlmToDataSet(new YtFaxClientService().YtDoAction(new RenlaTor().GetFaxRecvItem(req)));
+        DataSet item = ErrInfo.XmlToDataSet(new YtFaxClientService().YtDoAction(new RenlaTor().GetFaxRecvItem(req)));
         Assert.Equal("SUkqAA==", item.Tables["FaxInfo"].Rows[0]["FileContent"]);
         Assert.Single(bll.Get_Fax99Clinet_RecvFaxList("fred", "", "", 2).Tables[0].Rows);
         com.welronia.Model.Sys_User_BlackBook black = new com.welronia.Model.Sys_User_BlackBook();
@@ -349,9 +349,9 @@ public class ServiceTests : IDisposable
         Assert.Null(new Fax_Send().GetSingleFaxInfo("", "", "", "", 1, ref err));
         Assert.Equal("201", err);
         YtFaxClientService svc = new YtFaxClientService();
-        DataSet unknown = ErrInfo.XlmToDataSet(svc.YtDoAction(Request("nobody", "pw", ActionCodes.Login)));
+        DataSet unknown = ErrInfo.XmlToDataSet(svc.YtDoAction(Request("nobody", "pw", ActionCodes.Login)));
         Assert.Equal("212", unknown.Tables["ErrInfo"].Rows[0]["Code"]);
-        DataSet empty = ErrInfo.XlmToDataSet(svc.YtDoAction(Request("", "", ActionCodes.Login)));
+        DataSet empty = ErrInfo.XmlToDataSet(svc.YtDoAction(Request("", "", ActionCodes.Login)));
         Assert.Equal("201", empty.Tables["ErrInfo"].Rows[0]["Code"]);
     }
 
@@ -378,7 +378,7 @@ public class ServiceTests : IDisposable
         HttpListener host = WebServiceHost.Program.Start("http://127.0.0.1:" + port + "/");
         try
         {
-            DataSet login = ErrInfo.XlmToDataSet(Post(url, Request("hank", "pw", ActionCodes.Login)));
+            DataSet login = ErrInfo.XmlToDataSet(Post(url, Request("hank", "pw", ActionCodes.Login)));
             Assert.Equal("55503333", login.Tables["UserInfo"].Rows[0]["FaxNum"]);
 
             string src = Path.GetTempFileName();
@@ -394,7 +394,7 @@ public class ServiceTests : IDisposable
             f.FileContent = FaxFile.GetFile(src, ref size);
             f.FileSize = size;
             fax.SetFileItem(f);
-            DataSet sent = ErrInfo.XlmToDataSet(Post(url, new RenlaTor().SingleSend(fax)));
+            DataSet sent = ErrInfo.XmlToDataSet(Post(url, new RenlaTor().SingleSend(fax)));
             Assert.Equal("100", sent.Tables["ErrInfo"].Rows[0]["Code"]);
             Assert.Equal("0", sent.Tables["FaxInfo"].Rows[0]["Send_Status"]);
             File.Delete(src);

@@ -45,7 +45,7 @@ namespace com.welronia.XML
 		/// Returns null if the XML cannot be parsed, so callers must check for null. DTDs are
 		/// ignored and no external resolver is used, so external entities are never fetched.
 		/// </summary>
-		public static DataSet XlmToDataSet(string _xml) 
+		public static DataSet XmlToDataSet(string _xml) 
 		{
 			DataSet ds=new DataSet();
 			try 

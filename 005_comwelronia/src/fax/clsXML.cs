@@ -720,7 +720,7 @@ namespace com.welronia.fax
 	/// Shared request fields for the user account messages. Root and Key use the same defaults as
 	/// in sendfax: "DataInfo" and a single space.
 	/// </summary>
-	public class mybase
+	public class RequestBase
 	{
 		private string _appcode="";
 		private string _agent="";
@@ -730,7 +730,7 @@ namespace com.welronia.fax
 		private string _root="DataInfo";
 		private string _key=" ";
 
-		public mybase()
+		public RequestBase()
 		{
 
 		}
@@ -772,7 +772,7 @@ namespace com.welronia.fax
 		}
 	}
 
-	public class User_Pwd:mybase
+	public class User_Pwd:RequestBase
 	{
         private string _newpwd="";
 		
@@ -788,7 +788,7 @@ namespace com.welronia.fax
 		}
 	}
 
-	public class User_Email:mybase
+	public class User_Email:RequestBase
 	{
 		private string _clsid="";
 		private string _email="";
@@ -810,7 +810,7 @@ namespace com.welronia.fax
 		}
 	}
 
-	public class User_Sms:mybase
+	public class User_Sms:RequestBase
 	{
 		private string _flag1="0";
 		private string _flag2="0";
@@ -862,7 +862,7 @@ namespace com.welronia.fax
 		}
 	}
 
-	public class User_Info:mybase
+	public class User_Info:RequestBase
 	{
 		private string _sender="";
 		private string _sendercompany="";
@@ -943,7 +943,7 @@ namespace com.welronia.fax
 		}
 	}
 	
-	public class User_Msg:mybase
+	public class User_Msg:RequestBase
 	{
 		private string _smstype="0";
 		private string _mobile="";
