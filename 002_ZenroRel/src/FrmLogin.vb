@@ -60,7 +60,7 @@ Public Class FrmLogin
         txtpasswd.Text = ""
     End Sub
 
-    Private Sub uid_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtuser_id.TextChanged
+    Private Sub txtuser_id_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtuser_id.TextChanged
 
     End Sub
 

@@ -74,7 +74,7 @@ Partial Public Class FrmMDIView
     ''' Deleting only sets delete_mark=1, so the row stays in the table. The main window's node and
     ''' list are refreshed before this form closes. Any SelType other than "send" updates recvfax.
     ''' </summary>
-    Private Sub SaveAsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmDelete.Click
+    Private Sub tsmDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmDelete.Click
         Dim SqlStr As String
 
         If SRec.SelType = "send" Then
@@ -93,7 +93,7 @@ Partial Public Class FrmMDIView
 
     End Sub
 
-    Private Sub ExitToolsStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmExit.Click
+    Private Sub tsmExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmExit.Click
         Me.Close()
     End Sub
 
@@ -814,13 +814,13 @@ Partial Public Class FrmMDIView
         End If
     End Sub
 
-    Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbResend.Click
+    Private Sub tsbResend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbResend.Click
         If MessageBox.Show("您确定要重发该记录吗？", MSGBOXTITLE, MessageBoxButtons.OKCancel) = DialogResult.OK Then
             FaxCls.InsertSendfaxResend(SRec.SelFaxFile)
         End If
     End Sub
 
-    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbForwardSend.Click
+    Private Sub tsbForwardSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbForwardSend.Click
         frmForwardFax.StartPosition = FormStartPosition.CenterScreen
         frmForwardFax.ShowDialog()
     End Sub
@@ -856,7 +856,7 @@ Partial Public Class FrmMDIView
     ''' Same behaviour as the File menu delete: the record is only marked and the list refreshed,
     ''' then the form closes.
     ''' </summary>
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDelete.Click
+    Private Sub tsbDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDelete.Click
         Dim SqlStr As String
 
         If SRec.SelType = "send" Then
@@ -885,7 +885,7 @@ Partial Public Class FrmMDIView
     ''' Opens the per-recipient detail dialog. Load makes this button visible only for sends with
     ''' more than one row.
     ''' </summary>
-    Private Sub ToolStripButton1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDetail.Click
+    Private Sub tsbDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDetail.Click
         FrmMSendFaxInfo.StartPosition = FormStartPosition.CenterScreen
         FrmMSendFaxInfo.ShowDialog()
     End Sub

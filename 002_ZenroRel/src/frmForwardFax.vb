@@ -398,7 +398,7 @@ Public Class frmForwardFax
         Me.Panel1.Visible = False
         ' The designer puts Panel2 at Y=113 with Panel1 open, and 113 - 34 = 79 is its collapsed
         ' position. If cbHead was checked, clearing it above already moved Panel2 to 79 through
-        ' ChkHead_CheckedChanged, so this test stops a second shift.
+        ' cbHead_CheckedChanged, so this test stops a second shift.
         If Me.Panel2.Location.Y = 113 Then
             Dim artpoint As Point
             artpoint.X = Me.Panel2.Location.X
@@ -456,7 +456,7 @@ Public Class frmForwardFax
     ''' Moves Panel2 down or up by Panel1's height (34) so the timing row stays below the header
     ''' fields.
     ''' </summary>
-    Private Sub ChkHead_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbHead.CheckedChanged
+    Private Sub cbHead_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbHead.CheckedChanged
         Dim artpoint As Point
         If Me.cbHead.Checked = False Then
             Me.Panel1.Visible = False

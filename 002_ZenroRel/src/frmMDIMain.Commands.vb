@@ -36,7 +36,7 @@ Partial Public Class frmMDIMain
     End Sub
 
     ' Handle a click on a ColumnHeader to sort the ListView.
-    Private Sub FileListView_ColumnClick(ByVal o As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles listView1.ColumnClick
+    Private Sub listView1_ColumnClick(ByVal o As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles listView1.ColumnClick
         ' Determine whether the column is the same as the last column
         ' clicked.
         If e.Column <> sortColumn Then
@@ -587,7 +587,7 @@ Partial Public Class frmMDIMain
         End Try
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butret180.Click
+    Private Sub Butret180_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butret180.Click
         Try
             ' RotateFlip changes the bitmap in place. Assigning it back and calling Refresh makes
             ' the box redraw. With no image loaded, the cast or rotate fails and the click is
@@ -601,7 +601,7 @@ Partial Public Class frmMDIMain
         End Try
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butret90.Click
+    Private Sub Butret90_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butret90.Click
         Try
             Dim image As Bitmap = CType(picImage.Image, Bitmap)
             ' A 90-degree turn swaps width and height, so the fitted size may no longer match

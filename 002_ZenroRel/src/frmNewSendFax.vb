@@ -645,11 +645,11 @@ Public Class frmNewSendFax
         Refresh()
     End Sub
 
-    Private Sub TextBoxTarget_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNum1.KeyUp
+    Private Sub txtNum1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNum1.KeyUp
 
     End Sub
 
-    Private Sub TextBoxTarget_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNum1.TextChanged
+    Private Sub txtNum1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNum1.TextChanged
     End Sub
     Function CheckInput() As Boolean
         Dim strDestSendTime As Date = Me.DateTimePickerDay.Value
