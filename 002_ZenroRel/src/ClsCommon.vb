@@ -21,7 +21,7 @@ Public Class ClsCommon
     ''' <summary>
     ''' True when the text fits in aMax bytes of the system's code page.
     ''' </summary>
-    Public Shared Function IsTooLong(ByVal aStr As String, ByVal aMax As Integer) As Boolean
+    Public Shared Function FitsInBytes(ByVal aStr As String, ByVal aMax As Integer) As Boolean
         Return System.Text.Encoding.Default.GetByteCount(aStr) <= aMax
     End Function
 End Class

@@ -211,42 +211,42 @@ Public Class FrmPrintSend
                 End If
             End If
 
-            ' A False result is treated as over the limit.
-            If ClsCommon.IsTooLong(txtHeader.Text, 30) = False Then
+            ' FitsInBytes gives False when the text is over the limit.
+            If ClsCommon.FitsInBytes(txtHeader.Text, 30) = False Then
                 MessageBox.Show("页眉超出最大长度！", MsgTitle, MessageBoxButtons.OK)
                 Return False
             End If
 
 
-            If ClsCommon.IsTooLong(txtFooter.Text, 30) = False Then
+            If ClsCommon.FitsInBytes(txtFooter.Text, 30) = False Then
                 MessageBox.Show("页脚超出最大长度！", MsgTitle, MessageBoxButtons.OK)
                 Return False
             End If
             If cbCoverPage.Checked Then
-                If ClsCommon.IsTooLong(txtSender.Text, 30) = False Then
+                If ClsCommon.FitsInBytes(txtSender.Text, 30) = False Then
                     MessageBox.Show("发件人超出最大长度！", MsgTitle, MessageBoxButtons.OK)
                     Return False
                 End If
 
-                If ClsCommon.IsTooLong(txtSendComp.Text, 30) = False Then
+                If ClsCommon.FitsInBytes(txtSendComp.Text, 30) = False Then
                     MessageBox.Show("发件人单位超出最大长度！", MsgTitle, MessageBoxButtons.OK)
                     Return False
                 End If
-                If ClsCommon.IsTooLong(txtSubject.Text, 30) = False Then
+                If ClsCommon.FitsInBytes(txtSubject.Text, 30) = False Then
                     MessageBox.Show("主题超出最大长度！", MsgTitle, MessageBoxButtons.OK)
                     Return False
                 End If
-                If ClsCommon.IsTooLong(txtRecvier.Text, 30) = False Then
+                If ClsCommon.FitsInBytes(txtRecvier.Text, 30) = False Then
                     MessageBox.Show("接收人超出最大长度！", MsgTitle, MessageBoxButtons.OK)
                     Return False
                 End If
 
-                If ClsCommon.IsTooLong(txtRecvComp.Text, 30) = False Then
+                If ClsCommon.FitsInBytes(txtRecvComp.Text, 30) = False Then
                     MessageBox.Show("接收人单位超出最大长度！", MsgTitle, MessageBoxButtons.OK)
                     Return False
                 End If
 
-                If ClsCommon.IsTooLong(txtRecvFax.Text, 30) = False Then
+                If ClsCommon.FitsInBytes(txtRecvFax.Text, 30) = False Then
                     MessageBox.Show("传真号超出最大长度！", MsgTitle, MessageBoxButtons.OK)
                     Return False
                 End If
@@ -297,7 +297,7 @@ Public Class FrmPrintSend
 
             ' This check runs after the button is disabled, so it re-enables the button and resets
             ' the cursor itself before leaving.
-            If ClsCommon.IsTooLong(userFile, 80) = False Then
+            If ClsCommon.FitsInBytes(userFile, 80) = False Then
                 btnSend.Enabled = True
                 Me.Cursor = Cursors.Default
                 MessageBox.Show("文件名超长，请重命名！", MsgTitle, MessageBoxButtons.OK)

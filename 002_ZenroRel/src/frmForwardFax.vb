@@ -156,11 +156,11 @@ Public Class frmForwardFax
                 ' Limits are in bytes of the system ANSI code page, not characters.
                 ' TxtSend.MaxLength = 30 counts characters, so for double-byte text this check is
                 ' the tighter one.
-                If Not ByteSubString(Me.TxtSend.Text, 30) Then
+                If Not FitsInBytes(Me.TxtSend.Text, 30) Then
                     MessageBox.Show("页眉超长！", MSGBOXTITLE, MessageBoxButtons.OK)
                     Return False
                 End If
-                If Not ByteSubString(Me.TxtRecv.Text, 30) Then
+                If Not FitsInBytes(Me.TxtRecv.Text, 30) Then
                     MessageBox.Show("页脚超长！", MSGBOXTITLE, MessageBoxButtons.OK)
                     Return False
                 End If
@@ -168,11 +168,11 @@ Public Class frmForwardFax
             End If
             ' The cover fax number is validated only when non-empty, so a blank one is allowed.
             If Me.CheckBox1.Checked Then
-                If Not ByteSubString(Me.TextBox1.Text, 30) Then
+                If Not FitsInBytes(Me.TextBox1.Text, 30) Then
                     MessageBox.Show("接收人超长！", MSGBOXTITLE, MessageBoxButtons.OK)
                     Return False
                 End If
-                If Not ByteSubString(Me.TextBox2.Text, 30) Then
+                If Not FitsInBytes(Me.TextBox2.Text, 30) Then
                     MessageBox.Show("传真号超长！", MSGBOXTITLE, MessageBoxButtons.OK)
                     Return False
                 End If
@@ -181,19 +181,19 @@ Public Class frmForwardFax
                     Return False
                 End If
 
-                If Not ByteSubString(Me.TextBox3.Text, 30) Then
+                If Not FitsInBytes(Me.TextBox3.Text, 30) Then
                     MessageBox.Show("接收人单位超长！", MSGBOXTITLE, MessageBoxButtons.OK)
                     Return False
                 End If
-                If Not ByteSubString(Me.TextBox4.Text, 30) Then
+                If Not FitsInBytes(Me.TextBox4.Text, 30) Then
                     MessageBox.Show("发件人超长！", MSGBOXTITLE, MessageBoxButtons.OK)
                     Return False
                 End If
-                If Not ByteSubString(Me.TextBox5.Text, 30) Then
+                If Not FitsInBytes(Me.TextBox5.Text, 30) Then
                     MessageBox.Show("发件人单位超长！", MSGBOXTITLE, MessageBoxButtons.OK)
                     Return False
                 End If
-                If Not ByteSubString(Me.TextBox6.Text, 30) Then
+                If Not FitsInBytes(Me.TextBox6.Text, 30) Then
                     MessageBox.Show("主题超长！", MSGBOXTITLE, MessageBoxButtons.OK)
                     Return False
                 End If
@@ -212,7 +212,7 @@ Public Class frmForwardFax
     ''' double-byte code page, 15 CJK characters take 30 bytes and pass, 16 take 32 and fail, and
     ''' "abc" takes 3. Leading and trailing spaces are not counted.
     ''' </summary>
-    Private Function ByteSubString(ByVal strInput As String, ByVal length As Integer) As Boolean
+    Private Function FitsInBytes(ByVal strInput As String, ByVal length As Integer) As Boolean
         Dim len1 As Integer
         len1 = System.Text.Encoding.Default.GetByteCount(strInput.Trim)
         If len1 > length Then

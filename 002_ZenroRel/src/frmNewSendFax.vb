@@ -335,21 +335,21 @@ Public Class frmNewSendFax
                 ' double-byte code page such as GBK a Chinese character takes 2 bytes, so 15
                 ' characters reach the 30-byte limit. MaxLength = 30 caps characters only, so 30
                 ' Chinese characters (60 bytes) are rejected here.
-                If ByteSubString(txtHeader.Text, 30) = False Then
+                If FitsInBytes(txtHeader.Text, 30) = False Then
                     MessageBox.Show("页眉超长！", MSGBOXTITLE, MessageBoxButtons.OK)
                     Return False
                 End If
-                If ByteSubString(txtFooter.Text, 30) = False Then
+                If FitsInBytes(txtFooter.Text, 30) = False Then
                     MessageBox.Show("页脚超长！", MSGBOXTITLE, MessageBoxButtons.OK)
                     Return False
                 End If
             End If
             If CheckBox1.Checked = True Then
-                If ByteSubString(TextBox1.Text, 30) = False Then
+                If FitsInBytes(TextBox1.Text, 30) = False Then
                     MessageBox.Show("接收人超长！", MSGBOXTITLE, MessageBoxButtons.OK)
                     Return False
                 End If
-                If ByteSubString(TextBox2.Text, 30) = False Then
+                If FitsInBytes(TextBox2.Text, 30) = False Then
                     MessageBox.Show("传真号超长！", MSGBOXTITLE, MessageBoxButtons.OK)
                     Return False
                 End If
@@ -358,19 +358,19 @@ Public Class frmNewSendFax
                     MessageBox.Show("传真号不合法！", MSGBOXTITLE, MessageBoxButtons.OK)
                     Return False
                 End If
-                If ByteSubString(TextBox3.Text, 30) = False Then
+                If FitsInBytes(TextBox3.Text, 30) = False Then
                     MessageBox.Show("接收人单位超长！", MSGBOXTITLE, MessageBoxButtons.OK)
                     Return False
                 End If
-                If ByteSubString(TextBox4.Text, 30) = False Then
+                If FitsInBytes(TextBox4.Text, 30) = False Then
                     MessageBox.Show("发件人超长！", MSGBOXTITLE, MessageBoxButtons.OK)
                     Return False
                 End If
-                If ByteSubString(TextBox5.Text, 30) = False Then
+                If FitsInBytes(TextBox5.Text, 30) = False Then
                     MessageBox.Show("发件人单位超长！", MSGBOXTITLE, MessageBoxButtons.OK)
                     Return False
                 End If
-                If ByteSubString(TextBox6.Text, 30) = False Then
+                If FitsInBytes(TextBox6.Text, 30) = False Then
                     MessageBox.Show("主题超长！", MSGBOXTITLE, MessageBoxButtons.OK)
                     Return False
                 End If
@@ -689,7 +689,7 @@ Public Class frmNewSendFax
     ''' <summary>
     ''' Returns True when the trimmed text fits in length bytes.
     ''' </summary>
-    Private Function ByteSubString(ByVal strInput As String, ByVal length As Integer) As Boolean
+    Private Function FitsInBytes(ByVal strInput As String, ByVal length As Integer) As Boolean
         Dim len1 As Integer = System.Text.Encoding.Default.GetByteCount(strInput.Trim)
         If len1 > length Then
             Return False

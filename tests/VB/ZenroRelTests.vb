@@ -144,8 +144,8 @@ Public Class ZenroRelTests
         Assert.False(ClsCommon.IsFaxNum("5550abc"))
         Assert.Equal("55501234", ClsCommon.ToFaxNum(" 5550 1234 "))
         Assert.Equal("", ClsCommon.ToFaxNum("12"))
-        Assert.True(ClsCommon.IsTooLong("abc", 3))
-        Assert.False(ClsCommon.IsTooLong("abcd", 3))
+        Assert.True(ClsCommon.FitsInBytes("abc", 3))
+        Assert.False(ClsCommon.FitsInBytes("abcd", 3))
     End Sub
 
     <Fact>
