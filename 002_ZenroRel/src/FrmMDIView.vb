@@ -683,15 +683,15 @@ Partial Public Class FrmMDIView
             If picImage.Visible = False Then
                 Exit Sub
             End If
-            Dim originalImageSize As System.Drawing.Size
-            originalImageSize = New System.Drawing.Size(100, 100)
+            Dim minSize As System.Drawing.Size
+            minSize = New System.Drawing.Size(100, 100)
 
             If checkPath() = True Then
-                Dim newIageSize As System.Drawing.Size
-                newIageSize = New System.Drawing.Size()
-                newIageSize.Width = picImage.Width / 1.25
-                newIageSize.Height = picImage.Height / 1.25
-                If newIageSize.Width > originalImageSize.Width And newIageSize.Height > originalImageSize.Height Then
+                Dim newSize As System.Drawing.Size
+                newSize = New System.Drawing.Size()
+                newSize.Width = picImage.Width / 1.25
+                newSize.Height = picImage.Height / 1.25
+                If newSize.Width > minSize.Width And newSize.Height > minSize.Height Then
                     picImage.Width = picImage.Width / 1.25
                     picImage.Height = picImage.Height / 1.25
                 Else
@@ -715,17 +715,17 @@ Partial Public Class FrmMDIView
             If picImage.Visible = False Then
                 Exit Sub
             End If
-            Dim originalImageSize As System.Drawing.Size
-            originalImageSize = New System.Drawing.Size(10000, 10000)
+            Dim maxSize As System.Drawing.Size
+            maxSize = New System.Drawing.Size(10000, 10000)
 
             If checkPath() = True Then
-                Dim newIageSize As System.Drawing.Size
-                newIageSize = New System.Drawing.Size()
-                newIageSize.Width = picImage.Width * 1.25
-                newIageSize.Height = picImage.Height * 1.25
-                If newIageSize.Width < originalImageSize.Width And newIageSize.Height < originalImageSize.Height Then
-                    picImage.Width = newIageSize.Width
-                    picImage.Height = newIageSize.Height
+                Dim newSize As System.Drawing.Size
+                newSize = New System.Drawing.Size()
+                newSize.Width = picImage.Width * 1.25
+                newSize.Height = picImage.Height * 1.25
+                If newSize.Width < maxSize.Width And newSize.Height < maxSize.Height Then
+                    picImage.Width = newSize.Width
+                    picImage.Height = newSize.Height
                 Else
                     Exit Sub
                 End If

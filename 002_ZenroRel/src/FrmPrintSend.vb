@@ -75,8 +75,8 @@ Public Class FrmPrintSend
         Try
 
 
-            Dim mshead() As String
-            mshead = Environment.GetCommandLineArgs()
+            Dim args() As String
+            args = Environment.GetCommandLineArgs()
 
             Gv.SysFilePath = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\ZenroRel\faxdir"
 
@@ -123,7 +123,7 @@ Public Class FrmPrintSend
             ' never runs, so the form opens with no file name and empty recipient lists.
             ' GetCommandLineArgs puts the program path at index 0, so index 1 is the first real
             ' argument.
-            userPath = mshead(1)
+            userPath = args(1)
             ' With no backslash or slash, LastIndexOfAny gives -1, so the whole argument becomes the file
             ' name.
             userFile = userPath.Substring(userPath.LastIndexOfAny("\/".ToCharArray) + 1)
@@ -267,7 +267,7 @@ Public Class FrmPrintSend
             Me.Cursor = Cursors.Hand
 
             Dim CoverNote, FaxFileName As String
-            Dim Other_Num As Integer
+            Dim faxPages As Integer
 
 
             Dim TargetNum, Header, Footer As String
@@ -290,9 +290,9 @@ Public Class FrmPrintSend
             Dim SendTime As String = IIf(rbNow.Checked, Now.ToString, dtpDate.Value.ToString)
             FaxFileName = FaxCls.GetFaxFileName() & ".tif"
             Dim FilePath As String = Gv.SysFilePath & "\sendb\" & FaxFileName
-            Dim PrefixType As Integer
-            PrefixType = 111
-            Other_Num = 0
+            Dim sendStatus As Integer
+            sendStatus = 111
+            faxPages = 0
 
 
             ' This check runs after the button is disabled, so it re-enables the button and resets
@@ -312,15 +312,15 @@ Public Class FrmPrintSend
             If tsbFaxNumber.Checked Then
                 ' The raw text of the number box is stored. ToFaxNum is only used by CheckInput to
                 ' reject invalid numbers.
-                IsOK = FaxCls.InsertSendFaxByTxt(Gv.UserId, TargetNum, 1, 1, TextBoxLocalCsid.Text, Footer, Header, PrefixType, CoverNote, Now, SendTime, userFile, FaxFileName, Other_Num, 1)
+                IsOK = FaxCls.InsertSendFaxByTxt(Gv.UserId, TargetNum, 1, 1, TextBoxLocalCsid.Text, Footer, Header, sendStatus, CoverNote, Now, SendTime, userFile, FaxFileName, faxPages, 1)
             ElseIf tsbRecvier.Checked Then
-                IsOK = FaxCls.InsertSendFaxByName(Gv.UserId, cbRecvier.Text, 1, 1, TextBoxLocalCsid.Text, Footer, Header, PrefixType, CoverNote, Now, SendTime, userFile, FaxFileName, Other_Num)
+                IsOK = FaxCls.InsertSendFaxByName(Gv.UserId, cbRecvier.Text, 1, 1, TextBoxLocalCsid.Text, Footer, Header, sendStatus, CoverNote, Now, SendTime, userFile, FaxFileName, faxPages)
             ElseIf tsbRecvGroup.Checked Then
-                IsOK = FaxCls.InsertSendFaxByGroup(Gv.UserId, cbGroup.Text, 1, 1, TextBoxLocalCsid.Text, Footer, Header, PrefixType, CoverNote, Now, SendTime, userFile, FaxFileName, Other_Num)
+                IsOK = FaxCls.InsertSendFaxByGroup(Gv.UserId, cbGroup.Text, 1, 1, TextBoxLocalCsid.Text, Footer, Header, sendStatus, CoverNote, Now, SendTime, userFile, FaxFileName, faxPages)
             ElseIf tsbImportGroup.Checked Then
                 ' The ListBox keeps its default single selection, so Text is the one selected list
                 ' title.
-                IsOK = FaxCls.InsertSendFaxByXls(Gv.UserId, lbImportGroup.Text, 1, 1, TextBoxLocalCsid.Text, Footer, Header, PrefixType, CoverNote, Now, SendTime, userFile, FaxFileName, Other_Num)
+                IsOK = FaxCls.InsertSendFaxByXls(Gv.UserId, lbImportGroup.Text, 1, 1, TextBoxLocalCsid.Text, Footer, Header, sendStatus, CoverNote, Now, SendTime, userFile, FaxFileName, faxPages)
             End If
             If IsOK = False Then
                 btnSend.Enabled = True

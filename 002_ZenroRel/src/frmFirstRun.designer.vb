@@ -22,7 +22,7 @@ Partial Class FrmFirstRun
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmFirstRun))
         Me.ButNewPrg = New System.Windows.Forms.Button
         Me.ButExit = New System.Windows.Forms.Button
-        Me.LabelNumberRules = New System.Windows.Forms.Label
+        Me.LabelNewVersion = New System.Windows.Forms.Label
         Me.Label1 = New System.Windows.Forms.Label
         Me.ButSMPRINT = New System.Windows.Forms.Button
         Me.SuspendLayout()
@@ -46,16 +46,16 @@ Partial Class FrmFirstRun
         Me.ButExit.Text = "退出"
         Me.ButExit.UseVisualStyleBackColor = True
         '
-        'LabelNumberRules
+        'LabelNewVersion
         '
-        Me.LabelNumberRules.AutoSize = True
-        Me.LabelNumberRules.Font = New System.Drawing.Font("楷体_GB2312", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.LabelNumberRules.ForeColor = System.Drawing.Color.Blue
-        Me.LabelNumberRules.Location = New System.Drawing.Point(49, 43)
-        Me.LabelNumberRules.Name = "LabelNumberRules"
-        Me.LabelNumberRules.Size = New System.Drawing.Size(510, 80)
-        Me.LabelNumberRules.TabIndex = 11
-        Me.LabelNumberRules.Text = "　　程序检测到有新的版本， 如要更新请按更新程序下载新版本。" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "更新需要会占用您几分钟时间，更新时程序将自动关闭，下载完毕" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "后自动运行。"
+        Me.LabelNewVersion.AutoSize = True
+        Me.LabelNewVersion.Font = New System.Drawing.Font("楷体_GB2312", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.LabelNewVersion.ForeColor = System.Drawing.Color.Blue
+        Me.LabelNewVersion.Location = New System.Drawing.Point(49, 43)
+        Me.LabelNewVersion.Name = "LabelNewVersion"
+        Me.LabelNewVersion.Size = New System.Drawing.Size(510, 80)
+        Me.LabelNewVersion.TabIndex = 11
+        Me.LabelNewVersion.Text = "　　程序检测到有新的版本， 如要更新请按更新程序下载新版本。" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "更新需要会占用您几分钟时间，更新时程序将自动关闭，下载完毕" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "后自动运行。"
         '
         'Label1
         '
@@ -84,7 +84,7 @@ Partial Class FrmFirstRun
         Me.ClientSize = New System.Drawing.Size(625, 370)
         Me.Controls.Add(Me.ButSMPRINT)
         Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.LabelNumberRules)
+        Me.Controls.Add(Me.LabelNewVersion)
         Me.Controls.Add(Me.ButExit)
         Me.Controls.Add(Me.ButNewPrg)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
@@ -98,7 +98,7 @@ Partial Class FrmFirstRun
     End Sub
     Friend WithEvents ButNewPrg As System.Windows.Forms.Button
     Friend WithEvents ButExit As System.Windows.Forms.Button
-    Friend WithEvents LabelNumberRules As System.Windows.Forms.Label
+    Friend WithEvents LabelNewVersion As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents ButSMPRINT As System.Windows.Forms.Button
 End Class

@@ -8,13 +8,13 @@ Public Class FrmFirstRun
         Try
 
             If Gv.NewVer = 1 Then
-                LabelNumberRules.Visible = True
+                LabelNewVersion.Visible = True
                 Label1.Visible = False
                 ButNewPrg.Visible = True
                 ButSMPRINT.Visible = False
             Else
                 If Gv.SmPrint = 0 Then
-                    LabelNumberRules.Visible = False
+                    LabelNewVersion.Visible = False
                     Label1.Visible = True
                     ButNewPrg.Visible = False
                     ButSMPRINT.Visible = True

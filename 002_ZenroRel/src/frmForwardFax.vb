@@ -25,12 +25,12 @@ Public Class frmForwardFax
             Dim TMPFaxFile As String
 
             Dim FaxFile As FaxFileDataStruct_Fax
-            Dim showcomment As Integer
-            Dim pageid As Integer
+            Dim sendStatus As Integer
+            Dim faxPages As Integer
 
             Dim sendtime As String
             TMPFaxFile = ""
-            pageid = 0
+            faxPages = 0
             If Not ValidateInput() Then
                 Me.CmdSend.Enabled = True
                 Me.Cursor = Cursors.Default
@@ -71,8 +71,8 @@ Public Class frmForwardFax
                 FileCopy(Gv.SysFilePath & "\recv\" & TxtForWardFile.Text, Gv.SysFilePath & "\sendb\" & FaxFile.Fax_File)
 
             End If
-            showcomment = 111
-            pageid = SelFaxpages
+            sendStatus = 111
+            faxPages = SelFaxpages
             TMPFaxFile = FaxFile.Fax_File
 
             Dim Ret As Boolean = False
@@ -81,13 +81,13 @@ Public Class frmForwardFax
             ' box's current item text.
             Select Case NowOp
                 Case 0
-                    Ret = FaxCls.InsertSendFaxByTxt(Gv.UserId, Me.TextBoxTarget.Text, 1, 1, Me.TextBoxLocalCsid.Text, Me.TxtRecv.Text, Me.TxtSend.Text, showcomment, FaxFile.PageHead, Now, sendtime, Me.TxtForWardFile.Text, TMPFaxFile, pageid, 1)
+                    Ret = FaxCls.InsertSendFaxByTxt(Gv.UserId, Me.TextBoxTarget.Text, 1, 1, Me.TextBoxLocalCsid.Text, Me.TxtRecv.Text, Me.TxtSend.Text, sendStatus, FaxFile.PageHead, Now, sendtime, Me.TxtForWardFile.Text, TMPFaxFile, faxPages, 1)
                 Case 1
-                    Ret = FaxCls.InsertSendFaxByName(Gv.UserId, Me.CombAddr.Text, 1, 1, Me.TextBoxLocalCsid.Text, Me.TxtRecv.Text, Me.TxtSend.Text, showcomment, FaxFile.PageHead, Now, sendtime, Me.TxtForWardFile.Text, TMPFaxFile, pageid)
+                    Ret = FaxCls.InsertSendFaxByName(Gv.UserId, Me.CombAddr.Text, 1, 1, Me.TextBoxLocalCsid.Text, Me.TxtRecv.Text, Me.TxtSend.Text, sendStatus, FaxFile.PageHead, Now, sendtime, Me.TxtForWardFile.Text, TMPFaxFile, faxPages)
                 Case 2
-                    Ret = FaxCls.InsertSendFaxByGroup(Gv.UserId, Me.CombGroup.Text, 1, 1, Me.TextBoxLocalCsid.Text, Me.TxtRecv.Text, Me.TxtSend.Text, showcomment, FaxFile.PageHead, Now, sendtime, Me.TxtForWardFile.Text, TMPFaxFile, pageid)
+                    Ret = FaxCls.InsertSendFaxByGroup(Gv.UserId, Me.CombGroup.Text, 1, 1, Me.TextBoxLocalCsid.Text, Me.TxtRecv.Text, Me.TxtSend.Text, sendStatus, FaxFile.PageHead, Now, sendtime, Me.TxtForWardFile.Text, TMPFaxFile, faxPages)
                 Case 3
-                    Ret = FaxCls.InsertSendFaxByXls(Gv.UserId, Me.ListBoxGroupExcel.Text, 1, 1, Me.TextBoxLocalCsid.Text, Me.TxtRecv.Text, Me.TxtSend.Text, showcomment, FaxFile.PageHead, Now, sendtime, Me.TxtForWardFile.Text, TMPFaxFile, pageid)
+                    Ret = FaxCls.InsertSendFaxByXls(Gv.UserId, Me.ListBoxGroupExcel.Text, 1, 1, Me.TextBoxLocalCsid.Text, Me.TxtRecv.Text, Me.TxtSend.Text, sendStatus, FaxFile.PageHead, Now, sendtime, Me.TxtForWardFile.Text, TMPFaxFile, faxPages)
 
 
             End Select

@@ -725,14 +725,14 @@ Partial Public Class frmMDIMain
         Try
             Dim strUrl As String = ""
             Dim xmlDoc As XmlDocument = New XmlDocument
-            Dim IpNode As XmlNode = Nothing
+            Dim payUrlNode As XmlNode = Nothing
             ' The payment address is read from PayUrl in Config/SystemConfig.xml and opened with
             ' its default handler. A missing node does nothing, and load errors are ignored.
             xmlDoc.Load(Application.StartupPath & "/Config/SystemConfig.xml")
             If xmlDoc IsNot Nothing Then
-                IpNode = xmlDoc.SelectSingleNode("Configuration/PayUrl")
-                If Not IpNode Is Nothing Then
-                    Dim myProcess As Process = System.Diagnostics.Process.Start(IpNode.InnerText)
+                payUrlNode = xmlDoc.SelectSingleNode("Configuration/PayUrl")
+                If Not payUrlNode Is Nothing Then
+                    Dim myProcess As Process = System.Diagnostics.Process.Start(payUrlNode.InnerText)
                 End If
             End If
 

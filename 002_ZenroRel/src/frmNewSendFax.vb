@@ -6,23 +6,23 @@ Public Class frmNewSendFax
 
     Private Sub ButtonAddFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAddFiles.Click
         Dim vItem As ListViewItem
-        Dim file As New OpenFileDialog()
+        Dim openDialog As New OpenFileDialog()
         Dim shortname As String
-        Dim s1 As String
+        Dim ext As String
         vItem = New ListViewItem
         shortname = ""
-        s1 = ""
+        ext = ""
         Try
-            file.Filter = "所有文件(*.*)|*.*|文本文件(*.txt)|*.txt|写字板文件(*.rtf)|*.rtf|Word文档(*.doc)|*.doc|Excel电子表格(*.xls)|*.xls|PowerPoint演示(*.ppt)|*.ppt|PDF文件(*.pdf)|*.pdf|图像文件(*.tif;*.bmp;*.jpg;*.gif;*.png;*.tiff)|*.tif;*.bmp;*.jpg;*.gif;*.png;*.tiff"
-            file.Title = "选择传真文件"
-            If file.ShowDialog() = DialogResult.OK Then
-                Dim flname As String = file.FileName
+            openDialog.Filter = "所有文件(*.*)|*.*|文本文件(*.txt)|*.txt|写字板文件(*.rtf)|*.rtf|Word文档(*.doc)|*.doc|Excel电子表格(*.xls)|*.xls|PowerPoint演示(*.ppt)|*.ppt|PDF文件(*.pdf)|*.pdf|图像文件(*.tif;*.bmp;*.jpg;*.gif;*.png;*.tiff)|*.tif;*.bmp;*.jpg;*.gif;*.png;*.tiff"
+            openDialog.Title = "选择传真文件"
+            If openDialog.ShowDialog() = DialogResult.OK Then
+                Dim flname As String = openDialog.FileName
                 flname = GeCls.StrGetLastStrInStr(flname, shortname, "\")
-                GeCls.StrGetLastStrInStr(shortname, s1, ".")
+                GeCls.StrGetLastStrInStr(shortname, ext, ".")
                 ' The extension is matched case-insensitively. Icon indexes follow ImageList1/2: 0
                 ' text, 1 Word, 2 Excel, 3 PowerPoint, 4 PDF, 5 images. Anything else is refused
                 ' before copying.
-                Select Case s1.ToLower
+                Select Case ext.ToLower
                     Case "txt", "rtf"
                         vItem.ImageIndex = 0
                     Case "doc"
@@ -49,7 +49,7 @@ Public Class frmNewSendFax
                         End If
                     Next
                 End If
-                My.Computer.FileSystem.CopyFile(file.FileName, Gv.SysFilePath & "\sendb\" & shortname, True)
+                My.Computer.FileSystem.CopyFile(openDialog.FileName, Gv.SysFilePath & "\sendb\" & shortname, True)
                 vItem.Text = shortname
                 ListViewFaxFile.Items.Add(vItem)
                 If ListViewFaxFile.Items.Count > 0 Then
@@ -91,8 +91,8 @@ Public Class frmNewSendFax
     End Sub
     Private Sub CmdSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSend.Click, ToolStripButtonSendFax.Click
         Try
-            Dim recvDate As String
-            Dim SendType As Integer
+            Dim sendTime As String
+            Dim sendStatus As Integer
             Dim PageNumSI As Integer
             Dim TotalFileLength As Double
             Dim FaxFileData As FaxFileDataStruct_Fax
@@ -131,7 +131,7 @@ Public Class frmNewSendFax
 
             strName = ""
             GroupCounter = 0
-            SendType = 111
+            sendStatus = 111
             PageNumSI = 0
             If ValidateInput() = False Then
                 CmdSend.Enabled = True
@@ -140,10 +140,10 @@ Public Class frmNewSendFax
             End If
 
             If RadioButtonRightnow.Checked Then
-                recvDate = Now
+                sendTime = Now
             Else
                 ' The day comes from one picker and the time of day from the other.
-                recvDate = DateTimePickerDay.Value.Date + DateTimePickerTime.Value.TimeOfDay
+                sendTime = DateTimePickerDay.Value.Date + DateTimePickerTime.Value.TimeOfDay
             End If
 
             FaxFileData.Caller_num = ""    ' 标识主叫号
@@ -168,18 +168,18 @@ Public Class frmNewSendFax
             FaxFileData.FilePath = Gv.SysFilePath & "\sendb\"
             Dim Savesuccess As Boolean
             Dim Addrscount As Integer = 0
-            Dim List As New List(Of TextBox)
+            Dim numberBoxes As New List(Of TextBox)
             Dim RFax As New List(Of String)
             Dim Counter As Integer = 0
             Dim Counter2 As Integer = 0
             If NowOp = 0 Then
                 ' Jobs follow GroupBox1.Controls order, which the designer sets as txtNum2,
                 ' txtNum4, txtNum3, txtNum1. Hidden boxes are skipped even if they still hold
-                ' text. List(n) and RFax(n) always describe the same job.
+                ' text. numberBoxes(n) and RFax(n) always describe the same job.
                 For Each item As Control In GroupBox1.Controls
                     If item.Visible = True And item.Name.StartsWith("txtNum") And Len(item.Text) > 0 Then
                         RFax.Add("")
-                        List.Add(DirectCast(item, TextBox))
+                        numberBoxes.Add(DirectCast(item, TextBox))
                     End If
                 Next
             Else
@@ -228,15 +228,15 @@ Public Class frmNewSendFax
                     For Counter = 0 To RFax.Count - 1
                         ' The first attached file's name goes with every job, together with that
                         ' job's renamed file list.
-                        Savesuccess = FaxCls.InsertSendFaxByTxt(Gv.UserId, List(Counter).Text, 1, 1, TextBoxLocalCsid.Text, txtFooter.Text, txtHeader.Text, SendType, FaxFileData.PageHead, Date.Now, recvDate, ListViewFaxFile.Items.Item(0).Text, RFax(Counter), PageNumSI, 1)
+                        Savesuccess = FaxCls.InsertSendFaxByTxt(Gv.UserId, numberBoxes(Counter).Text, 1, 1, TextBoxLocalCsid.Text, txtFooter.Text, txtHeader.Text, sendStatus, FaxFileData.PageHead, Date.Now, sendTime, ListViewFaxFile.Items.Item(0).Text, RFax(Counter), PageNumSI, 1)
                     Next
                 Case 1
-                    Savesuccess = FaxCls.InsertSendFaxByName(Gv.UserId, CombAddr.Text, 1, 1, TextBoxLocalCsid.Text, txtFooter.Text, txtHeader.Text, SendType, FaxFileData.PageHead, Date.Now, recvDate, ListViewFaxFile.Items.Item(0).Text, RFax(0), PageNumSI)
+                    Savesuccess = FaxCls.InsertSendFaxByName(Gv.UserId, CombAddr.Text, 1, 1, TextBoxLocalCsid.Text, txtFooter.Text, txtHeader.Text, sendStatus, FaxFileData.PageHead, Date.Now, sendTime, ListViewFaxFile.Items.Item(0).Text, RFax(0), PageNumSI)
                 Case 2
-                    Savesuccess = FaxCls.InsertSendFaxByGroup(Gv.UserId, CombGroup.Text, 1, 1, TextBoxLocalCsid.Text, txtFooter.Text, txtHeader.Text, SendType, FaxFileData.PageHead, Date.Now, recvDate, ListViewFaxFile.Items.Item(0).Text, RFax(0), PageNumSI)
+                    Savesuccess = FaxCls.InsertSendFaxByGroup(Gv.UserId, CombGroup.Text, 1, 1, TextBoxLocalCsid.Text, txtFooter.Text, txtHeader.Text, sendStatus, FaxFileData.PageHead, Date.Now, sendTime, ListViewFaxFile.Items.Item(0).Text, RFax(0), PageNumSI)
                 Case 3
                     For Counter = 0 To RFax.Count - 1
-                        Savesuccess = FaxCls.InsertSendFaxByXls(Gv.UserId, clbGroupExcel.CheckedItems(Counter).ToString, 1, 1, TextBoxLocalCsid.Text, txtFooter.Text, txtHeader.Text, SendType, FaxFileData.PageHead, Date.Now, recvDate, ListViewFaxFile.Items.Item(0).Text, RFax(Counter), PageNumSI)
+                        Savesuccess = FaxCls.InsertSendFaxByXls(Gv.UserId, clbGroupExcel.CheckedItems(Counter).ToString, 1, 1, TextBoxLocalCsid.Text, txtFooter.Text, txtHeader.Text, sendStatus, FaxFileData.PageHead, Date.Now, sendTime, ListViewFaxFile.Items.Item(0).Text, RFax(Counter), PageNumSI)
                     Next
             End Select
             If Savesuccess = False Then

@@ -180,7 +180,7 @@ Public Class FrmSendWav
         End If
 
         Dim I As Integer
-        Dim intFileType As Integer
+        Dim sendStatus As Integer
         Dim ArrFile() As Object
         Dim ArrSize() As Integer
         Dim StrSQL As String
@@ -231,7 +231,7 @@ Public Class FrmSendWav
             OneLineData.PageHead = TxtContent.Text
             ' Text jobs use file type 120 and file jobs use 9. This value is passed unchanged to
             ' every insert call below.
-            intFileType = 120
+            sendStatus = 120
         Else
             OneLineData.PageHead = ""
             OneLineData.FilePath = Gv.SysFilePath & "\send\"
@@ -254,7 +254,7 @@ Public Class FrmSendWav
                 OneLineData.Fax_File = Microsoft.VisualBasic.Left(OneLineData.Fax_File, Len(OneLineData.Fax_File) - 1)
             End If
 
-            intFileType = 9
+            sendStatus = 9
         End If
         '生成语音的wav文件的名称
         ' Each insert call receives the copied file's name (a new name for a text notice), in both
@@ -262,15 +262,15 @@ Public Class FrmSendWav
         sNewFile = IIf(RadioButton1.Checked, FaxCls.GetFaxFileName() & ".wav", OneLineData.Fax_File)
         Select Case NowOp
             Case 0
-                FaxCls.InsertSendWavByTxt(Gv.UserId, Me.TextBoxTarget.Text, 1, 1, "", "", "", intFileType, OneLineData.PageHead, Now(), sTime, sNewFile, sNewFile, ValidPageCount, 1)
+                FaxCls.InsertSendWavByTxt(Gv.UserId, Me.TextBoxTarget.Text, 1, 1, "", "", "", sendStatus, OneLineData.PageHead, Now(), sTime, sNewFile, sNewFile, ValidPageCount, 1)
             Case 1
-                FaxCls.InsertSendWavByName(Gv.UserId, Me.CombAddr.Text, 1, 1, "", "", "", intFileType, OneLineData.PageHead, Now(), sTime, sNewFile, sNewFile, ValidPageCount)
+                FaxCls.InsertSendWavByName(Gv.UserId, Me.CombAddr.Text, 1, 1, "", "", "", sendStatus, OneLineData.PageHead, Now(), sTime, sNewFile, sNewFile, ValidPageCount)
             Case 2
-                FaxCls.InsertSendWavByGroup(Gv.UserId, Me.CombGroup.Text, 1, 1, "", "", "", intFileType, OneLineData.PageHead, Now(), sTime, sNewFile, sNewFile, ValidPageCount)
+                FaxCls.InsertSendWavByGroup(Gv.UserId, Me.CombGroup.Text, 1, 1, "", "", "", sendStatus, OneLineData.PageHead, Now(), sTime, sNewFile, sNewFile, ValidPageCount)
             Case 3
                 ' ListBox Text is the selected title, and ValidateInput has already made sure one
                 ' is selected.
-                FaxCls.InsertSendWavByXls(Gv.UserId, Me.ListBoxGroupExcel.Text, 1, 1, "", "", "", intFileType, OneLineData.PageHead, Now(), sTime, sNewFile, sNewFile, ValidPageCount)
+                FaxCls.InsertSendWavByXls(Gv.UserId, Me.ListBoxGroupExcel.Text, 1, 1, "", "", "", sendStatus, OneLineData.PageHead, Now(), sTime, sNewFile, sNewFile, ValidPageCount)
         End Select
         ' The job is handed to the server only when CanServer is set. Otherwise it is only stored.
         If Gv.CanServer = True Then
@@ -284,7 +284,7 @@ Public Class FrmSendWav
 
     Private Sub ButtonAddFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAddFiles.Click
         Dim FileDialog As System.Windows.Forms.OpenFileDialog
-        Dim SubItem As ListViewItem
+        Dim newItem As ListViewItem
         Dim sFileName As String
         Dim strFileExt As String
         Dim strFileName As String
@@ -292,7 +292,7 @@ Public Class FrmSendWav
         Dim lImage As Integer
         Dim sCurNum As String
         FileDialog = New System.Windows.Forms.OpenFileDialog
-        SubItem = New ListViewItem
+        newItem = New ListViewItem
         sFileName = ""
         strFileExt = ""
         Try
@@ -305,7 +305,7 @@ Public Class FrmSendWav
                 ' The extension is lower-cased, so ".WAV" is also accepted.
                 Select Case strFileExt.ToLower()
                     Case "wav"
-                        SubItem.ImageIndex = 0
+                        newItem.ImageIndex = 0
                     Case Else
                         MessageBox.Show("系统不支持该文件格式！", MSGBOXTITLE, MessageBoxButtons.OK)
                         Return
@@ -326,8 +326,8 @@ Public Class FrmSendWav
 
                 My.Computer.FileSystem.CopyFile(FileDialog.FileName, Gv.SysFilePath & "\send\" & sFileName, True)
                 ' The list item holds only the file name, not the full source path.
-                SubItem.Text = sFileName
-                ListViewFaxFile.Items.Add(SubItem)
+                newItem.Text = sFileName
+                ListViewFaxFile.Items.Add(newItem)
             End If
         Catch Ex As Exception
             MessageBox.Show(Ex.Message, MSGBOXTITLE, MessageBoxButtons.OK)
