@@ -55,8 +55,8 @@ Public Class clsDBOperation
     Public Function GetDataAdapterbysql(ByRef conn As OleDbConnection, ByVal sqlstr As String) As OleDb.OleDbDataAdapter
         Try
             Dim dsqlstr As String = sqlstr
-            Dim dtdyc As New OleDb.OleDbDataAdapter(dsqlstr, conn)
-            Return (dtdyc)
+            Dim adapter As New OleDb.OleDbDataAdapter(dsqlstr, conn)
+            Return (adapter)
         Catch ex As Exception
         End Try
     End Function
@@ -68,12 +68,12 @@ Public Class clsDBOperation
     Public Function GetDataSetbySql(ByRef conn As OleDbConnection, ByVal TableName As String, ByVal sqlstr As String, ByVal ParamArray aValues() As Object) As DataSet
         Try
             Dim dsqlstr As String = sqlstr 'in form:select * from table1
-            Dim dtdyc As New OleDb.OleDbDataAdapter(dsqlstr, conn)
+            Dim adapter As New OleDb.OleDbDataAdapter(dsqlstr, conn)
             For Each v As Object In aValues
-                dtdyc.SelectCommand.Parameters.AddWithValue("?", v)
+                adapter.SelectCommand.Parameters.AddWithValue("?", v)
             Next
             Dim myds As New DataSet
-            dtdyc.Fill(myds, TableName)
+            adapter.Fill(myds, TableName)
             Return (myds)
         Catch ex As Exception
         End Try
@@ -445,10 +445,10 @@ L0:
                                       ";Extended Properties=Excel 8.0;"
 
         '设置连接字符串
-        Dim mole As New OleDb.OleDbConnection(ConnectionStr)
+        Dim conn As New OleDb.OleDbConnection(ConnectionStr)
 
         '设置命令对象
-        cmd = New OleDb.OleDbCommand("SELECT * FROM [Sheet1$]", mole)
+        cmd = New OleDb.OleDbCommand("SELECT * FROM [Sheet1$]", conn)
 
         '建立数据适配器
         adp = New OleDb.OleDbDataAdapter(cmd)

@@ -360,7 +360,7 @@ L0:
     ''' <param name="FaxPath">传真所在路径</param>
     ''' <returns>bFileName=全路径(aFileName.tif)</returns>
     ''' <remarks></remarks>
-    Public Function MfileInfile(ByVal bFileName As String, ByVal FaxPath As String) As String
+    Public Function MergeFaxFiles(ByVal bFileName As String, ByVal FaxPath As String) As String
         Dim MergeTifFile As String              '合并后新的文件名
         'On Error GoTo L0
         Dim xmFileName As String
@@ -371,7 +371,7 @@ L0:
         Dim MainTiffName As String               '主文件名全路径
         Dim HeadTiffName As String               '前一个文件名全路径 
         Dim bFileArr() As String
-        MfileInfile = ""
+        MergeFaxFiles = ""
         bFileArr = Split(bFileName, ",")
         i = 0
         FaxCls.WaitFrmStart(2, "正在转换并合并文件", UBound(bFileArr) + 1)
@@ -380,7 +380,7 @@ L0:
             aFileName = GetSendFileName(bFileArr(n), FaxPath)
             aFileName = Left(aFileName, Len(aFileName) - 4)
             If Right(aFileName, 3) = "pdf" Then
-                If PdfRetTif(aFileName) = True Then
+                If PdfToTif(aFileName) = True Then
                     bFileArr(n) = Left(bFileArr(n), Len(bFileArr(n)) - 3) & "tif"
                 End If
             End If
@@ -435,7 +435,7 @@ L0:
             TranFileProc = -1
             aFileName = Trim(FaxSt.Fax_File)
             If InStr(aFileName, "-") <> 0 Then
-                aFileName = MfileInfile(FaxSt.Fax_File, FaxSt.FilePath)
+                aFileName = MergeFaxFiles(FaxSt.Fax_File, FaxSt.FilePath)
                 If (aFileName <> "") Then
                     aRemoteFile = Left(aFileName, Len(aFileName) - 4) & "_"
                     aSQL = "update sendfax set fax_file ='" & Replace(aFileName, "'", "''") & "' ,remote_file ='" & Replace(aRemoteFile, "'", "''") & "' where fax_file = '" & Replace(FaxSt.Fax_File, "'", "''") & "'"
@@ -447,7 +447,7 @@ L0:
             If Right(aFileName, 3) = "pdf" Then
                 aSendFileName = GetSendFileName(aFileName, FaxSt.FilePath)
                 aSendFileName = Left(aSendFileName, Len(aSendFileName) - 4)
-                If PdfRetTif(aSendFileName) = True Then
+                If PdfToTif(aSendFileName) = True Then
                     aFileName = Left(aFileName, Len(aFileName) - 3) & "tif"
                 Else
                     GoTo L0
@@ -584,12 +584,12 @@ L0:
     ''' 功能：获取文件的排队文件名，包括斜线和点：最短的排队文件名前加全路径，加任务特征，后缀的文件名
     ''' </summary>
     ''' <param name="FileName">最短的排队文件名 03AB_99.dat</param>
-    ''' <param name="FaxPage">全路径 c:\winnt</param>
+    ''' <param name="faxDir">全路径 c:\winnt</param>
     ''' <returns>返回c:\winnt\03AB_99.tif</returns>
     ''' <remarks></remarks>
-    Public Function GetSendFileName(ByVal FileName As String, ByVal FaxPage As String) As String
+    Public Function GetSendFileName(ByVal FileName As String, ByVal faxDir As String) As String
         Try
-            GetSendFileName = FaxPage & FileName & ".tif"
+            GetSendFileName = faxDir & FileName & ".tif"
         Catch ex As Exception
             Return ""
         End Try
@@ -627,7 +627,7 @@ L0:
     ''' <returns></returns>
     ''' <remarks></remarks>
     '功能：把文本文件转化为WORD文档.
-    Public Function TxtRetDoc(ByVal aFile As String) As Boolean
+    Public Function TxtToDoc(ByVal aFile As String) As Boolean
         Dim aStr As String
         ' On Error GoTo L0
         Dim aBool As Boolean = False
@@ -657,7 +657,7 @@ L0:
     ''' <param name="aFile">文件名</param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function PdfRetTif(ByVal aFile As String) As Boolean
+    Public Function PdfToTif(ByVal aFile As String) As Boolean
         Dim strOutputImage As String
         Dim RetVal As Long
         Dim blnPdfRetTif As Boolean

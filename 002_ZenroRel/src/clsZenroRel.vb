@@ -324,23 +324,23 @@ ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, By
         Return bOk
     End Function
     Public Function AutoLogin() As Integer
-        ' iID is a String, so -1 becomes "-1" and is overwritten at once. Only a stored value of
+        ' autoLoginFlag is a String, so -1 becomes "-1" and is overwritten at once. Only a stored value of
         ' exactly "1" logs in automatically.
-        Dim iID As String = -1
-        iID = GetPara("autologin")
+        Dim autoLoginFlag As String = -1
+        autoLoginFlag = GetPara("autologin")
         Dim vUserd As String = GetPara("user_id")
         Dim vPwd As String = GetPara("Passwd")
-        Dim encode As String = GetPara("CompanyNo")
+        Dim entCode As String = GetPara("CompanyNo")
         ' The caller number is "line,extension" when an extension is stored, otherwise just the
         ' line number.
         Dim CallNum As String = IIf(Len(GetPara("extension")) > 0, GetPara("line_num") & "," & GetPara("extension"), GetPara("line_num"))
         Dim iResult As Integer
         ' The proxy is loaded before the login check, so it is set even when auto-login is off.
         GetProxySetting()
-        If iID = "1" Then
+        If autoLoginFlag = "1" Then
             Gv.UserId = vUserd
             Gv.Passwd = vPwd
-            Gv.EntCode = encode
+            Gv.EntCode = entCode
             Gv.Caller_num = CallNum
             Gv.IsLogin = True
             iResult = 1
@@ -537,10 +537,10 @@ ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, By
         Catch ex As Exception
         End Try
     End Function
-    Function SendFaxToServer(ByVal aId As Long, ByVal bId As Long) As Boolean
+    Function SendFaxToServer(ByVal rowId As Long, ByVal sendId As Long) As Boolean
         Try
             SendFaxToServer = False
-            Dim Faxds As DataSet = DbCls.GetDataSetbySql(Gv.dbConn, "sendfax", "select * from sendfax where id=" & aId)
+            Dim Faxds As DataSet = DbCls.GetDataSetbySql(Gv.dbConn, "sendfax", "select * from sendfax where id=" & rowId)
             If Faxds.Tables("sendfax").Rows.Count = 0 Then Exit Function
             Dim converFile As String = Gv.SysFilePath & "\sendb\" & Faxds.Tables("sendfax").Rows(0).Item("fax_file")
 
@@ -561,12 +561,12 @@ ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, By
             End If
 
             userfile = Trim(Faxds.Tables("sendfax").Rows(0).Item("user_file").ToString)
-            bId = FaxXml.SingleSend(Faxds.Tables("sendfax").Rows(0), upFilebuf)
+            sendId = FaxXml.SingleSend(Faxds.Tables("sendfax").Rows(0), upFilebuf)
             Application.DoEvents()
-            ' Only a positive bId is stored as send_id, and only then is True returned. Otherwise
+            ' Only a positive sendId is stored as send_id, and only then is True returned. Otherwise
             ' the result stays False.
-            If bId > 0 Then
-                strsql = "update sendfax set send_id =" & bId & " where id =" & aId
+            If sendId > 0 Then
+                strsql = "update sendfax set send_id =" & sendId & " where id =" & rowId
                 DbCls.OperateBySQL(Gv.dbConn, strsql)
                 Application.DoEvents()
                 SendFaxToServer = True
@@ -844,15 +844,15 @@ ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, By
         Next
     End Sub
 
-    Public Sub CallShellExeute(ByVal Url As String)
+    Public Sub CallShellExecute(ByVal Url As String)
 
-        Dim a As IntPtr
+        Dim hWnd As IntPtr
         Dim operation As String = "open"
         Dim directory As String = ""
         Dim parameters As String = ""
         ' A show command of 5 is SW_SHOW. The window handle is left as zero, so there is no owner
         ' window.
-        ShellExecute(a, operation, Url, parameters, directory, 5)
+        ShellExecute(hWnd, operation, Url, parameters, directory, 5)
     End Sub
     Public Function WritePrintIni() As Boolean
 
@@ -1000,10 +1000,10 @@ ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, By
     ''' Returns True when the folder exists or was created, and False on any error. The callers in
     ''' this class ignore the result.
     ''' </summary>
-    Public Function ProcDirectory(ByVal xiaoQuName) As Boolean
+    Public Function ProcDirectory(ByVal dirPath) As Boolean
         Try
-            If Not Directory.Exists(xiaoQuName) Then
-                Directory.CreateDirectory(xiaoQuName)
+            If Not Directory.Exists(dirPath) Then
+                Directory.CreateDirectory(dirPath)
             End If
             Return True
         Catch ex As Exception

@@ -2,7 +2,7 @@ Imports System.Data.OleDb
 
 Public Class OpDbCls
 
-    Sub fillMenu(ByVal tbl As zenrorelDataSet.sendfaxDataTable, ByVal sql As String)
+    Sub FillTable(ByVal tbl As zenrorelDataSet.sendfaxDataTable, ByVal sql As String)
         ' Cleared first so Fill replaces the rows instead of appending to them.
         tbl.Clear()
         Dim adp As New OleDbDataAdapter(sql, Gv.dbConn)

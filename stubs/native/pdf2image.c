@@ -1,4 +1,4 @@
-/* Stand-in for pdf2image.dll (clsFaxFile.PdfRetTif / ConvertPDFToImage): renders a PDF into a multi-page
+/* Stand-in for pdf2image.dll (clsFaxFile.PdfToTif / ConvertPDFToImage): renders a PDF into a multi-page
    TIFF through Ghostscript. Built into libpdf2image.so beside the program. */
 #include "handon.h"
 
