@@ -208,7 +208,7 @@ Partial Public Class FrmMDIView
                     NewNum = ds.Tables(0).Rows(0).Item("fax_num").ToString 'sendfax表中的传真号码
 
                     Dim item As New ListViewItem()
-                    item.Tag = CType(ds.Tables(0).Rows(0).Item("FAX_FILE").ToString, String)
+                    item.Tag = ds.Tables(0).Rows(0).Item("FAX_FILE").ToString
                     item.ImageIndex = _imageIndex
                     item.SubItems.Add("文件名：")
                     item.SubItems.Add(ds.Tables(0).Rows(0).Item("fax_file").ToString)
@@ -219,7 +219,7 @@ Partial Public Class FrmMDIView
                     listView1.Items.Add(item)
 
                     item = New ListViewItem()
-                    item.Tag = CType(ds.Tables(0).Rows(0).Item("FAX_FILE").ToString + "1", String)
+                    item.Tag = ds.Tables(0).Rows(0).Item("FAX_FILE").ToString + "1"
                     item.ImageIndex = _imageIndex
                     item.SubItems.Add("提交时间：")
                     item.SubItems.Add(ds.Tables(0).Rows(0).Item("Submit_TIME").ToString)
@@ -230,7 +230,7 @@ Partial Public Class FrmMDIView
                     listView1.Items.Add(item)
 
                     item = New ListViewItem()
-                    item.Tag = CType(ds.Tables(0).Rows(0).Item("FAX_FILE").ToString + "3", String)
+                    item.Tag = ds.Tables(0).Rows(0).Item("FAX_FILE").ToString + "3"
                     item.ImageIndex = _imageIndex
                     item.SubItems.Add("页数：")
                     item.SubItems.Add(ds.Tables(0).Rows(0).Item("fax_pages").ToString)
@@ -241,7 +241,7 @@ Partial Public Class FrmMDIView
                     listView1.Items.Add(item)
 
                     item = New ListViewItem()
-                    item.Tag = CType(ds.Tables(0).Rows(0).Item("FAX_FILE").ToString + "4", String)
+                    item.Tag = ds.Tables(0).Rows(0).Item("FAX_FILE").ToString + "4"
                     item.ImageIndex = _imageIndex
                     item.SubItems.Add("发送状态：")
                     item.SubItems.Add(FaxCls.GetSendStatusStr(ds.Tables(0).Rows(0).Item("send_status").ToString))
@@ -284,7 +284,7 @@ Partial Public Class FrmMDIView
                     Next
 
                     Dim item As New ListViewItem()
-                    item.Tag = CType(ds.Tables(0).Rows(0).Item("FAX_FILE").ToString, String)
+                    item.Tag = ds.Tables(0).Rows(0).Item("FAX_FILE").ToString
                     item.ImageIndex = _imageIndex
                     item.SubItems.Add("提交数量：")
                     item.SubItems.Add(TmpCnt.ToString)
@@ -295,7 +295,7 @@ Partial Public Class FrmMDIView
                     listView1.Items.Add(item)
 
                     item = New ListViewItem()
-                    item.Tag = CType(ds.Tables(0).Rows(0).Item("FAX_FILE").ToString, String)
+                    item.Tag = ds.Tables(0).Rows(0).Item("FAX_FILE").ToString
                     item.ImageIndex = _imageIndex
                     item.SubItems.Add("等待转换：")
                     item.SubItems.Add(TmpQued.ToString)
@@ -306,7 +306,7 @@ Partial Public Class FrmMDIView
                     listView1.Items.Add(item)
 
                     item = New ListViewItem()
-                    item.Tag = CType(ds.Tables(0).Rows(0).Item("FAX_FILE").ToString, String)
+                    item.Tag = ds.Tables(0).Rows(0).Item("FAX_FILE").ToString
                     item.ImageIndex = _imageIndex
                     item.SubItems.Add("时间(秒)：")
                     item.SubItems.Add(TmpTotTime.ToString)
@@ -334,7 +334,7 @@ Partial Public Class FrmMDIView
                 NewNum = ds.Tables(0).Rows(0).Item("line_num").ToString 'recvfax表中的传真号码
 
                 Dim item As New ListViewItem()
-                item.Tag = CType(ds.Tables(0).Rows(0).Item("line_num").ToString, String)
+                item.Tag = ds.Tables(0).Rows(0).Item("line_num").ToString
                 item.ImageIndex = _imageIndex
                 item.SubItems.Add("传真号码：")
                 item.SubItems.Add(ds.Tables(0).Rows(0).Item("line_num").ToString)
@@ -372,7 +372,7 @@ Partial Public Class FrmMDIView
                     NewNum = ds.Tables(0).Rows(0).Item("fax_num").ToString 'sendfax表中的传真号码
 
                     Dim item As New ListViewItem()
-                    item.Tag = CType(ds.Tables(0).Rows(0).Item("FAX_FILE").ToString, String)
+                    item.Tag = ds.Tables(0).Rows(0).Item("FAX_FILE").ToString
                     item.ImageIndex = _imageIndex
                     item.SubItems.Add("文件名：")
                     item.SubItems.Add(ds.Tables(0).Rows(0).Item("fax_file").ToString)
@@ -383,7 +383,7 @@ Partial Public Class FrmMDIView
                     listView1.Items.Add(item)
 
                     item = New ListViewItem()
-                    item.Tag = CType(ds.Tables(0).Rows(0).Item("FAX_FILE").ToString + "1", String)
+                    item.Tag = ds.Tables(0).Rows(0).Item("FAX_FILE").ToString + "1"
                     item.ImageIndex = _imageIndex
                     item.SubItems.Add("提交时间：")
                     item.SubItems.Add(ds.Tables(0).Rows(0).Item("Submit_TIME").ToString)
@@ -394,7 +394,7 @@ Partial Public Class FrmMDIView
 
 
                     item = New ListViewItem()
-                    item.Tag = CType(ds.Tables(0).Rows(0).Item("FAX_FILE").ToString + "4", String)
+                    item.Tag = ds.Tables(0).Rows(0).Item("FAX_FILE").ToString + "4"
                     item.ImageIndex = _imageIndex
                     item.SubItems.Add("发送状态：")
                     item.SubItems.Add(FaxCls.GetSendStatusStr(ds.Tables(0).Rows(0).Item("send_status").ToString))
@@ -428,7 +428,7 @@ Partial Public Class FrmMDIView
 
 
                     Dim item As New ListViewItem()
-                    item.Tag = CType(ds.Tables(0).Rows(0).Item("FAX_FILE").ToString, String)
+                    item.Tag = ds.Tables(0).Rows(0).Item("FAX_FILE").ToString
                     item.ImageIndex = _imageIndex
                     item.SubItems.Add("提交数量：")
                     item.SubItems.Add(TmpCount.ToString)
@@ -439,7 +439,7 @@ Partial Public Class FrmMDIView
                     listView1.Items.Add(item)
 
                     item = New ListViewItem()
-                    item.Tag = CType(ds.Tables(0).Rows(0).Item("FAX_FILE").ToString, String)
+                    item.Tag = ds.Tables(0).Rows(0).Item("FAX_FILE").ToString
                     item.ImageIndex = _imageIndex
                     item.SubItems.Add("等待转换：")
                     item.SubItems.Add(TmpQued.ToString)
@@ -450,7 +450,7 @@ Partial Public Class FrmMDIView
                     listView1.Items.Add(item)
 
                     item = New ListViewItem()
-                    item.Tag = CType(ds.Tables(0).Rows(0).Item("FAX_FILE").ToString, String)
+                    item.Tag = ds.Tables(0).Rows(0).Item("FAX_FILE").ToString
                     item.ImageIndex = _imageIndex
                     item.SubItems.Add("时间(秒)：")
                     item.SubItems.Add(TmpTotTime.ToString)

@@ -247,7 +247,7 @@ ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, By
         If ds.Tables(0).Rows.Count > 0 Then
             Return CType(ds.Tables(0).Rows(0).Item("FAX_NUM"), String)
         End If
-        Return CType("", String)
+        Return ""
     End Function
     ''' <summary>
     ''' True when at least one received fax has this MSGID. Any query error also gives False.

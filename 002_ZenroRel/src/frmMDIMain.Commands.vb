@@ -202,7 +202,7 @@ Partial Public Class frmMDIMain
             ' ConnNow is set to 1 before refreshing the selected node. With no node selected, the
             ' exception is swallowed.
             Gv.ConnNow = 1
-            RefNodeAndList(tvwMain.SelectedNode.Name.ToString)
+            RefNodeAndList(tvwMain.SelectedNode.Name)
         Catch ex As Exception
 
         End Try
@@ -211,7 +211,7 @@ Partial Public Class frmMDIMain
     Private Sub ToolStripButton1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Try
             Gv.ConnNow = 1
-            RefNodeAndList(tvwMain.SelectedNode.Name.ToString)
+            RefNodeAndList(tvwMain.SelectedNode.Name)
         Catch ex As Exception
 
         End Try
@@ -228,7 +228,7 @@ Partial Public Class frmMDIMain
         Try
             ' The send and receive progress (clsZenroRel.ThreadFaxShowMessage).
             ToolStatusDisp(FaxCls.m_thefax_MsgStr)
-            If CType(UserInfo.FaxNum, String).Length > 0 Then
+            If UserInfo.FaxNum.Length > 0 Then
                 Gv.Caller_num = UserInfo.FaxNum
             End If
 
@@ -243,7 +243,7 @@ Partial Public Class frmMDIMain
                 NotifyIcon1.Text = "接收到新的传真"
             Else
                 NotifyIcon1.Icon = New Icon(LOGO_PATH & LOGO_ONLINE)
-                NotifyIcon1.Text = CStr(PRODUCT_NAME)
+                NotifyIcon1.Text = PRODUCT_NAME
             End If
             If unflag Then Exit Sub
         Catch ex As Exception
