@@ -515,11 +515,9 @@ Partial Public Class FrmMDIView
             picImage.Visible = True
 
             Dim objDimension As Imaging.FrameDimension
-            Dim objNewDimension As Guid
             ' For a TIFF the first frame dimension is the page dimension, which GetFrameCount and
             ' SelectActiveFrame need.
-            objNewDimension = TifCls.objImage.FrameDimensionsList(0)
-            objDimension = New Imaging.FrameDimension(objNewDimension)
+            objDimension = New Imaging.FrameDimension(TifCls.objImage.FrameDimensionsList(0))
 
             'Get the number of TIF pages
             TifCls.totFrame = TifCls.objImage.GetFrameCount(objDimension)
@@ -625,9 +623,7 @@ Partial Public Class FrmMDIView
         End Select
 
         Dim objDimension As Imaging.FrameDimension
-        Dim objNewDimension As Guid
-        objNewDimension = TifCls.objImage.FrameDimensionsList(0)
-        objDimension = New Imaging.FrameDimension(objNewDimension)
+        objDimension = New Imaging.FrameDimension(TifCls.objImage.FrameDimensionsList(0))
 
         TifCls.objImage.SelectActiveFrame(objDimension, TifCls.curF)
         picImage.Image = New Bitmap(TifCls.objImage)

@@ -95,19 +95,10 @@ Public Class clsFaxFile
     End Sub
 
     Public Function CallTiffMerge(ByVal HeadFile As String, ByVal MainFile As String, ByVal NewFile As String) As Integer
-        Dim strHeadTiff As String
-        Dim strMainTiff As String
-        Dim strNewTiff As String
-        Dim lngret As Integer
 
         Try
 
-            strHeadTiff = HeadFile
-            strMainTiff = MainFile
-            strNewTiff = NewFile
-
-            lngret = TiffMerge(strHeadTiff, strMainTiff, strNewTiff)
-            CallTiffMerge = lngret
+            CallTiffMerge = TiffMerge(HeadFile, MainFile, NewFile)
         Catch ex As Exception
             CallTiffMerge = -1
         End Try
@@ -494,10 +485,7 @@ L0:
     End Function
 
     Public Function GetRrecFileName(ByVal FileName, ByVal rectime)
-        Dim aRtiffFile As Object
-        aRtiffFile = Gv.SysFilePath & "\recv\" & FileName & ".tif"
-
-        Return aRtiffFile
+        Return Gv.SysFilePath & "\recv\" & FileName & ".tif"
     End Function
 
     Public Function CreateRrecFileName(ByVal FileName As String, ByRef rectime As String) As String

@@ -507,8 +507,7 @@ ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, By
     End Function
 
     Public Function CheckVer(ByVal ServerVersion As String) As Boolean
-        Dim Localver As String = CLIENT_VERSION
-        Dim tmpver() As String = Split(Localver, ".")
+        Dim tmpver() As String = Split(CLIENT_VERSION, ".")
         Dim tmpServer() As String = Split(ServerVersion, ".")
         If tmpServer.Length <> 4 Then Return False
         For i As Integer = 0 To 3
@@ -623,10 +622,9 @@ ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, By
         FaxCls.ThreadFaxShowMessage("正在下载文件文件 " & filePath)
         filePath = GeCls.StrGetLastStrInStr(filePath, NewfileName, "\")
         filePath = Gv.SysFilePath + "\recv\" + FileName
-        Dim faxFile As String = filePath
         Try
             Dim memStream As New MemoryStream(upFilebuf)
-            Dim fStream As FileStream = New FileStream(faxFile, FileMode.Create)
+            Dim fStream As FileStream = New FileStream(filePath, FileMode.Create)
             memStream.WriteTo(fStream)
             memStream.Close()
             fStream.Close()

@@ -719,9 +719,7 @@ Public Class frmNewSendFax
     ''' </summary>
     Private Sub InitControl()
         Dim p As Point
-        Dim m As Size
-        m = New Size(519, 176)
-        PanelPageHead.Size = m
+        PanelPageHead.Size = New Size(519, 176)
         PanelPageHead.Location = New Point(3, 524)
         p.X = 84
         p.Y = 464
