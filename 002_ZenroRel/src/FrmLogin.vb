@@ -146,7 +146,7 @@ Public Class FrmLogin
     End Sub
 
     Private Sub txtpasswd_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtpasswd.KeyUp
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             cmd.PerformClick()
         End If
     End Sub

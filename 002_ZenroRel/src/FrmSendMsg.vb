@@ -255,7 +255,7 @@ Public Class FrmSendMsg
         ' Only these keys are accepted: 48-57 top-row digits, 96-105 keypad digits, 8 Backspace,
         ' 45 Insert, 46 Delete, 188 comma and 186 semicolon. KeyUp runs after the character is
         ' already in the box, so any other key restores the last accepted text kept in KeyLineNum.
-        If (e.KeyValue > 47 And e.KeyValue < 58) Or (e.KeyValue > 95 And e.KeyValue < 106) Or e.KeyValue = 8 Or e.KeyValue = 45 Or e.KeyValue = 46 Or e.KeyValue = 188 Or e.KeyValue = 186 Then
+        If (e.KeyValue > 47 And e.KeyValue < 58) Or (e.KeyValue > 95 And e.KeyValue < 106) Or e.KeyValue = Keys.Back Or e.KeyValue = Keys.Insert Or e.KeyValue = Keys.Delete Or e.KeyValue = Keys.Oemcomma Or e.KeyValue = Keys.OemSemicolon Then
             KeyLineNum = TextBoxTarget.Text
         Else
             TextBoxTarget.Text = KeyLineNum

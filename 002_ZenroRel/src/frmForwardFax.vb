@@ -476,7 +476,7 @@ Public Class frmForwardFax
         ' Checked after the key is released. Only digits (48-57, keypad 96-105), Backspace,
         ' Insert, Delete and comma (for extensions) keep the text. Any other key, including Ctrl
         ' or V in a paste, restores the last accepted text.
-        If (e.KeyValue > 47 And e.KeyValue < 58) Or (e.KeyValue > 95 And e.KeyValue < 106) Or e.KeyValue = 8 Or e.KeyValue = 45 Or e.KeyValue = 46 Or e.KeyValue = 188 Then
+        If (e.KeyValue > 47 And e.KeyValue < 58) Or (e.KeyValue > 95 And e.KeyValue < 106) Or e.KeyValue = Keys.Back Or e.KeyValue = Keys.Insert Or e.KeyValue = Keys.Delete Or e.KeyValue = Keys.Oemcomma Then
             KeyLineNum = Me.TextBoxTarget.Text
         Else
             Me.TextBoxTarget.Text = KeyLineNum
