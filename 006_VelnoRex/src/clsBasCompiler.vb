@@ -232,7 +232,7 @@ Friend Class clsBasCompiler
                 For j = 0 To asp - 1
                     V = V & " "
                 Next
-            ElseIf CStr(FrmD.token) = "," Then
+            ElseIf FrmD.token = "," Then
                 ' do nothing
             ElseIf FrmD.Tok <> SYM_EOL And FrmD.Tok <> SYM_SETCFGIO Then
                 serror(0) ' syntax error
@@ -311,7 +311,7 @@ Friend Class clsBasCompiler
         ' Names are compared as text, so labels "10" and "010" are different.
         Dim i As Short
         For i = 0 To FrmD.LabelNumber - 1
-            If FrmD.LabelD(i).Name = S Then Return CShort(FrmD.LabelD(i).loc_Renamed)
+            If FrmD.LabelD(i).Name = S Then Return FrmD.LabelD(i).loc_Renamed
         Next
         Return -1
     End Function
@@ -1111,7 +1111,7 @@ here:
         If FrmD.gtos < 1 Then
             m_errno = 13 : Exit Function
         Else
-            gpop = CShort(FrmD.GoSubStack(FrmD.gtos - 1))
+            gpop = FrmD.GoSubStack(FrmD.gtos - 1)
             FrmD.gtos = FrmD.gtos - 1
             ReDim Preserve FrmD.GoSubStack(FrmD.gtos)
         End If
@@ -1337,7 +1337,7 @@ here:
             Case SYM_NUMBER_FLT
                 ' CSng parses with the current culture, while Val always reads "." as the decimal
                 ' point.
-                result = CSng(CSng(FrmD.token))
+                result = CSng(FrmD.token)
                 get_token()
             Case SYM_QUOTE
                 result = FrmD.token
@@ -1401,7 +1401,7 @@ arith_err:
         Dim t As Short
         'see if variable is already in table if so updata its value
         For t = 0 To FrmD.VarNumber - 1
-            If CStr(Name) = CStr(FrmD.VarD(t).Name) Then
+            If Name = FrmD.VarD(t).Name Then
                 FrmD.VarD(t).value = aVar
                 Exit Sub
             End If

@@ -44,12 +44,10 @@ Public Class clsDBOperation
     End Function
     '得到DataAdapter
     Public Function GetDataAdapterbysql(ByRef conn As OleDb.OleDbConnection, ByVal sqlstr As String) As OleDb.OleDbDataAdapter
-        Dim str As String
         Dim da As OleDb.OleDbDataAdapter
         Try
-            str = sqlstr
             ' If the adapter cannot be built, the function returns Nothing.
-            da = New OleDb.OleDbDataAdapter(str, conn)
+            da = New OleDb.OleDbDataAdapter(sqlstr, conn)
             GetDataAdapterbysql = da
         Catch ex As Exception
         End Try
@@ -59,13 +57,12 @@ Public Class clsDBOperation
         Dim ds As DataSet
         Dim da As OleDb.OleDbDataAdapter
         Try
-            str = sqlstr
             ' Only a Closed connection is reopened, and it is left open afterwards. On any error
             ' the function returns Nothing.
             If conn.State = ConnectionState.Closed Then
                 conn.Open()
             End If
-            da = New OleDb.OleDbDataAdapter(str, conn)
+            da = New OleDb.OleDbDataAdapter(sqlstr, conn)
             ds = New DataSet
             da.Fill(ds, TableName)
             GetDataSetbySql = ds
@@ -521,10 +518,7 @@ L0:
             & ";Mode=Share Deny None;Persist Security Info=False"
     End Function
     Public Function GetADOConnection(ByVal FileName As String) As OleDb.OleDbConnection
-        Dim Conn As OleDb.OleDbConnection
-        Dim ConnString As String = GetConnectionString(FileName)
-        Conn = New OleDb.OleDbConnection(ConnString)
-        GetADOConnection = Conn
+        Return New OleDb.OleDbConnection(GetConnectionString(FileName))
     End Function
     Public Function OpenDataReader(ByRef Conn As OleDb.OleDbConnection, ByVal TableName As String) As OleDb.OleDbDataReader
         ' TableName goes into the SQL as it stands, so a name that needs brackets must include

@@ -134,9 +134,7 @@ errProc:
             End If
         Else
             If m_DDCHilonFlag Then
-                Dim Tmp As String
-                Tmp = SetStr
-                CommSetCommData_HILON(DDCNo, Tmp, aByte)
+                CommSetCommData_HILON(DDCNo, SetStr, aByte)
             Else
                 Dim SendLen As Short
                 Dim Tmp2 As Short

@@ -69,9 +69,7 @@ errProc:
             End If
         Else
             If HyCfgD.DDCHilonFlag Then
-                Dim Tmp As String
-                Tmp = setStr
-                CommSetCommData_HILON(DDCNo, Tmp, aByte)
+                CommSetCommData_HILON(DDCNo, setStr, aByte)
             Else
                 Dim SendLen As Short
                 Dim Tmp2 As Short

@@ -162,11 +162,9 @@ ErrM:
         Dim i As Short
         Dim length As Short
         Dim CheckByt As Byte
-        Dim TmpInt As Boolean
 
         If HyCfgD.DDCHilonFlag = True Then
-            TmpInt = CommData_Verify_HILON(DataGetStr, elsestr)
-            If TmpInt = False Then Exit Function
+            If CommData_Verify_HILON(DataGetStr, elsestr) = False Then Exit Function
         End If
 
         If HyCfgD.DDCModbusFlag = True Then

@@ -997,7 +997,6 @@ Err_Handler:
 
     Public Function StrGetLastStrInStr(ByVal aStr As String, ByRef bStr As String, Optional ByVal SeperatorString As String = ",") As String
         Dim aCmdStr As String
-        Dim tmpStr As String
         Try
             If aStr = "" Then
                 bStr = ""
@@ -1016,8 +1015,7 @@ Err_Handler:
             ' The part before the last separator is found by length. "C:\app\x.exe" with "\" sets
             ' bStr to "x.exe" and returns "C:\app". A string without the separator makes the
             ' length negative, so both results end up "".
-            tmpStr = Left(aStr, Len(aStr) - Len(bStr) - Len(SeperatorString))
-            StrGetLastStrInStr = tmpStr
+            StrGetLastStrInStr = Left(aStr, Len(aStr) - Len(bStr) - Len(SeperatorString))
         Catch ex As Exception
             bStr = ""
             StrGetLastStrInStr = ""
