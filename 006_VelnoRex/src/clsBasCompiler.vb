@@ -93,10 +93,6 @@ Friend Class clsBasCompiler
 
     ''' <summary>
     ''' Command tokens and function tokens share one number range; token_type tells them apart.
-    ''' Several loops compare Tok against function constants whose values equal command values:
-    ''' SYM_SETCFGIO (10) = SYM_FINISHED, SYM_GETTIMERS (14) = SYM_END, SYM_SETTIMERS (15) =
-    ''' SYM_ELSE, SYM_SETPIDT (16) = SYM_ELSEIF, SYM_SETPIDKP (17) = SYM_UNTIL. Renumbering either
-    ''' set changes IF, DO/LOOP and end-of-program handling.
     ''' </summary>
     Const SYM_EOL As Short = 9
     Const SYM_FINISHED As Short = 10
@@ -211,7 +207,7 @@ Friend Class clsBasCompiler
         Do
             get_token()
             ' Stops at end of line or at end of text (Tok 10).
-            If FrmD.Tok = SYM_EOL Or FrmD.Tok = SYM_SETCFGIO Then
+            If FrmD.Tok = SYM_EOL Or FrmD.Tok = SYM_FINISHED Then
                 Exit Do
             End If
             If FrmD.token_type = SYM_QUOTE Then
@@ -234,7 +230,7 @@ Friend Class clsBasCompiler
                 Next
             ElseIf FrmD.token = "," Then
                 ' do nothing
-            ElseIf FrmD.Tok <> SYM_EOL And FrmD.Tok <> SYM_SETCFGIO Then
+            ElseIf FrmD.Tok <> SYM_EOL And FrmD.Tok <> SYM_FINISHED Then
                 serror(0) ' syntax error
             End If
         Loop Until FrmD.token <> ";" And FrmD.token <> ","
@@ -277,7 +273,7 @@ Friend Class clsBasCompiler
             ' If the label was the whole line, its CR has already been read as EOL, and find_eol
             ' would skip a further line.
             If FrmD.Tok <> SYM_EOL Then find_eol()
-        Loop Until FrmD.Tok = SYM_SETCFGIO ' program end 
+        Loop Until FrmD.Tok = SYM_FINISHED ' program end 
     End Sub
 
     ' find the start of next line
@@ -354,7 +350,7 @@ Friend Class clsBasCompiler
             Dim nestcount As Short
             nestcount = 0
             ' 16, 15 and 14 are the ELSEIF, ELSE and END token values.
-            Do While FrmD.Tok <> SYM_SETPIDT And FrmD.Tok <> SYM_SETTIMERS And FrmD.Tok <> SYM_GETTIMERS Or nestcount <> 0
+            Do While FrmD.Tok <> SYM_ELSEIF And FrmD.Tok <> SYM_ELSE And FrmD.Tok <> SYM_END Or nestcount <> 0
                 'include these line if do not want to nest if statements -- otherwise it
                 ' erroneously detects a nested else.
                 get_token()
@@ -373,18 +369,18 @@ Friend Class clsBasCompiler
                 End If
 here0:
                 ' An END at depth above 0 closes one level only if IF follows it.
-                If nestcount > 0 And FrmD.Tok = SYM_GETTIMERS Then
+                If nestcount > 0 And FrmD.Tok = SYM_END Then
                     get_token()
                     If FrmD.Tok = SYM_IF Then nestcount = nestcount - 1
                 End If
             Loop
             ' On ELSEIF the outer loop goes round again to read that branch's condition.
-            If FrmD.Tok <> SYM_SETPIDT Then Exit Do
+            If FrmD.Tok <> SYM_ELSEIF Then Exit Do
             ElseifFlag = True
         Loop
         ' After ELSE, the rest of that line is skipped and the else block runs. After END, IF must
         ' follow, or error 8 is set.
-        If FrmD.Tok = SYM_SETTIMERS Then 'handle the fact that we might be in an "else
+        If FrmD.Tok = SYM_ELSE Then 'handle the fact that we might be in an "else
             find_eol() 'do nothing
         Else
             get_token()
@@ -411,7 +407,7 @@ here:
         Dim nestcount As Short
         nestcount = 0
         putback()
-        Do While FrmD.Tok <> SYM_GETTIMERS Or nestcount <> 0
+        Do While FrmD.Tok <> SYM_END Or nestcount <> 0
             ' we need check to see if we are in a nested if block
             get_token()
             If FrmD.Tok = SYM_IF Then
@@ -427,7 +423,7 @@ here:
                 nestcount = nestcount - 1
             End If
 here:
-            If (nestcount > 0) And (FrmD.Tok = SYM_GETTIMERS) Then
+            If (nestcount > 0) And (FrmD.Tok = SYM_END) Then
                 get_token()
                 If FrmD.Tok = SYM_IF Then nestcount = nestcount - 1
             End If
@@ -461,7 +457,7 @@ here:
 
         get_token()
         ' 17 is the UNTIL value. A false condition jumps back to just after DO.
-        If FrmD.Tok = SYM_SETPIDKP Then
+        If FrmD.Tok = SYM_UNTIL Then
             get_exp(e1)
             get_token()
             ' With no comparison operator, a non-zero first value counts as true.
@@ -1482,11 +1478,11 @@ find_err:
         ' starts with "mod", such as "mode", splits into "mod" and "e".
         FrmD.token_type = 0
         FrmD.Tok = 0
-        ' End of text always gives an empty token with Tok = SYM_SETCFGIO (10, same as
-        ' SYM_FINISHED). Every end-of-program loop tests for that value.
+        ' End of text always gives an empty token with Tok = SYM_FINISHED (10, same as
+        ' SYM_SETCFGIO). Every end-of-program loop tests for that value.
         If FrmD.ProgStrIndex >= Len(FrmD.ProgStr) Then
             FrmD.token = ""
-            FrmD.Tok = SYM_SETCFGIO
+            FrmD.Tok = SYM_FINISHED
             FrmD.token_type = SYM_DELIMITER
             Return FrmD.token_type
         End If
@@ -1509,7 +1505,7 @@ find_err:
             While Mid(FrmD.ProgStr, FrmD.ProgStrIndex + 1, 1) <> vbCr
                 If FrmD.ProgStrIndex >= Len(FrmD.ProgStr) Then
                     FrmD.token = ""
-                    FrmD.Tok = SYM_SETCFGIO
+                    FrmD.Tok = SYM_FINISHED
                     FrmD.token_type = SYM_DELIMITER
                     Return FrmD.token_type
                 End If
@@ -1930,7 +1926,7 @@ find_err:
                 End If
             Else : serror(m_errno) : Return 0
             End If
-        Loop Until FrmD.Tok = SYM_SETCFGIO
+        Loop Until FrmD.Tok = SYM_FINISHED
         Return 0
     End Function
 End Class
