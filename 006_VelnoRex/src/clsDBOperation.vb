@@ -38,7 +38,7 @@ Public Class clsDBOperation
             End With
             Open_AccessDb = True
         Catch ex As Exception
-            MessageBox.Show(ex.Message, "HY100CFG测试程序", MessageBoxButtons.OK)
+            MessageBox.Show(ex.Message, MSGBOXTITLE, MessageBoxButtons.OK)
             Open_AccessDb = False
         End Try
     End Function
@@ -79,7 +79,7 @@ Public Class clsDBOperation
             End With
             Open_ByLinkString = True
         Catch ex As Exception
-            MessageBox.Show(ex.Message, "HY100CFG测试程序", MessageBoxButtons.OK)
+            MessageBox.Show(ex.Message, MSGBOXTITLE, MessageBoxButtons.OK)
             Open_ByLinkString = False
         End Try
     End Function
@@ -92,7 +92,7 @@ Public Class clsDBOperation
             odrReturn = OleCmd.ExecuteReader
             Get_OleDbDataReader = True
         Catch ex As Exception
-            MessageBox.Show(ex.Message, "HY100CFG测试程序", MessageBoxButtons.OK)
+            MessageBox.Show(ex.Message, MSGBOXTITLE, MessageBoxButtons.OK)
             Get_OleDbDataReader = False
         End Try
     End Function
@@ -107,7 +107,7 @@ Public Class clsDBOperation
             dadapt.Fill(dsReturn, sTableName)
             Get_DataSet = True
         Catch ex As Exception
-            MessageBox.Show(ex.Message, "HY100CFG测试程序", MessageBoxButtons.OK)
+            MessageBox.Show(ex.Message, MSGBOXTITLE, MessageBoxButtons.OK)
             Get_DataSet = False
         End Try
     End Function
@@ -137,7 +137,7 @@ Public Class clsDBOperation
             conInput.Dispose()
             Close_DbConnection = True
         Catch ex As Exception
-            MessageBox.Show(ex.Message, "HY100CFG测试程序", MessageBoxButtons.OK)
+            MessageBox.Show(ex.Message, MSGBOXTITLE, MessageBoxButtons.OK)
             Close_DbConnection = False
         End Try
     End Function
@@ -355,7 +355,7 @@ L0:
         If conReturn.State = ADODB.ObjectStateEnum.adStateOpen Then conReturn.Close()
         On Error GoTo L0
         Select Case DbType
-            Case 1 '连接Access数据库
+            Case DBModeType.DBMODE_MSACCESS '连接Access数据库
                 ConnString(0) = "Provider=Microsoft.Jet.OLEDB.3.51"
                 ConnString(1) = CStr(IIf(Passwd = "", "", "Password=" & Passwd))
                 ConnString(2) = CStr(IIf(Passwd = "", "Persist Security Info=false", "Persist Security Info=True"))
@@ -369,8 +369,8 @@ L0:
                     ";" & ConnString(2) & ";" & ConnString(3)
                 '游标定位于服务器端
                 conReturn.CursorLocation = CursorLocationEnum.adUseServer
-            Case 2 '连接SQLSERVER数据库
-            Case 3 '连接ORACLE数据库
+            Case DBModeType.DBMODE_MSSQLSERVER '连接SQLSERVER数据库
+            Case DBModeType.DBMODE_ORACLE '连接ORACLE数据库
                 ConnString(0) = "Provider=MSDAORA.1"
                 ConnString(1) = CStr(IIf(Passwd = "", "", "Password=" & Passwd))
                 ConnString(2) = CStr(IIf(UserID = "", "", "User ID=" & UserID))
@@ -478,9 +478,9 @@ L0:
                 ' Every form is padded with a space on each side so it can be concatenated
                 ' straight into SQL text. HH is the 24-hour clock, matching HH24 in the Oracle
                 ' pattern.
-                GetDatabaseTimeString = " #" & Format(aTime, "yyyy-MM-dd HH:mm:ss") & "# "
+                GetDatabaseTimeString = " #" & Format(aTime, DATETIME_STRING) & "# "
             Case DBModeType.DBMODE_MSSQLSERVER
-                GetDatabaseTimeString = " '" & Format(aTime, "yyyy-MM-dd HH:mm:ss") & "' "
+                GetDatabaseTimeString = " '" & Format(aTime, DATETIME_STRING) & "' "
             Case DBModeType.DBMODE_ORACLE
                 ' Oracle gets a 14-digit yyyyMMddHHmmss string, parsed back by to_date with the
                 ' matching mask.

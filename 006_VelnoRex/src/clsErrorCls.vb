@@ -84,7 +84,7 @@ Public Class clsErrorCls
         Dim tmp As String
         On Error Resume Next
 
-        OutStr = "时间:" & Format(Now(), "yyyy-MM-dd HH:mm:ss") & " - 错误号:" & Format(errCode) & " - 错误信息:" & errMessage & " - 工程:" & m_ProjectName
+        OutStr = "时间:" & Format(Now(), DATETIME_STRING) & " - 错误号:" & Format(errCode) & " - 错误信息:" & errMessage & " - 工程:" & m_ProjectName
 
 
         tmp = Space(100)
@@ -125,9 +125,9 @@ Public Class clsErrorCls
         Dim FileName As String
         Dim OutStr As String
 
-        OutStr = "时间:" & Format(Now(), "yyyy-MM-dd HH:mm:ss") & " - 错误号:" & Format(errCode) & " - 错误信息:" & errMessage & " - 工程:" & m_ProjectName
+        OutStr = "时间:" & Format(Now(), DATETIME_STRING) & " - 错误号:" & Format(errCode) & " - 错误信息:" & errMessage & " - 工程:" & m_ProjectName
 
-        FileName = m_LogFilePath & m_ProjectName & "_" & Format(Now, "yyyyMMddHH") & ".dat"
+        FileName = m_LogFilePath & m_ProjectName & "_" & Format(Now, YMDHSTRING) & ".dat"
         bFlag = False
 
         FileNo = FreeFile()
@@ -141,7 +141,7 @@ Public Class clsErrorCls
         ' Cleanup runs only when a new hourly file is created, and deletes only the file from the
         ' same hour seven days earlier. Week-old files from hours with no errors stay.
         If bFlag = True Then
-            FileName = m_LogFilePath & m_ProjectName & "_" & Format(DateAdd(DateInterval.Day, -7, Now), "yyyyMMddHH") & ".dat"
+            FileName = m_LogFilePath & m_ProjectName & "_" & Format(DateAdd(DateInterval.Day, -7, Now), YMDHSTRING) & ".dat"
             n = 0
             ' Kill errors are ignored, so deletion is retried up to 11 times while the file still
             ' exists.

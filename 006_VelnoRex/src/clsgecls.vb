@@ -694,7 +694,7 @@ Err_Handler:
             CStrToDate = DATE_STRING
         Else
             ' Text that IsDate rejects, under the current culture, gets the fixed fallback value.
-            CStrToDate = "2000-01-01 00:00:00"
+            CStrToDate = DEFAULT_DATETIME
         End If
     End Function
     Public Sub PlaySoundFile(ByVal filename As String)
@@ -1331,7 +1331,7 @@ CheckNext:
             Trans_PhoneNum_Ascii = tmpStr
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, "HY100CFG测试程序", MessageBoxButtons.OK)
+            MessageBox.Show(ex.Message, MSGBOXTITLE, MessageBoxButtons.OK)
         End Try
     End Function
 
@@ -1375,7 +1375,7 @@ CheckNext:
 
             Trans_Ascii_PhoneNum = tmpStr
         Catch ex As Exception
-            MessageBox.Show(ex.Message, "HY100CFG测试程序", MessageBoxButtons.OK)
+            MessageBox.Show(ex.Message, MSGBOXTITLE, MessageBoxButtons.OK)
         End Try
     End Function
 #End Region
