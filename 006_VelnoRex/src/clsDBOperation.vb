@@ -348,48 +348,48 @@ L0:
     Public Function GeConnDatabase(ByRef DbType As Short, ByRef DbSource As String, _
                 ByRef conReturn As ADODB.Connection, _
                 Optional ByRef UserID As String = "", Optional ByRef Passwd As String = "") As Boolean
-        Dim Conn As String = ""
-        Dim ConnString(4) As String
+        Dim connStr As String = ""
+        Dim connParts(4) As String
         ' The State check runs before the error handler is set, so conReturn must already be an
         ' ADODB.Connection instance.
         If conReturn.State = ADODB.ObjectStateEnum.adStateOpen Then conReturn.Close()
         On Error GoTo L0
         Select Case DbType
             Case DBModeType.DBMODE_MSACCESS '连接Access数据库
-                ConnString(0) = "Provider=Microsoft.Jet.OLEDB.3.51"
-                ConnString(1) = CStr(IIf(Passwd = "", "", "Password=" & Passwd))
-                ConnString(2) = CStr(IIf(Passwd = "", "Persist Security Info=false", "Persist Security Info=True"))
-                ConnString(3) = "Data Source=" & DbSource
+                connParts(0) = "Provider=Microsoft.Jet.OLEDB.3.51"
+                connParts(1) = CStr(IIf(Passwd = "", "", "Password=" & Passwd))
+                connParts(2) = CStr(IIf(Passwd = "", "Persist Security Info=false", "Persist Security Info=True"))
+                connParts(3) = "Data Source=" & DbSource
                 ' With DbSource "a.mdb" and no password this gives
                 ' "Provider=Microsoft.Jet.OLEDB.3.51;Persist Security Info=false;Data
                 ' Source=a.mdb". With a password, ";Password=..." follows the provider and Persist
                 ' Security Info becomes True.
-                Conn = ConnString(0) & _
-                    CStr(IIf(ConnString(1) = "", "", ";")) & ConnString(1) & _
-                    ";" & ConnString(2) & ";" & ConnString(3)
+                connStr = connParts(0) & _
+                    CStr(IIf(connParts(1) = "", "", ";")) & connParts(1) & _
+                    ";" & connParts(2) & ";" & connParts(3)
                 '游标定位于服务器端
                 conReturn.CursorLocation = CursorLocationEnum.adUseServer
             Case DBModeType.DBMODE_MSSQLSERVER '连接SQLSERVER数据库
             Case DBModeType.DBMODE_ORACLE '连接ORACLE数据库
-                ConnString(0) = "Provider=MSDAORA.1"
-                ConnString(1) = CStr(IIf(Passwd = "", "", "Password=" & Passwd))
-                ConnString(2) = CStr(IIf(UserID = "", "", "User ID=" & UserID))
-                ConnString(3) = "Data Source=" & DbSource
-                ConnString(4) = CStr(IIf(Passwd = "", "Persist Security Info=False", "Persist Security Info=True"))
+                connParts(0) = "Provider=MSDAORA.1"
+                connParts(1) = CStr(IIf(Passwd = "", "", "Password=" & Passwd))
+                connParts(2) = CStr(IIf(UserID = "", "", "User ID=" & UserID))
+                connParts(3) = "Data Source=" & DbSource
+                connParts(4) = CStr(IIf(Passwd = "", "Persist Security Info=False", "Persist Security Info=True"))
                 ' Password and User ID are each left out, with their separators, when empty. Data
                 ' Source and Persist Security Info are always appended.
-                Conn = ConnString(0) & _
-                        CStr(IIf(ConnString(1) = "", "", ";")) & ConnString(1) & _
-                        CStr(IIf(ConnString(2) = "", "", ";")) & ConnString(2) & _
-                        ";" & ConnString(3) & _
-                        ";" & ConnString(4)
+                connStr = connParts(0) & _
+                        CStr(IIf(connParts(1) = "", "", ";")) & connParts(1) & _
+                        CStr(IIf(connParts(2) = "", "", ";")) & connParts(2) & _
+                        ";" & connParts(3) & _
+                        ";" & connParts(4)
 
                 '游标定位于客户端
                 conReturn.CursorLocation = CursorLocationEnum.adUseClient
         End Select
         ' Here the timeout is set before Open. 1200 seconds is 20 minutes.
         conReturn.CommandTimeout = 1200
-        conReturn.Open(Conn)
+        conReturn.Open(connStr)
         GeConnDatabase = True
         Exit Function
 L0:
@@ -402,7 +402,7 @@ L0:
             Exit Function
         Else
             MsgBox("数据库打开时错误,请检查或重试。" & vbCrLf & vbCrLf & _
-                    Err.Description & vbCrLf & vbCrLf & Conn)
+                    Err.Description & vbCrLf & vbCrLf & connStr)
             Exit Function
         End If
 

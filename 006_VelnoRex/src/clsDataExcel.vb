@@ -1,5 +1,5 @@
 Public Class clsDataExcel
-    Private MyXL As Object
+    Private workbook As Object
     Private ExcelWasNotRunning As Boolean
     Dim xlApp As Object
 
@@ -7,7 +7,7 @@ Public Class clsDataExcel
     ''' Turns a 1-based column number into letters: 1 gives A, 26 gives Z, 27 gives AA, and 53 gives
     ''' BA. Only 1 to 702 (ZZ) give valid letters.
     ''' </summary>
-    Private Function GetExcelDataNo(ByVal No As Integer) As String
+    Private Function ColumnLetters(ByVal No As Integer) As String
         Dim stmp As String
         If No <= 26 Then
             stmp = Chr(Asc("A"c) + No - 1)
@@ -15,25 +15,25 @@ Public Class clsDataExcel
             No = No - 26
             stmp = Chr(Asc("A"c) + ((No - 1) \ 26)) & Chr(Asc("A"c) + ((No - 1) Mod 26))
         End If
-        GetExcelDataNo = stmp
+        ColumnLetters = stmp
     End Function
 
     Public Function GetExcel(ByVal XLSFileName As String) As Boolean
         Dim i As Integer
         'Locate the Excel Application, if necessary
         On Error Resume Next
-        MyXL = GetObject(, "Excel.Application")
+        workbook = GetObject(, "Excel.Application")
         If Err.Number <> 0 Then ExcelWasNotRunning = True
 
         Err.Clear()
         DetectExcel()
         'Locate the file specified in the input argument.
-        MyXL = GetObject(XLSFileName)
+        workbook = GetObject(XLSFileName)
         On Error GoTo E_ExcelError
 
-        MyXL.Application.Visible = False
-        For i = 1 To MyXL.Parent.Windows.Count
-            MyXL.Parent.Windows(i).Visible = True
+        workbook.Application.Visible = False
+        For i = 1 To workbook.Parent.Windows.Count
+            workbook.Parent.Windows(i).Visible = True
         Next i
 
         GetExcel = True
@@ -62,7 +62,7 @@ E_ExcelError:
         End If
 
         Dim thisSheet As Object
-        thisSheet = MyXL.Worksheets(1)
+        thisSheet = workbook.Worksheets(1)
 
         Ir = RowStart
         For Each ThisRow In thisTable.Rows
@@ -70,8 +70,8 @@ E_ExcelError:
             For Each ThisColumn In thisTable.Columns
                 ' RowStart and ColStart are 0-based, so 0, 0 puts the first value in A1. ColStart
                 ' plus the column count must stay within 702.
-                thisSheet.Range(GetExcelDataNo(Ic + 1) & Format(Ir + 1)).value = ThisRow.Item(ThisColumn)
-                thisSheet.Range(GetExcelDataNo(Ic + 2) & Format(Ir + 2)).value = ""
+                thisSheet.Range(ColumnLetters(Ic + 1) & Format(Ir + 1)).value = ThisRow.Item(ThisColumn)
+                thisSheet.Range(ColumnLetters(Ic + 2) & Format(Ir + 2)).value = ""
                 Ic = Ic + 1
             Next
             Ir = Ir + 1
@@ -79,7 +79,7 @@ E_ExcelError:
         thisSheet = Nothing
 
         PrintDataFromGridToExcel = 0
-        MyXL.Application.Visible = True
+        workbook.Application.Visible = True
         Exit Function
 E_ExcelError:
     End Function

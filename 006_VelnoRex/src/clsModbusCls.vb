@@ -77,23 +77,23 @@ Public Class clsModbusCls
     Public Function CommSetCommData_HILON(ByRef DDCNo As Short, ByRef SetStr As String, ByRef aByte() As Byte) As Boolean
         Dim SendLen As Short
         Dim j As Short
-        Dim i As Byte
+        Dim checkSum As Byte
         On Error GoTo errProc
 
         SendLen = Len(SetStr)
         ReDim aByte(SendLen + 4)
-        i = 0
+        checkSum = 0
         aByte(0) = 64
-        i = i Xor aByte(0)
+        checkSum = checkSum Xor aByte(0)
         aByte(1) = SendLen + 2
-        i = i Xor aByte(1)
+        checkSum = checkSum Xor aByte(1)
         aByte(2) = DDCNo
-        i = i Xor aByte(2)
+        checkSum = checkSum Xor aByte(2)
         For j = 0 To SendLen - 1
             aByte(3 + j) = AscW(Mid(SetStr, j + 1, 1))
-            i = i Xor aByte(3 + j)
+            checkSum = checkSum Xor aByte(3 + j)
         Next j
-        aByte(SendLen + 3) = i
+        aByte(SendLen + 3) = checkSum
         aByte(SendLen + 4) = 0
         CommSetCommData_HILON = True
 
@@ -110,7 +110,7 @@ errProc:
         On Error GoTo errHandle
         If m_DDCModbusFlag Then
             Dim SendLen As Short
-            Dim Tmp, Tmp1 As String
+            Dim Tmp, crc As String
             Dim Tmp2, i As Short
 
             SendLen = Len(SetStr)
@@ -121,9 +121,9 @@ errProc:
             Next i
             ' The CRC input must equal aByte(0..SendLen), so DDCNo is prefixed here too.
             Tmp = ChrW(DDCNo) & SetStr
-            Tmp1 = Crc16(Tmp)
-            aByte(SendLen + 1) = AscW(Mid(Tmp1, 1, 1))
-            aByte(SendLen + 2) = AscW(Mid(Tmp1, 2, 1))
+            crc = Crc16(Tmp)
+            aByte(SendLen + 1) = AscW(Mid(crc, 1, 1))
+            aByte(SendLen + 2) = AscW(Mid(crc, 2, 1))
             If m_DDCHilonFlag Then
                 Tmp = ""
                 For Tmp2 = 0 To SendLen + 2
@@ -158,11 +158,11 @@ errHandle:
     ''' start at the payload.
     ''' </summary>
     Private Function CommData_Verify_HILON(ByRef DataGetStr As String, ByRef elsestr As String) As Boolean
-        Dim a As Boolean
+        Dim ok As Boolean
         Dim tmpAsc As Byte
         Dim aLen As Short
         Dim i As Short
-        a = False
+        ok = False
 
         Do While Len(DataGetStr) > 0 And AscW(Mid(DataGetStr, 1, 1)) <> &H40
             DataGetStr = Mid(DataGetStr, 2, Len(DataGetStr) - 1)
@@ -171,7 +171,7 @@ errHandle:
         If Len(DataGetStr) < aLen + 2 Then
             ' Skipping only the 0x40 lets the next scan look for a later start byte.
             elsestr = Mid(DataGetStr, 2)
-            CommData_Verify_HILON = a
+            CommData_Verify_HILON = ok
             Exit Function
         Else
             tmpAsc = 0
@@ -180,15 +180,15 @@ errHandle:
             Next i
             If tmpAsc <> AscW(Mid(DataGetStr, aLen + 2, 1)) Then
                 elsestr = Mid(DataGetStr, 2)
-                CommData_Verify_HILON = a
+                CommData_Verify_HILON = ok
                 Exit Function
             Else
                 elsestr = Mid(DataGetStr, aLen + 3)
                 DataGetStr = Mid(DataGetStr, 4, aLen - 2)
-                a = True
+                ok = True
             End If
         End If
-        CommData_Verify_HILON = a
+        CommData_Verify_HILON = ok
     End Function
 
     ''' <summary>
@@ -207,7 +207,7 @@ errHandle:
             End If
         End If
 
-        Dim Tmp1, Tmp2 As Short
+        Dim byteCount, Tmp2 As Short
         ' Leading zero bytes, such as the pad byte after a HILON frame, are skipped before the
         ' address is read.
         If m_DDCModbusFlag Then
@@ -226,14 +226,14 @@ errHandle:
             ' A function byte with the high bit set marks an exception reply. It is accepted
             ' without a CRC check and keeps its address byte.
             If (AscW(Mid(DataGetStr, 2, 1)) And &H80) <> &H80 Then
-                Tmp1 = AscW(Mid(DataGetStr, 3, 1))
+                byteCount = AscW(Mid(DataGetStr, 3, 1))
                 ' The frame is address, function, count, data and two CRC bytes. A count of 4
                 ' needs 9 characters, and the CRC covers the first 7.
-                If Len(DataGetStr) < Tmp1 + 5 Then
+                If Len(DataGetStr) < byteCount + 5 Then
                     Exit Function
                 End If
                 If AscW(Mid(DataGetStr, 2, 1)) <> &H33 Then
-                    If CRC16OK(DataGetStr, (Tmp1 + 3)) = False Then
+                    If CRC16OK(DataGetStr, (byteCount + 3)) = False Then
                         Exit Function
                     Else
                         ' Success removes the address byte, so the result starts at the function
@@ -250,7 +250,7 @@ errHandle:
                     End If
                 End If
             Else
-                Tmp1 = 2
+                byteCount = 2
             End If
             CommData_VerifyData = True
         Else

@@ -14,23 +14,23 @@ Public Class clsModbusHY
     Public Function CommSetCommData_HILON(ByRef DDCNo As Short, ByRef setStr As String, ByRef aByte() As Byte) As Boolean
         Dim sendLen As Short
         Dim j As Short
-        Dim i As Byte
+        Dim checkSum As Byte
         On Error GoTo errProc
 
         sendLen = Len(setStr)
         ReDim aByte(sendLen + 4)
-        i = 0
+        checkSum = 0
         aByte(0) = &H40S
-        i = i Xor aByte(0)
+        checkSum = checkSum Xor aByte(0)
         aByte(1) = sendLen + 2
-        i = i Xor aByte(1)
+        checkSum = checkSum Xor aByte(1)
         aByte(2) = DDCNo
-        i = i Xor aByte(2)
+        checkSum = checkSum Xor aByte(2)
         For j = 0 To sendLen - 1
             aByte(3 + j) = AscW(Mid(setStr, j + 1, 1))
-            i = i Xor aByte(3 + j)
+            checkSum = checkSum Xor aByte(3 + j)
         Next j
-        aByte(sendLen + 3) = i
+        aByte(sendLen + 3) = checkSum
         aByte(sendLen + 4) = 0
         CommSetCommData_HILON = True
 
@@ -46,7 +46,7 @@ errProc:
         On Error GoTo errHandle
         If HyCfgD.DDCModbusFlag Then
             Dim SendLen As Short
-            Dim Tmp, Tmp1 As String
+            Dim Tmp, crc As String
             Dim Tmp2, i As Short
 
             SendLen = Len(setStr)
@@ -56,9 +56,9 @@ errProc:
                 aByte(1 + i) = AscW(Mid(setStr, i + 1, 1))
             Next i
             Tmp = ChrW(DDCNo) & setStr
-            Tmp1 = ModBusCls.Crc16(Tmp)
-            aByte(SendLen + 1) = AscW(Mid(Tmp1, 1, 1))
-            aByte(SendLen + 2) = AscW(Mid(Tmp1, 2, 1))
+            crc = ModBusCls.Crc16(Tmp)
+            aByte(SendLen + 1) = AscW(Mid(crc, 1, 1))
+            aByte(SendLen + 2) = AscW(Mid(crc, 2, 1))
             If HyCfgD.DDCHilonFlag Then
                 Tmp = ""
                 For Tmp2 = 0 To SendLen + 2
@@ -87,11 +87,11 @@ errHandle:
     End Function
 
     Public Function CommData_Verify_HILON(ByRef DataGetStr As String, ByRef elsestr As String) As Boolean
-        Dim a As Boolean
+        Dim ok As Boolean
         Dim tmpAsc As Byte
         Dim i, aLen As Short
 
-        a = False
+        ok = False
         ' With no 0x40 present, the AscW call below raises an error that goes to the caller's
         ' handler.
         Do While Len(DataGetStr) > 0 And AscW(Mid(DataGetStr, 1, 1)) <> &H40S
@@ -103,7 +103,7 @@ errHandle:
 
         If Len(DataGetStr) < aLen + 2 Then
             elsestr = Mid(DataGetStr, 2)
-            CommData_Verify_HILON = a
+            CommData_Verify_HILON = ok
             Exit Function
         Else
 
@@ -116,7 +116,7 @@ errHandle:
             If tmpAsc <> AscW(Mid(DataGetStr, aLen + 2, 1)) Then
                 ' Skipping only the start byte lets the next scan find a later 0x40.
                 elsestr = Mid(DataGetStr, 2)
-                CommData_Verify_HILON = a
+                CommData_Verify_HILON = ok
                 Exit Function
             Else
                 ' elsestr gets everything after the checksum, including any pad byte.
@@ -125,11 +125,11 @@ errHandle:
 
                 'save data
                 DataGetStr = Mid(DataGetStr, 4, aLen - 2)
-                a = True
+                ok = True
 
             End If
         End If
-        CommData_Verify_HILON = a
+        CommData_Verify_HILON = ok
     End Function
 
     ''' <summary>
@@ -147,7 +147,7 @@ errHandle:
                 Exit Function
             End If
         End If
-        Dim Tmp1, Tmp2 As Short
+        Dim byteCount, Tmp2 As Short
         If HyCfgD.DDCModbusFlag Then
             'Number of verify data OK;
             Do While Len(DataGetStr) > 0 And AscW(Mid(DataGetStr, 1, 1)) = 0
@@ -165,10 +165,10 @@ errHandle:
             ' Exception replies (function byte with the high bit set) skip the length and CRC
             ' checks.
             If (AscW(Mid(DataGetStr, 2, 1)) And &H80) <> &H80 Then
-                Tmp1 = AscW(Mid(DataGetStr, 3, 1))
+                byteCount = AscW(Mid(DataGetStr, 3, 1))
                 ' Needs byte count + 5 characters: address, function, count, data and two CRC
                 ' bytes.
-                If Len(DataGetStr) < Tmp1 + 5 Then
+                If Len(DataGetStr) < byteCount + 5 Then
                     Exit Function
                 End If
                 If AscW(Mid(DataGetStr, 2, 1)) <> &H33 Then
@@ -176,7 +176,7 @@ errHandle:
                     ' once the frame is long enough.
                     If AscW(Mid(DataGetStr, 2, 1)) <= &H3 Then
                         'check if crc-16 is correct
-                        If ModBusCls.CRC16OK(DataGetStr, Tmp1 + 3) = False Then
+                        If ModBusCls.CRC16OK(DataGetStr, byteCount + 3) = False Then
                             Exit Function
                         End If
                     End If
@@ -189,7 +189,7 @@ errHandle:
                 End If
 
             Else
-                Tmp1 = 2
+                byteCount = 2
             End If
             CommData_VerifyData = True
         Else

@@ -217,18 +217,18 @@ Public Class clsgecls
     '*      将十进制整型转换为Hex表示的ASCII字符串。
     '*******************************************
     Public Function IntHex(ByRef ida As Int16, Optional ByRef alen As Int16 = 2) As String
-        Dim i As Int16, lrc As String
-        lrc = Hex(ida)
+        Dim i As Int16, digits As String
+        digits = Hex(ida)
         IntHex = ""
         ' Pads with zeros up to alen but never truncates: 10 gives "0A", 300 gives "12C", and -1
         ' gives "FFFF".
-        If Len(lrc) < alen Then
-            For i = 0 To alen - Len(lrc) - 1
+        If Len(digits) < alen Then
+            For i = 0 To alen - Len(digits) - 1
                 IntHex = IntHex & "0"
             Next
         End If
-        lrc = IntHex + lrc
-        IntHex = lrc
+        digits = IntHex + digits
+        IntHex = digits
     End Function
     '*******************************************
     '* 函数名:IntStr(ByRef ida As Int16,Optional ByRef alen As Int16 = 2) As String
@@ -236,16 +236,16 @@ Public Class clsgecls
     '*      将整型转换为ASCII字符串。
     '*******************************************
     Public Function IntStr(ByRef ida As Int16, Optional ByRef alen As Int16 = 2) As String
-        Dim i As Int16, lrc As String
-        lrc = Format(ida, "")
+        Dim i As Int16, digits As String
+        digits = Format(ida, "")
         IntStr = ""
-        If Len(lrc) < alen Then
-            For i = 0 To alen - Len(lrc) - 1
+        If Len(digits) < alen Then
+            For i = 0 To alen - Len(digits) - 1
                 IntStr = IntStr & "0"
             Next
         End If
-        lrc = IntStr + lrc
-        IntStr = lrc
+        digits = IntStr + digits
+        IntStr = digits
     End Function
 #End Region
 
@@ -689,9 +689,9 @@ Err_Handler:
     End Function
 
 
-    Public Function CStrToDate(ByVal DATE_STRING As String) As DateTime
-        If IsDate(DATE_STRING) Then
-            CStrToDate = DATE_STRING
+    Public Function CStrToDate(ByVal dateText As String) As DateTime
+        If IsDate(dateText) Then
+            CStrToDate = dateText
         Else
             ' Text that IsDate rejects, under the current culture, gets the fixed fallback value.
             CStrToDate = DEFAULT_DATETIME
@@ -717,16 +717,16 @@ Err_Handler:
 #Region "Common_Convert"
     Public Function Trans_Byte_HexStr(ByVal iByte As Int32, Optional ByVal alen As Int32 = 2) As String
         Dim i As Int32
-        Dim lrc As String
-        lrc = Hex(iByte)
+        Dim digits As String
+        digits = Hex(iByte)
         Trans_Byte_HexStr = ""
-        If Len(lrc) < alen Then
-            For i = 0 To alen - Len(lrc) - 1
+        If Len(digits) < alen Then
+            For i = 0 To alen - Len(digits) - 1
                 Trans_Byte_HexStr = Trans_Byte_HexStr & "0"
             Next
         End If
-        lrc = Trans_Byte_HexStr + lrc
-        Trans_Byte_HexStr = lrc
+        digits = Trans_Byte_HexStr + digits
+        Trans_Byte_HexStr = digits
     End Function
 
     Public Function Trans_Long_Bytes(ByVal iLong As Long, ByVal iNum As Int32, ByRef aByte() As Byte) As Boolean
@@ -835,17 +835,17 @@ Err_Handler:
     '-----------------------------------------------
     '取得不是0的二进制位
     '-----------------------------------------------
-    Public Function GetBitIndexString_IsNotZero(ByVal aByte As Byte, ByRef IsZero As String, Optional ByVal SepString As String = ",", Optional ByVal PrefixIndexStr As String = "", Optional ByVal SurfixIndexStr As String = "") As String
+    Public Function GetBitIndexString_IsNotZero(ByVal aByte As Byte, ByRef zeroBits As String, Optional ByVal SepString As String = ",", Optional ByVal PrefixIndexStr As String = "", Optional ByVal SurfixIndexStr As String = "") As String
         Dim i As Int32
-        IsZero = ""
+        zeroBits = ""
         GetBitIndexString_IsNotZero = ""
-        ' Bits are numbered 1-8 from the least significant. &H05 gives "1,3", and IsZero
+        ' Bits are numbered 1-8 from the least significant. &H05 gives "1,3", and zeroBits
         ' "2,4,5,6,7,8".
         For i = 1 To 8
             If aByte And (2 ^ (i - 1)) Then
                 GetBitIndexString_IsNotZero = GetBitIndexString_IsNotZero & IIf(GetBitIndexString_IsNotZero = "", "", SepString) & PrefixIndexStr & Format(i, "") & SurfixIndexStr
             Else
-                IsZero = IsZero & IIf(IsZero = "", "", SepString) & PrefixIndexStr & Format(i, "") & SurfixIndexStr
+                zeroBits = zeroBits & IIf(zeroBits = "", "", SepString) & PrefixIndexStr & Format(i, "") & SurfixIndexStr
             End If
         Next
     End Function
@@ -1110,13 +1110,13 @@ Next_Mark:
         Dim aByte As Byte
         iVal = iVal * (10 ^ dTimesTen)
         If bSign Then
-            Dim i As Boolean
-            If iVal >= 0 Then i = True
+            Dim isNonNegative As Boolean
+            If iVal >= 0 Then isNonNegative = True
             ' Mod is applied before Fix, so 123.7 becomes 23.7 and then 23.
             iVal = Fix(Math.Abs(iVal) Mod 100)
             ' The tens digit is limited to 0-7 so bit 7 can carry the sign. Example: -25 gives
             ' &H25 + 128 = &HA5, and 85 loses its tens digit, giving &H05.
-            aByte = (iVal Mod 10) + ((iVal \ 10) Mod 8) * 16 + CByte(IIf(i, 0, 128))
+            aByte = (iVal Mod 10) + ((iVal \ 10) Mod 8) * 16 + CByte(IIf(isNonNegative, 0, 128))
             Return Chr_8Bit(aByte)
 
         Else
@@ -1141,36 +1141,36 @@ Next_Mark:
     ''' dropped, and bytesCount 0 returns "".
     ''' </summary>
     Public Function Calc_Trans_LongToBCD(ByVal lngVal As Long, ByVal bytesCount As Byte, Optional ByVal bSign As Boolean = False) As String
-        Dim i As Boolean     'Return i bytes corresponding to input value
-        Dim bResult As Int32
+        Dim isNonNegative As Boolean     'Return bytesCount bytes corresponding to input value
+        Dim bytePos As Int32
         Dim bRealByte As Byte
         Dim strResult As String = ""
         Dim tmpLong As Long
         Calc_Trans_LongToBCD = ""
         If bytesCount = 0 Then Exit Function
-        If lngVal >= 0 Then i = True
+        If lngVal >= 0 Then isNonNegative = True
         ' Long.MinValue raises an overflow in Math.Abs. Zero is treated as positive.
         lngVal = Math.Abs(lngVal)
         If bSign Then
-            For bResult = 1 To bytesCount
+            For bytePos = 1 To bytesCount
                 ' Pair n is (value Mod 10^(2n)) \ 10^(2n-2). For 123456, pair 2 is 3456 \ 100 =
                 ' 34.
-                tmpLong = lngVal Mod (10 ^ (2 * bResult))
-                bRealByte = tmpLong \ (10 ^ (2 * bResult - 2))
+                tmpLong = lngVal Mod (10 ^ (2 * bytePos))
+                bRealByte = tmpLong \ (10 ^ (2 * bytePos - 2))
                 bRealByte = (bRealByte Mod 10) + (bRealByte \ 10) * 16
-                If bResult < bytesCount Then
+                If bytePos < bytesCount Then
                     Calc_Trans_LongToBCD = Calc_Trans_LongToBCD & Chr_8Bit(bRealByte)
                 Else
                     ' The top byte keeps only its low seven bits so bit 7 can hold the sign.
                     ' Example: -1234 over 2 bytes gives &H34 &H92.
                     If bRealByte >= 128 Then bRealByte = (bRealByte) Mod 128
-                    Calc_Trans_LongToBCD = Calc_Trans_LongToBCD & Chr_8Bit(bRealByte + CByte(IIf(i, 0, 128)))
+                    Calc_Trans_LongToBCD = Calc_Trans_LongToBCD & Chr_8Bit(bRealByte + CByte(IIf(isNonNegative, 0, 128)))
                 End If
             Next
         Else
-            For bResult = 1 To bytesCount
-                tmpLong = lngVal Mod (10 ^ (2 * bResult))
-                bRealByte = tmpLong \ (10 ^ (2 * bResult - 2))
+            For bytePos = 1 To bytesCount
+                tmpLong = lngVal Mod (10 ^ (2 * bytePos))
+                bRealByte = tmpLong \ (10 ^ (2 * bytePos - 2))
                 bRealByte = (bRealByte Mod 10) + (bRealByte \ 10) * 16
                 Calc_Trans_LongToBCD = Calc_Trans_LongToBCD & Chr_8Bit(bRealByte)
             Next
@@ -1186,7 +1186,7 @@ Next_Mark:
     Public Function Calc_Trans_BCDToLong(ByVal aStr As String, ByVal bytesCount As Byte, Optional ByVal bSign As Boolean = False) As Long
         ' Returns bytesCount bytes corresponding to input value
         ' Real unit byte's range is X0----09X, if bSign is True, the top unit of highest  byte stand for sign
-        Dim i As Boolean, bResult As Int32
+        Dim isNonNegative As Boolean, bytePos As Int32
         Dim result As Long = 0
         Dim bRealByte As Byte
         Dim tmpLong As Long = 0
@@ -1196,33 +1196,33 @@ Next_Mark:
             ' With bSign, bit 7 of the character at position bytesCount is the sign.
             bRealByte = Asc_8Bit(Mid(aStr, bytesCount, 1))
             If bRealByte >= 128 Then
-                i = False
+                isNonNegative = False
             Else
-                i = True
+                isNonNegative = True
             End If
         Else
-            i = True
+            isNonNegative = True
         End If
 
-        For bResult = 1 To bytesCount
-            bRealByte = Asc_8Bit(Mid(aStr, bResult, 1))
+        For bytePos = 1 To bytesCount
+            bRealByte = Asc_8Bit(Mid(aStr, bytePos, 1))
             If bSign Then
-                If bResult < bytesCount Then
+                If bytePos < bytesCount Then
                     tmpLong = tmpLong + ((bRealByte And 15) Mod 10 + ((bRealByte \ 16) Mod 10) * 10) _
-                                     * (10 ^ (2 * bResult - 2))
+                                     * (10 ^ (2 * bytePos - 2))
                 Else
                     ' In the signed top byte only three bits carry the tens digit, so it is taken
                     ' Mod 8 to drop the sign bit. Example: &H34 &H92 signed over 2 bytes gives 34
                     ' + 12 * 100 = 1234, negated to -1234.
                     tmpLong = tmpLong + ((bRealByte And 15) Mod 10 + ((bRealByte \ 16) Mod 8) * 10) _
-                                     * (10 ^ (2 * bResult - 2))
+                                     * (10 ^ (2 * bytePos - 2))
                 End If
             Else
                 tmpLong = tmpLong + ((bRealByte And 15) Mod 10 + ((bRealByte \ 16) Mod 10) * 10) _
-                                 * (10 ^ (2 * bResult - 2))
+                                 * (10 ^ (2 * bytePos - 2))
             End If
         Next
-        tmpLong = tmpLong * CInt(IIf(i, 1, -1))
+        tmpLong = tmpLong * CInt(IIf(isNonNegative, 1, -1))
         Calc_Trans_BCDToLong = tmpLong
 
     End Function
@@ -1381,14 +1381,14 @@ CheckNext:
 #End Region
 
     Sub New()
-        Dim mStr As String
-        mStr = ""
-        Dim i As String
+        Dim fileName As String
+        fileName = ""
+        Dim asmPath As String
         ' Location is the file of the assembly that contains this class. The folder part plus a
         ' trailing backslash becomes ExePath.
-        i = System.Reflection.Assembly.GetExecutingAssembly.Location
-        i = StrGetLastStrInStr(i, mStr, "\")
-        Me.m_Path = i & "\"
+        asmPath = System.Reflection.Assembly.GetExecutingAssembly.Location
+        asmPath = StrGetLastStrInStr(asmPath, fileName, "\")
+        Me.m_Path = asmPath & "\"
     End Sub
 
     Function GetPixel_new(ByVal aobj As Control, ByVal x As Integer, ByVal y As Integer) As Boolean
