@@ -56,7 +56,7 @@ Namespace Excel
         Public Application As Application
         Private FileName As String
         Private Book As IWorkbook
-        Private DateCells As ICellStyle
+        Private DateCellStyle As ICellStyle
 
         Public Sub New(ByVal FileName As String)
             Using s As New FileStream(FileName, FileMode.Open, FileAccess.Read)
@@ -88,11 +88,11 @@ Namespace Excel
         ''' The one style of the date cells, made at first use: a date set through Value shows as a date.
         ''' </summary>
         Friend Function DateStyle() As ICellStyle
-            If DateCells Is Nothing Then
-                DateCells = Book.CreateCellStyle()
-                DateCells.DataFormat = Book.CreateDataFormat().GetFormat("m/d/yy h:mm")
+            If DateCellStyle Is Nothing Then
+                DateCellStyle = Book.CreateCellStyle()
+                DateCellStyle.DataFormat = Book.CreateDataFormat().GetFormat("m/d/yy h:mm")
             End If
-            Return DateCells
+            Return DateCellStyle
         End Function
 
         Friend Sub Save()
