@@ -13,7 +13,7 @@ using com.welronia.XML;
 using Mono.Data.Sqlite;
 using Xunit;
 
-/// <summary>The fax service's jobs (S1-S12) through the bll and the web service, each on a fresh SQLite database.</summary>
+/// <summary>The fax service's jobs through the bll and the web service, each on a fresh SQLite database.</summary>
 public class ServiceTests : IDisposable
 {
     readonly string db = Path.Combine(Path.GetTempPath(), "faxservice-" + Guid.NewGuid().ToString("N") + ".db");

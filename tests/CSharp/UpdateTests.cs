@@ -8,7 +8,7 @@ using Update;
 using Xunit;
 
 /// <summary>
-/// update.exe (U1) and its download, HttpDownLoad, against an HttpListener on this machine.
+/// update.exe and its download, HttpDownLoad, against an HttpListener on this machine.
 /// </summary>
 public class UpdateTests : IDisposable
 {

@@ -4,7 +4,7 @@ Imports ZenroRel
 Imports ZenroRel.basZenroRel
 
 ''' <summary>
-''' The client's jobs through its windows as a user reaches them (C3, C4, C5, C7, C11, C14, C15, C17, C21),
+''' The client's jobs through its windows as a user reaches them,
 ''' on a fresh database and data folder; the message boxes the code shows are answered and their texts kept.
 ''' </summary>
 <Collection("ZenroRel")>

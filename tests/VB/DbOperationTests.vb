@@ -1,11 +1,11 @@
 Imports VelnoRex
 
-' V5: VelnoRex.clsDBOperation's database helpers on a fresh Access file (.mdb).
+' VelnoRex.clsDBOperation's database helpers on a fresh Access file (.mdb).
 Public Class DbOperationTests
     Private ReadOnly db As New clsDBOperation
 
     Private Shared Function FreshMdb() As String
-        Dim f As String = Path.Combine(Path.GetTempPath(), "v5_" & Guid.NewGuid().ToString("N") & ".mdb")
+        Dim f As String = Path.Combine(Path.GetTempPath(), "dbop_" & Guid.NewGuid().ToString("N") & ".mdb")
         File.WriteAllBytes(f, New Byte() {})
         Return f
     End Function

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports ZenroRel
 
 ''' <summary>
-''' 转到文件夹 (frmDestination, C20) as the File menu opens it over the program's main window, on
+''' 转到文件夹 (frmDestination) as the File menu opens it over the program's main window, on
 ''' ZenroRelTests' fresh database (this part of the class shares its fixture and collection).
 ''' </summary>
 Partial Public Class ZenroRelTests

@@ -3,7 +3,7 @@ Imports ZenroRel
 Imports ZenroRel.basZenroRel
 
 ''' <summary>
-''' The login form (C2), the details window and its grid (C6) and the tray (C21), on SendRecvTests'
+''' The login form, the details window and its grid and the tray, on SendRecvTests'
 ''' data folder, database, service host and message-box answerer.
 ''' </summary>
 Partial Public Class SendRecvTests

@@ -3,7 +3,7 @@ Imports ZenroRel.basZenroRel
 Imports System.Collections.Generic
 
 ''' <summary>
-''' The address book and settings screens (C13, C16) on a database copied from the shipped template,
+''' The address book and settings screens on a database copied from the shipped template,
 ''' opened from the code as a user would use them.
 ''' </summary>
 Public Class ScreensDbTests

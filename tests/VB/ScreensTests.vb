@@ -6,7 +6,7 @@ Imports ZenroRel.basZenroRel
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' The account and settings screens' jobs (C14, C15) through FaxXml against the service host.
+''' The account and settings screens' jobs through FaxXml against the service host.
 ''' </summary>
 Public Class ScreensServiceTests
     <Fact>

@@ -3,7 +3,7 @@ Imports ZenroRel
 Imports ZenroRel.basZenroRel
 
 ''' <summary>
-''' Sending and receiving (C6, C9-C12, C18, C19) through the forms' own code, against the service host
+''' Sending and receiving through the forms' own code, against the service host
 ''' and a fresh local database. The message boxes the code shows are answered and their texts kept.
 ''' </summary>
 <Collection("ZenroRel")>

@@ -4,8 +4,9 @@ Imports System.Windows.Forms
 Imports VelnoRex
 
 ''' <summary>
-''' VelnoRex's jobs V1-V4 and V6-V8, and the string, CRC and frame checks the client relies on. One
-''' class, so the tests that share HyCfgD and the forms run one after another.
+''' VelnoRex's jobs (its database helpers are in DbOperationTests), and the string, CRC and frame
+''' checks the client relies on. One class, so the tests that share HyCfgD and the forms run one
+''' after another.
 ''' </summary>
 Public Class VelnoRexJobsTests
     Private Function NewTempDir() As String
@@ -42,7 +43,6 @@ Public Class VelnoRexJobsTests
         Assert.False(m.CommData_VerifyData(geCls.Trans_Bytes_ASCIIStr(b), rest))
     End Sub
 
-    ' V1
     <Fact>
     Public Sub ConversionsRoundTrip()
         Assert.Equal(Chr(0) & Chr(0) & ChrW(&HC0) & ChrW(&H3F), geCls.DataSingleTo4Byte(1.5F))
@@ -55,7 +55,6 @@ Public Class VelnoRexJobsTests
         Assert.Equal(New Byte() {65, 66}, b)
     End Sub
 
-    ' V2
     <Fact>
     Public Sub DelayWaitsByTickCount()
         Dim t0 As Integer = geCls.TickTimeGet()
@@ -64,7 +63,7 @@ Public Class VelnoRexJobsTests
         Assert.True(geCls.TickTimeIsArrived(t0, 50))
     End Sub
 
-    ' V3: a Modbus frame inside a HILON frame (clsModbusHY), and a bare HILON frame (clsModbusYN).
+    ' A Modbus frame inside a HILON frame (clsModbusHY), and a bare HILON frame (clsModbusYN).
     <Fact>
     Public Sub HilonFramesRoundTrip()
         Dim b() As Byte = Nothing, rest As String = "", s As String
@@ -82,7 +81,7 @@ Public Class VelnoRexJobsTests
         HyCfgD.DDCHilonFlag = False
     End Sub
 
-    ' V4: the HY100 form against the stand-in device (stubs/device/hy100dev.c) on COM1.
+    ' The HY100 form against the stand-in device (stubs/device/hy100dev.c) on COM1.
     <Fact>
     Public Sub Hy100FormReadsDeviceRegisters()
         Dim psi As New ProcessStartInfo(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "hy100dev"), "COM1 1 7 300")
@@ -128,7 +127,6 @@ Public Class VelnoRexJobsTests
         End Using
     End Sub
 
-    ' V6
     <Fact>
     Public Sub GridGoesIntoWorkbookFile()
         Dim xls As String = Path.Combine(NewTempDir(), "out.xls")
@@ -153,7 +151,6 @@ Public Class VelnoRexJobsTests
         End Using
     End Sub
 
-    ' V7
     <Fact>
     Public Sub ErrorLogGoesToWindowsDirectory()
         Dim dir As String = NewTempDir()
@@ -169,7 +166,7 @@ Public Class VelnoRexJobsTests
         Assert.Contains("port lost", File.ReadAllText(logs(0)))
     End Sub
 
-    ' V8: a player on PATH (here a script standing for aplay) gets the sound file.
+    ' A player on PATH (here a script standing for aplay) gets the sound file.
     <Fact>
     Public Sub PlaySoundHandsFileToPlayer()
         Dim dir As String = NewTempDir()
