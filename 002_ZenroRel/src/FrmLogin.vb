@@ -15,6 +15,8 @@ Public Class FrmLogin
                 End If
                 If CheckSavePwd.Checked Then
                     FaxCls.SavePara("passwd", txtpasswd.Text)
+                Else
+                    FaxCls.SavePara("passwd", "")
                 End If
                 Gv.UserId = txtuser_id.Text
                 Gv.Passwd = txtpasswd.Text
@@ -43,7 +45,7 @@ Public Class FrmLogin
             If FaxCls.GetPara("user_id") <> txtuser_id.Text Then
                 MessageBox.Show("用户名不正确！", _
                     MSGBOXTITLE, MessageBoxButtons.OK)
-            ElseIf FaxCls.GetPara("passwd") <> txtpasswd.Text Then
+            ElseIf FaxCls.GetPara("passwd").Length = 0 OrElse FaxCls.GetPara("passwd") <> txtpasswd.Text Then
                 MessageBox.Show("密码不正确！", _
                     MSGBOXTITLE, MessageBoxButtons.OK)
             Else

@@ -13,6 +13,7 @@ Partial Public Class SendRecvTests
         Gv.UserId = ""
         Gv.Caller_num = ""
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Dir)
+        FaxCls.SavePara("passwd", "old")
         Dim login As New FrmLogin
         login.Show()
         Ctl(login, "txtuser_id").Text = "zrfax"
@@ -21,7 +22,9 @@ Partial Public Class SendRecvTests
         Assert.Equal("", Gv.UserId)
         Ctl(login, "txtpasswd").Text = "pw"
         CType(Ctl(login, "CheckAutoRun"), CheckBox).Checked = True
+        CType(Ctl(login, "CheckSavePwd"), CheckBox).Checked = False
         Send(login, "cmd")
+        Assert.Equal("", FaxCls.GetPara("passwd"))
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Nothing)
         Assert.Equal(New String() {"用户名或密码不正确！"}, Boxes.Texts.ToArray)
         Assert.Contains("Exec=env MONO_IOMAP=all mono ", File.ReadAllText(Dir & "/autostart/ZenroRel.desktop"))
@@ -37,9 +40,13 @@ Partial Public Class SendRecvTests
         Gv.CanServer = False
         Gv.UserId = ""
         FaxCls.SavePara("user_id", "zroff")
-        FaxCls.SavePara("passwd", "pw1")
+        FaxCls.SavePara("passwd", "")
         Dim login As New FrmLogin
         login.Show()
+        Send(login, "cmd")
+        Assert.Equal("", Gv.UserId)
+        FaxCls.SavePara("passwd", "pw1")
+        Ctl(login, "txtpasswd").Text = "pw1"
         Send(login, "cmd")
         Assert.Equal("zroff", Gv.UserId)
     End Sub
