@@ -72,12 +72,12 @@ Partial Public Class FrmMDIView
 
     ''' <summary>
     ''' Deleting only sets delete_mark=1, so the row stays in the table. The main window's node and
-    ''' list are refreshed before this form closes. Any SelType other than "send" updates recvfax.
+    ''' list are refreshed before this form closes. Any SelType other than "send" or "voice" updates recvfax.
     ''' </summary>
     Private Sub tsmDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmDelete.Click
         Dim SqlStr As String
 
-        If SRec.SelType = "send" Then
+        If SRec.SelType = "send" Or SRec.SelType = "voice" Then
             ' Doubling single quotes keeps a quote in the file name inside the SQL string literal.
             ' The same escaping is used in every query on this form.
             SqlStr = "update sendfax set delete_mark=1 where fax_file='" & Replace(SRec.SelFaxFile, "'", "''") & "'"
@@ -281,6 +281,7 @@ Partial Public Class FrmMDIView
                         ' Every row needs a non-null used_value. A DBNull here throws, and the
                         ' catch ends Load before the image opens.
                         iUsedValue = iUsedValue + ds.Tables(0).Rows(i).Item("used_value")
+                        TmpTotTime = TmpTotTime + Val(ds.Tables(0).Rows(i).Item("seconds").ToString)
                     Next
 
                     Dim item As New ListViewItem()
@@ -391,6 +392,7 @@ Partial Public Class FrmMDIView
                     item.SubItems.Add(ds.Tables(0).Rows(0).Item("SEND_TIME").ToString)
                     item.SubItems.Add("发送时间（秒）：")
                     item.SubItems.Add(ds.Tables(0).Rows(0).Item("seconds").ToString)
+                    listView1.Items.Add(item)
 
 
                     item = New ListViewItem()
@@ -425,6 +427,12 @@ Partial Public Class FrmMDIView
                     TmpQued = rs.Length
                     rs = ds.Tables(0).Select("send_status=9 or send_status=11 or send_status=110 or send_status=108")
                     TmpSending = rs.Length
+
+                    iUsedValue = 0
+                    For i = 0 To ds.Tables(0).Rows.Count - 1
+                        iUsedValue = iUsedValue + Val(ds.Tables(0).Rows(i).Item("used_value").ToString)
+                        TmpTotTime = TmpTotTime + Val(ds.Tables(0).Rows(i).Item("seconds").ToString)
+                    Next
 
 
                     Dim item As New ListViewItem()
@@ -621,6 +629,7 @@ Partial Public Class FrmMDIView
 
             Case Else
         End Select
+        If objImg IsNot Nothing Then objImg.Dispose()
 
         Dim objDimension As Imaging.FrameDimension
         objDimension = New Imaging.FrameDimension(TifCls.objImage.FrameDimensionsList(0))
@@ -855,7 +864,7 @@ Partial Public Class FrmMDIView
     Private Sub tsbDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDelete.Click
         Dim SqlStr As String
 
-        If SRec.SelType = "send" Then
+        If SRec.SelType = "send" Or SRec.SelType = "voice" Then
             SqlStr = "update sendfax set delete_mark=1 where fax_file='" & Replace(SRec.SelFaxFile, "'", "''") & "'"
             DbCls.OperateBySQL(Gv.dbConn, SqlStr)
             frmMDIMain.RefNodeAndList("sendfax")

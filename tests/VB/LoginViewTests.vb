@@ -77,9 +77,15 @@ Partial Public Class SendRecvTests
                                             CType(Ctl(v, "tsbDetail"), ToolStripItem).PerformClick()
                                         End Sub)
             CType(Ctl(f, "ToolStripMenuItem"), ToolStripItem).PerformClick()
+            DbCls.OperateBySQL(Gv.dbConn, "insert into sendfax (fax_file, addflag, used_value) values (?, 1, 0)", "w1.wav")
+            tree.SelectedNode = tree.Nodes.Find("sendvoice", True)(0)
+            lv.Items(0).Selected = True
+            Boxes.Answer(Of FrmMDIView)(Sub(v) CType(Ctl(v, "tsbDelete"), ToolStripItem).PerformClick())
+            CType(Ctl(f, "ToolStripMenuItem"), ToolStripItem).PerformClick()
+            seen.Add(Rows("select delete_mark from sendfax where fax_file=?", "w1.wav")(0)(0).ToString)
             f.Close()
         End Using
-        Assert.Equal(New String() {"2 - 1 0", "2 - 2 255", "2 rows"}, seen.ToArray)
+        Assert.Equal(New String() {"2 - 1 0", "2 - 2 255", "2 rows", "1"}, seen.ToArray)
     End Sub
 
     <Fact>
