@@ -119,8 +119,8 @@ Public Class FrmPrintSend
             tsbFaxNumber.Checked = True
             Init()
 
-            ' With no file argument this index throws, the empty Catch swallows it, and InitAddr
-            ' never runs, so the form opens with no file name and empty recipient lists.
+            ' With no file argument this index throws, and the Catch reports it and closes the
+            ' form before InitAddr runs.
             ' GetCommandLineArgs puts the program path at index 0, so index 1 is the first real
             ' argument.
             userPath = args(1)
@@ -131,7 +131,8 @@ Public Class FrmPrintSend
 
             InitAddr()
         Catch eX As Exception
-
+            MessageBox.Show("初始化失败！" & eX.Message, MsgTitle, MessageBoxButtons.OK)
+            Close()
         End Try
     End Sub
 
