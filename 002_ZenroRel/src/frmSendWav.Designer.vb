@@ -369,7 +369,7 @@ Partial Class FrmSendWav
         '
         'DateTimePickerTime
         '
-        Me.DateTimePickerTime.CustomFormat = "hh:mm:ss"
+        Me.DateTimePickerTime.CustomFormat = "HH:mm:ss"
         Me.DateTimePickerTime.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DateTimePickerTime.Location = New System.Drawing.Point(338, 15)
         Me.DateTimePickerTime.Name = "DateTimePickerTime"
