@@ -215,7 +215,11 @@ Friend Class clsBasCompiler
                 last_token = last_token + Len(FrmD.token)
                 get_token()
             Else ' compute output value
+                Dim answer As String = ""
                 putback()
+                get_exp(answer)
+                V = V & answer
+                last_token = last_token + Len(answer)
                 get_token()
             End If
             Dim asp As Short
@@ -332,7 +336,20 @@ Friend Class clsBasCompiler
         ' ELSE or END at nesting depth 0.
         Dim cond As Boolean
         Dim ElseifFlag As Boolean = False
+        Dim x As String = ""
+        Dim y As String = ""
+        Dim op As String
         Do
+            get_exp(x)
+            get_token()
+            op = FrmD.token
+            If InStr("=<>", op) = 0 Then
+                cond = Val(x) <> 0
+                putback()
+            Else
+                get_exp(y)
+                cond = (op = "<" And Val(x) < Val(y)) Or (op = ">" And Val(x) > Val(y)) Or (op = "=" And Val(x) = Val(y))
+            End If
             get_token()
             get_token()
             ' By De Morgan, this is true when the second token is a variable, a function or a
@@ -354,6 +371,7 @@ Friend Class clsBasCompiler
                 'include these line if do not want to nest if statements -- otherwise it
                 ' erroneously detects a nested else.
                 get_token()
+                If FrmD.Tok = SYM_FINISHED And FrmD.token_type = SYM_DELIMITER Then Exit Sub
                 ' An IF followed on the same line by a statement after THEN is a one-line IF and
                 ' does not stay counted in nestcount.
                 If FrmD.Tok = SYM_IF Then
@@ -410,6 +428,7 @@ here:
         Do While FrmD.Tok <> SYM_END Or nestcount <> 0
             ' we need check to see if we are in a nested if block
             get_token()
+            If FrmD.Tok = SYM_FINISHED And FrmD.token_type = SYM_DELIMITER Then Exit Sub
             If FrmD.Tok = SYM_IF Then
                 nestcount = nestcount + 1
                 ' find the end of the nested if
@@ -469,20 +488,20 @@ here:
                 value = False
                 Select Case op
                     Case "<"
-                        If e1 < e2 Then value = True
+                        If Val(e1) < Val(e2) Then value = True
                     Case ">"
-                        If e1 > e2 Then value = True
+                        If Val(e1) > Val(e2) Then value = True
                     Case "="
-                        If e1 = e2 Then value = True
+                        If Val(e1) = Val(e2) Then value = True
                 End Select
             End If
-            If value = False Then FrmD.ProgStrIndex = FrmD.Fpushpopdo.loc_Renamed
+            If value = False Then FrmD.ProgStrIndex = FrmD.Fpushpopdo.loc_Renamed : fpushdo()
         Else
             ' A plain LOOP uses a counter kept modulo 10 (the SYM_SETCFGIO value). Starting from
             ' 0, the body runs 10 times before falling through. The counter is shared by all plain
             ' LOOPs and reset only in basMain.
             FrmD.doctrlcount = (FrmD.doctrlcount + 1) Mod SYM_SETCFGIO
-            If FrmD.doctrlcount Then FrmD.ProgStrIndex = FrmD.Fpushpopdo.loc_Renamed
+            If FrmD.doctrlcount Then FrmD.ProgStrIndex = FrmD.Fpushpopdo.loc_Renamed : fpushdo()
         End If
     End Sub
 
@@ -1131,10 +1150,13 @@ here:
         ' Precedence chain, lowest first: level2 + -, level3 mod, level4 * / %, level5 ^, level6
         ' unary sign, level7 parentheses, then primitive.
         Dim op As String
+        Dim hold As String = ""
         level3(result)
         op = FrmD.token
         Do Until Not (op = "+" Or op = "-")
             get_token()
+            level3(hold)
+            arith(op, result, hold)
             op = FrmD.token
         Loop
     End Sub
@@ -1142,10 +1164,13 @@ here:
     ' add /subtract mod two terms
     Private Sub level3(ByRef result As Object)
         Dim op As String
+        Dim hold As String = ""
         level4(result)
         op = FrmD.token
         Do Until Not (op = "mod")
             get_token()
+            level4(hold)
+            arith(op, result, hold)
             op = FrmD.token
         Loop
     End Sub
@@ -1153,10 +1178,13 @@ here:
     ' multiply /divide /power two terms 
     Private Sub level4(ByRef result As Object)
         Dim op As String
+        Dim hold As String = ""
         level5(result)
         op = FrmD.token
         Do Until Not (op = "*" Or op = "/" Or op = "%")
             get_token()
+            level5(hold)
+            arith(op, result, hold)
             op = FrmD.token
         Loop
     End Sub
@@ -1745,7 +1773,7 @@ find_err:
         FrmD.FuncD(i).Name = "getpidkd" : FrmD.FuncD(i).Tok = SYM_GETPIDKD : i = i + 1 'get pid KD GETPIDKD
         FrmD.FuncD(i).Name = "getpidtflag" : FrmD.FuncD(i).Tok = SYM_GETPIDTFLAG : i = i + 1 'get pid T flag GETPIDTFLAG
         FrmD.FuncD(i).Name = "getpiddir" : FrmD.FuncD(i).Tok = SYM_GETPIDDIR : i = i + 1 'get pid direction GETPIDDIR
-        FrmD.FuncD(i).Name = "getpiddir" : FrmD.FuncD(i).Tok = SYM_GETPIDDIR : i = i + 1 'get pid direction GETPIDDIR
+        FrmD.FuncD(i).Name = "setpiddir" : FrmD.FuncD(i).Tok = SYM_SETPIDDIR : i = i + 1 'set pid direction SETPIDDIR
         FrmD.FuncD(i).Name = "gettimers" : FrmD.FuncD(i).Tok = SYM_GETTIMERS : i = i + 1 'get timers GETTIMERS
         FrmD.FuncD(i).Name = "settimers" : FrmD.FuncD(i).Tok = SYM_SETTIMERS : i = i + 1 'set timers SETTIMERS
         FrmD.FuncD(i).Name = "settimers" : FrmD.FuncD(i).Tok = SYM_SETTIMERS : i = i + 1 'set timers SETTIMERS
@@ -1798,15 +1826,17 @@ find_err:
         ' execution, so a GOTO can jump forward.
         FrmD.ProgStr = geCls.StrChangeStrCharToChar(LCase(BasStr), vbCrLf, vbCr)
         FrmD.ProgStrIndex = 0
+        FrmD.LabelNumber = 0
+        ' 1000 means "running". serror, a failed lookup or a malformed call replaces it, and the
+        ' next iteration reports the code and returns.
+        m_errno = 1000 'change from 0 to1000 after
         scan_labels()
         FrmD.ftos = 0 ' init and reinitial .
+        FrmD.ftosdo = 0
         FrmD.gtos = 0
         OutputText = ""
         FrmD.ProgStrIndex = 0
         FrmD.doctrlcount = 0
-        ' 1000 means "running". serror, a failed lookup or a malformed call replaces it, and the
-        ' next iteration reports the code and returns.
-        m_errno = 1000 'change from 0 to1000 after
         Do
             If m_errno = 1000 Then
                 ' Continue Do in this Do...Loop Until goes to the Until test, so every path is
