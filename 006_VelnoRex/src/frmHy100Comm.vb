@@ -101,6 +101,7 @@ HY100D_MSCOMM1_error:
     ''' </summary>
     Private Sub TimerComm_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TimerComm.Tick
         If Not m_CommOKFlag Then Exit Sub
+        On Error GoTo HY100D_TimerComm_error
         Dim aWith As System.IO.Ports.SerialPort
         Dim l_BytesToRead As Integer
         Dim aByte() As Byte
@@ -108,12 +109,18 @@ HY100D_MSCOMM1_error:
         l_BytesToRead = aWith.BytesToRead
         If l_BytesToRead > 0 Then
             ReDim aByte(l_BytesToRead - 1)
-            aWith.Read(aByte, 0, l_BytesToRead)
+            l_BytesToRead = aWith.Read(aByte, 0, l_BytesToRead)
+            ReDim Preserve aByte(l_BytesToRead - 1)
             HyCfgD.DataGetStr = HyCfgD.DataGetStr & geCls.Trans_Bytes_ASCIIStr(aByte)
             ' The timestamp moves only when bytes arrive, so GetNotDataTickLong measures silence
             ' since the last byte.
             HyCfgD.TimeWaitStart = geCls.TickTimeGet()
         End If
+        Exit Sub
+HY100D_TimerComm_error:
+        ShapeComm.BackColor = System.Drawing.Color.Black
+        lblComm.Text = "端口关闭"
+        m_CommOKFlag = False
     End Sub
     Public Function GetNotDataTickLong() As Integer
         GetNotDataTickLong = geCls.TickTimeGetLong(HyCfgD.TimeWaitStart)
