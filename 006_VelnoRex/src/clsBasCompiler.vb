@@ -465,8 +465,7 @@ here:
 
     ' loop command datatype
     Private Sub myloop()
-        ' Every LOOP pops a do frame. When the stack is empty, the frame popped last is used
-        ' again.
+        ' Every LOOP pops its do frame, and pushes it back when it jumps to just after DO.
         Dim value As Boolean
         Dim e1, e2 As String
         Dim op As String
