@@ -82,7 +82,7 @@ Partial Public Class FrmMDIView
             ' The same escaping is used in every query on this form.
             SqlStr = "update sendfax set delete_mark=1 where fax_file='" & Replace(SRec.SelFaxFile, "'", "''") & "'"
             DbCls.OperateBySQL(Gv.dbConn, SqlStr)
-            frmMDIMain.RefNodeAndList("sendfax")
+            frmMDIMain.RefNodeAndList(IIf(SRec.SelType = "voice", "sendvoice", "sendfax"))
         Else
             SqlStr = "update recvfax set delete_mark=1 where fax_file='" & Replace(SRec.SelFaxFile, "'", "''") & "'"
             DbCls.OperateBySQL(Gv.dbConn, SqlStr)
@@ -867,7 +867,7 @@ Partial Public Class FrmMDIView
         If SRec.SelType = "send" Or SRec.SelType = "voice" Then
             SqlStr = "update sendfax set delete_mark=1 where fax_file='" & Replace(SRec.SelFaxFile, "'", "''") & "'"
             DbCls.OperateBySQL(Gv.dbConn, SqlStr)
-            frmMDIMain.RefNodeAndList("sendfax")
+            frmMDIMain.RefNodeAndList(IIf(SRec.SelType = "voice", "sendvoice", "sendfax"))
         Else
             SqlStr = "update recvfax set delete_mark=1 where fax_file='" & Replace(SRec.SelFaxFile, "'", "''") & "'"
             DbCls.OperateBySQL(Gv.dbConn, SqlStr)
