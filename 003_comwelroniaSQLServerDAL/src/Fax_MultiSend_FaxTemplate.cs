@@ -166,7 +166,39 @@ namespace com.welronia.SQLServerDAL
 					new SqlParameter("@addflag", SqlDbType.Int,4),
 					new SqlParameter("@AddrID", SqlDbType.Int,4),
 					new SqlParameter("@DoKey", SqlDbType.VarChar,36)};
-		
+			// The model holds no view, delete, page, time, charge, agent or flag value: those
+			// parameters stay unset, and the procedure keeps the row's own.
+			parameters[0].Value = model.ID;
+			parameters[1].Value = model.USER_ID;
+			parameters[2].Value = model.FAX_FILE;
+			parameters[3].Value = model.USER_FILE;
+			parameters[4].Value = model.FAX_NUM;
+			parameters[5].Value = model.CALLER_NUM;
+			parameters[6].Value = model.SEND_STATUS;
+			parameters[7].Value = model.REMOTE_CSID;
+			parameters[8].Value = model.REMOTE_FILE;
+			parameters[9].Value = model.SUBMIT_TIME;
+			parameters[10].Value = model.SEND_TIME;
+			parameters[11].Value = model.SENDER;
+			parameters[12].Value = model.RECEIVER;
+			parameters[13].Value = model.FROM_COMPANY;
+			parameters[14].Value = model.TO_COMPANY;
+			parameters[15].Value = model.RESEND_TIMES;
+			parameters[16].Value = model.RESEND_DELAY;
+			parameters[17].Value = model.LOCAL_CSID;
+			parameters[19].Value = model.APPROVAL;
+			parameters[28].Value = model.PRIORITY;
+			parameters[29].Value = model.MULTI_SEND;
+			parameters[30].Value = model.PAGE_HEAD;
+			parameters[31].Value = model.SEND_VOICE;
+			parameters[32].Value = model.SEND_REMOTE;
+			parameters[33].Value = model.SENDSERVERNAME;
+			parameters[35].Value = model.MOBILE_NUM;
+			parameters[36].Value = model.REMARK1;
+			parameters[37].Value = model.REMARK2;
+			parameters[39].Value = model.addflag;
+			parameters[40].Value = model.AddrID;
+			parameters[41].Value = model.DoKey;
 
 			MultiDAC.RunProcedure("UP_sendfax_multi_Update", parameters, out int result);
 		}

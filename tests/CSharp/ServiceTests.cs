@@ -182,6 +182,11 @@ public class ServiceTests : IDisposable
         t.SENDER = "Erin";
         t.BatchNo = bll.AddTemplate(t);
         Assert.Equal("Erin", Sql("select SENDER from sendfax_multi where BatchNo = @p0", t.BatchNo));
+        com.welronia.SQLServerDAL.Fax_MultiSend_FaxTemplate dal = new com.welronia.SQLServerDAL.Fax_MultiSend_FaxTemplate();
+        com.welronia.Model.Fax_MultiSend_FaxTemplate saved = dal.GetModel(System.Convert.ToInt32(Sql("select ID from sendfax_multi where BatchNo = @p0", t.BatchNo)));
+        saved.SENDER = "Erin B";
+        dal.Update(saved);
+        Assert.Equal("Erin B|erin|m.tif", Sql("select SENDER || '|' || USER_ID || '|' || FAX_FILE from sendfax_multi where BatchNo = @p0", t.BatchNo));
         Assert.Equal(2, new com.welronia.SQLServerDAL.Fax_MultiSend_FaxTemplate().BatchAdd(t));
         string err = "";
         DataSet items = new Fax_Send().GetMultiFaxInfo(" ", "pw", "erin", t.BatchNo, "", 2, ref err);
