@@ -75,7 +75,7 @@ Public Class clsFaxFile
             'Call the conversion function
             ConvertPDFToImage = PDFToImageConverter(strInputPDF, strOutputImage, strUsername, strPassword, lngXDPI, lngYDPI, lngBitCount, enumCompression, lngQuality, blnGreyscale, blnMultipage, lngFirstPage, lngLastPage)
         Catch ex As Exception
-
+            ConvertPDFToImage = -1
         End Try
 
     End Function

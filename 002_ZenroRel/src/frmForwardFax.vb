@@ -77,8 +77,8 @@ Public Class frmForwardFax
 
             Dim Ret As Boolean = False
 
-            ' NowOp picks both the source control and the insert call. Mode 3 passes only the list
-            ' box's current item text.
+            ' NowOp picks both the source control and the insert call. Mode 3 sends each list added
+            ' with the add button, or the list box's current item when none was added.
             Select Case NowOp
                 Case 0
                     Ret = FaxCls.InsertSendFaxByTxt(Gv.UserId, Me.TextBoxTarget.Text, 1, 1, Me.TextBoxLocalCsid.Text, Me.TxtRecv.Text, Me.TxtSend.Text, sendStatus, FaxFile.PageHead, Now, sendtime, Me.TxtForWardFile.Text, TMPFaxFile, faxPages, 1)
@@ -87,7 +87,9 @@ Public Class frmForwardFax
                 Case 2
                     Ret = FaxCls.InsertSendFaxByGroup(Gv.UserId, Me.CombGroup.Text, 1, 1, Me.TextBoxLocalCsid.Text, Me.TxtRecv.Text, Me.TxtSend.Text, sendStatus, FaxFile.PageHead, Now, sendtime, Me.TxtForWardFile.Text, TMPFaxFile, faxPages)
                 Case 3
-                    Ret = FaxCls.InsertSendFaxByXls(Gv.UserId, Me.ListBoxGroupExcel.Text, 1, 1, Me.TextBoxLocalCsid.Text, Me.TxtRecv.Text, Me.TxtSend.Text, sendStatus, FaxFile.PageHead, Now, sendtime, Me.TxtForWardFile.Text, TMPFaxFile, faxPages)
+                    For Each title As String In Split(If(Me.TextBoxTarget.Text = "", Me.ListBoxGroupExcel.Text, Me.TextBoxTarget.Text), ";")
+                        If title <> "" Then Ret = FaxCls.InsertSendFaxByXls(Gv.UserId, title, 1, 1, Me.TextBoxLocalCsid.Text, Me.TxtRecv.Text, Me.TxtSend.Text, sendStatus, FaxFile.PageHead, Now, sendtime, Me.TxtForWardFile.Text, TMPFaxFile, faxPages)
+                    Next
 
 
             End Select

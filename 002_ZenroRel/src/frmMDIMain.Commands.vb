@@ -505,7 +505,7 @@ Partial Public Class frmMDIMain
             End If
         End If
         ' Wait=False: the program starts and this method returns at once.
-        Shell("" & Gv.SysApppath & "\runhw.exe " & filename, AppWinStyle.NormalFocus, False, -1)
+        Shell("""" & Gv.SysApppath & "\runhw.exe"" " & If(filename = "", "", """" & filename & """"), AppWinStyle.NormalFocus, False, -1)
 
     End Sub
 
@@ -648,9 +648,7 @@ Partial Public Class frmMDIMain
             End If
             strLink = Environment.GetFolderPath(Environment.SpecialFolder.Programs) + "\SmartPrinter\"
             If IO.Directory.Exists(strLink) = True Then
-                ' Directory.Delete without the recursive flag throws if the folder is not empty.
-                ' The catch then skips WritePrintIni as well.
-                IO.Directory.Delete(strLink)
+                IO.Directory.Delete(strLink, True)
             End If
             FaxCls.WritePrintIni()
         Catch ex As Exception

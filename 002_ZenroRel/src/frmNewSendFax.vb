@@ -228,7 +228,7 @@ Public Class frmNewSendFax
                     For Counter = 0 To RFax.Count - 1
                         ' The first attached file's name goes with every job, together with that
                         ' job's renamed file list.
-                        Savesuccess = FaxCls.InsertSendFaxByTxt(Gv.UserId, numberBoxes(Counter).Text, 1, 1, TextBoxLocalCsid.Text, txtFooter.Text, txtHeader.Text, sendStatus, FaxFileData.PageHead, Date.Now, sendTime, ListViewFaxFile.Items.Item(0).Text, RFax(Counter), PageNumSI, 1)
+                        Savesuccess = FaxCls.InsertSendFaxByTxt(Gv.UserId, numberBoxes(Counter).Text, 1, 1, TextBoxLocalCsid.Text, txtFooter.Text, txtHeader.Text, sendStatus, FaxFileData.PageHead, Date.Now, sendTime, ListViewFaxFile.Items.Item(0).Text, RFax(Counter), PageNumSI, 1) AndAlso (Counter = 0 OrElse Savesuccess)
                     Next
                 Case 1
                     Savesuccess = FaxCls.InsertSendFaxByName(Gv.UserId, CombAddr.Text, 1, 1, TextBoxLocalCsid.Text, txtFooter.Text, txtHeader.Text, sendStatus, FaxFileData.PageHead, Date.Now, sendTime, ListViewFaxFile.Items.Item(0).Text, RFax(0), PageNumSI)
@@ -236,7 +236,7 @@ Public Class frmNewSendFax
                     Savesuccess = FaxCls.InsertSendFaxByGroup(Gv.UserId, CombGroup.Text, 1, 1, TextBoxLocalCsid.Text, txtFooter.Text, txtHeader.Text, sendStatus, FaxFileData.PageHead, Date.Now, sendTime, ListViewFaxFile.Items.Item(0).Text, RFax(0), PageNumSI)
                 Case 3
                     For Counter = 0 To RFax.Count - 1
-                        Savesuccess = FaxCls.InsertSendFaxByXls(Gv.UserId, clbGroupExcel.CheckedItems(Counter).ToString, 1, 1, TextBoxLocalCsid.Text, txtFooter.Text, txtHeader.Text, sendStatus, FaxFileData.PageHead, Date.Now, sendTime, ListViewFaxFile.Items.Item(0).Text, RFax(Counter), PageNumSI)
+                        Savesuccess = FaxCls.InsertSendFaxByXls(Gv.UserId, clbGroupExcel.CheckedItems(Counter).ToString, 1, 1, TextBoxLocalCsid.Text, txtFooter.Text, txtHeader.Text, sendStatus, FaxFileData.PageHead, Date.Now, sendTime, ListViewFaxFile.Items.Item(0).Text, RFax(Counter), PageNumSI) AndAlso (Counter = 0 OrElse Savesuccess)
                     Next
             End Select
             If Savesuccess = False Then
@@ -262,7 +262,9 @@ Public Class frmNewSendFax
             Cursor = Cursors.Default
             Me.Close()
         Catch ex As Exception
-
+            CmdSend.Enabled = True
+            Cursor = Cursors.Default
+            MessageBox.Show("发送出现错误：" & ex.Message, MSGBOXTITLE, MessageBoxButtons.OK)
         End Try
     End Sub
 

@@ -437,9 +437,9 @@ Public Class FrmSendWav
     Function CheckInput() As Boolean
         Dim LResult As Boolean
         LResult = False
-        ' Only the day picker's value is compared with now. The time picker is not part of this
-        ' check.
-        If DateTimePickerDay.Value < DateTime.Now() Then
+        ' The day picker's date with the time picker's time of day, as the send time is made, is
+        ' compared with now.
+        If DateTimePickerDay.Value.Date + DateTimePickerTime.Value.TimeOfDay < DateTime.Now() Then
             MessageBox.Show("时间填写错误，请重新选择时间")
         Else
             LResult = True

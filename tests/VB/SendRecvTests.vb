@@ -195,6 +195,19 @@ Public Class SendRecvTests
             Assert.Equal("11", row.Item("send_status").ToString)
         Next
         Assert.Equal(3, Service("select ID from sendfax").Rows.Count)
+
+        ' Two bulk lists added with the add button each get the forward.
+        DbCls.OperateBySQL(Gv.dbConn, "insert into Fax_Multi_Addrs (CODE, USER_ID, TITLE) values (?, ?, ?), (?, ?, ?)", 1, "zrfax", "L1", 2, "zrfax", "L2")
+        DbCls.OperateBySQL(Gv.dbConn, "insert into Fax_MultiAddress_Detail (CODE, FAX_NUMBER) values (?, ?), (?, ?)", 1, "55507101", 2, "55507102")
+        fwd = New frmForwardFax
+        fwd.Show()
+        CType(Ctl(fwd, "ToolStripButtonImportGroup"), ToolStripButton).PerformClick()
+        For Each i As Integer In {0, 1}
+            CType(Ctl(fwd, "ListBoxGroupExcel"), ListBox).SelectedIndex = i
+            Send(fwd, "ButtonAddTarget")
+        Next
+        Send(fwd)
+        Assert.Equal({"55507101", "55507102"}, Rows("select fax_num from sendfax where fax_num like ? order by fax_num", "555071%").Cast(Of DataRow).Select(Function(r) r.Item("fax_num").ToString))
     End Sub
 
     <Fact>
@@ -244,7 +257,11 @@ Public Class SendRecvTests
             CType(Ctl(wav, "ListViewFaxFile"), ListView).Items.Add(name)
         Next
         Ctl(wav, "TextBoxTarget").Text = "55507009"
+        ' Scheduled for later today: the time picker's time counts.
+        CType(Ctl(wav, "RadioButtonScheduleTime"), RadioButton).Checked = True
+        CType(Ctl(wav, "DateTimePickerTime"), DateTimePicker).Value = Now.AddMinutes(30)
         Send(wav)
+        Assert.Equal({"提交成功! 请语音箱中查看!"}, Boxes.Texts.ToArray)
         Assert.Equal("11", Rows("select send_status from sendfax")(0).Item("send_status").ToString)
         Dim day As String = Path.Combine(Host.Dir, "faxstore/D:/faxdir/" & Now.ToString("yyyyMM") & "/" & Now.ToString("dd") & "/Send/")
         Dim stored As DataRowCollection = Service("select FAX_FILE from sendfax order by ID").Rows
@@ -276,5 +293,13 @@ Public Class SendRecvTests
         Send(frm)
         Assert.Equal("13", Rows("select send_status from sendfax")(0).Item("send_status").ToString)
         Assert.Equal(3, Boxes.Texts.Count)
+
+        ' A listed file gone from sendb: the error is shown and the form can send again.
+        frm = NewFax()
+        CType(Ctl(frm, "ListViewFaxFile"), ListView).Items.Add("gone.pdf")
+        Ctl(frm, "txtNum1").Text = "55507008"
+        Send(frm)
+        Assert.StartsWith("发送出现错误：", Boxes.Texts.Last)
+        Assert.True(Ctl(frm, "CmdSend").Enabled)
     End Sub
 End Class
