@@ -357,12 +357,12 @@ L0:
         Select Case DbType
             Case DBModeType.DBMODE_MSACCESS '连接Access数据库
                 connParts(0) = "Provider=Microsoft.Jet.OLEDB.3.51"
-                connParts(1) = CStr(IIf(Passwd = "", "", "Password=" & Passwd))
+                connParts(1) = CStr(IIf(Passwd = "", "", "Jet OLEDB:Database Password=" & Passwd))
                 connParts(2) = CStr(IIf(Passwd = "", "Persist Security Info=false", "Persist Security Info=True"))
                 connParts(3) = "Data Source=" & DbSource
                 ' With DbSource "a.mdb" and no password this gives
                 ' "Provider=Microsoft.Jet.OLEDB.3.51;Persist Security Info=false;Data
-                ' Source=a.mdb". With a password, ";Password=..." follows the provider and Persist
+                ' Source=a.mdb". With a password, ";Jet OLEDB:Database Password=..." follows the provider and Persist
                 ' Security Info becomes True.
                 connStr = connParts(0) & _
                     CStr(IIf(connParts(1) = "", "", ";")) & connParts(1) & _
@@ -557,12 +557,13 @@ L0:
             cmd.CommandType = CommandType.Text
             cmd.Connection = Conn
             ' Open is unconditional, so Conn must be closed on entry. An already open connection
-            ' makes this return False.
+            ' makes this return False. Any failure closes Conn, so the next call can open it.
             Conn.Open()
             cmd.ExecuteNonQuery()
             Conn.Close()
             OperateByCMD = True
         Catch ex As Exception
+            Conn.Close()
             Dim ss As String
             ss = ex.Message
             OperateByCMD = False

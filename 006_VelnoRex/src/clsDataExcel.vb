@@ -47,7 +47,8 @@ E_ExcelError:
     End Sub
 
     ''' <summary>
-    ''' Returns -1 when GetExcel fails and 0 when done. The workbook is left open and unsaved.
+    ''' Returns -1 when GetExcel fails or a cell cannot be written, and 0 when done. The workbook is
+    ''' left open and unsaved.
     ''' </summary>
     Public Function PrintDataFromGridToExcel(ByVal ExcelFileName As String, ByVal thisTable As DataTable, _
         ByVal RowStart As Integer, ByVal ColStart As Integer) As Integer
@@ -71,7 +72,6 @@ E_ExcelError:
                 ' RowStart and ColStart are 0-based, so 0, 0 puts the first value in A1. ColStart
                 ' plus the column count must stay within 702.
                 thisSheet.Range(ColumnLetters(Ic + 1) & Format(Ir + 1)).value = ThisRow.Item(ThisColumn)
-                thisSheet.Range(ColumnLetters(Ic + 2) & Format(Ir + 2)).value = ""
                 Ic = Ic + 1
             Next
             Ir = Ir + 1
@@ -82,6 +82,7 @@ E_ExcelError:
         workbook.Application.Visible = True
         Exit Function
 E_ExcelError:
+        PrintDataFromGridToExcel = -1
     End Function
 
 

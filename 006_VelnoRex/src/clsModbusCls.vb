@@ -169,8 +169,8 @@ errHandle:
         Loop
         aLen = AscW(Mid(DataGetStr, 2, 1))
         If Len(DataGetStr) < aLen + 2 Then
-            ' Skipping only the 0x40 lets the next scan look for a later start byte.
-            elsestr = Mid(DataGetStr, 2)
+            ' A frame not yet complete is kept whole, start byte included, for the next read.
+            elsestr = DataGetStr
             CommData_Verify_HILON = ok
             Exit Function
         Else

@@ -102,7 +102,7 @@ errHandle:
         'not enough data length so quit now
 
         If Len(DataGetStr) < aLen + 2 Then
-            elsestr = Mid(DataGetStr, 2)
+            elsestr = DataGetStr
             CommData_Verify_HILON = ok
             Exit Function
         Else
@@ -153,9 +153,7 @@ errHandle:
             Do While Len(DataGetStr) > 0 And AscW(Mid(DataGetStr, 1, 1)) = 0
                 DataGetStr = Mid(DataGetStr, 2, Len(DataGetStr) - 1)
             Loop
-            ' This is the sum of the address and function bytes, not the address alone: address 1
-            ' with function 3 gives 4.
-            HyCfgD.DDCNoReal = AscW(Mid(DataGetStr, 1, 1)) + AscW(Mid(DataGetStr, 2, 1))
+            HyCfgD.DDCNoReal = AscW(Mid(DataGetStr, 1, 1))
             If HyCfgD.DDCHardNo <> 255 Then
                 If AscW(Mid(DataGetStr, 1, 1)) <> HyCfgD.DDCHardNo Then
                     Exit Function

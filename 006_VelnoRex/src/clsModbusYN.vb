@@ -125,9 +125,9 @@ ErrM:
         ' the caller's ErrM takes it.
         length = AscW(Mid$(DataGetStr, 2, 1))
         If Len(DataGetStr) < length + 2 Then
-            ' On a short or bad frame, elsestr starts one past the '@', so the next scan looks for
-            ' a later '@'.
-            elsestr = Mid$(DataGetStr, 2)
+            ' A short frame is kept whole for the next read. On a bad one, elsestr starts one past
+            ' the '@', so the next scan looks for a later '@'.
+            elsestr = DataGetStr
             Exit Function
         End If
         CheckByt = 0
@@ -189,10 +189,11 @@ ErrM:
                 If Len(DataGetStr) < length + 5 Then
                     Exit Function
                 End If
+                If ModBusCls.CRC16OK(DataGetStr, length + 3) = False Then Exit Function
             Else
                 length = 2
             End If
-            DataGetStr = Mid$(DataGetStr, 2)
+            DataGetStr = Mid$(DataGetStr, 2, length + 2)
             CommData_VerifyData = True
             GoTo HYCZ_DataGetErr
         Else

@@ -261,7 +261,7 @@ Public Class clsgecls
         d = GetCurrentTime()
         Do
             System.Windows.Forms.Application.DoEvents()
-        Loop Until GetCurrentTime() - d >= m
+        Loop Until TickTimeIsArrived(d, m)
     End Sub
 
     ''' <summary>
@@ -514,7 +514,7 @@ Err_Handler:
         Dim i As Int16
         CmdHzk_HZTrans = ""
         For i = 0 To Len(aStr) - 1
-            tStr = Hex(Asc(Mid(aStr, i + 1, 1)))
+            tStr = Right("000" & Hex(Asc(Mid(aStr, i + 1, 1)) And &HFFFF), 4)
             CmdHzk_HZTrans = CmdHzk_HZTrans + ChrW(Val("&H" + Left(tStr, 2))) + ChrW(Val("&H" + Right(tStr, 2)))
         Next
     End Function
@@ -945,7 +945,7 @@ Err_Handler:
                 ' 防止在两时刻1,2内，离散数据Tick跳回0，而GetTickCount不进行归0操作，在0～2^31间变动，当((2^31-1)-a+b+2<m时，是否会有Bug？
                 If Int32.MaxValue + B + (Int32.MaxValue - a) + 2 > m Then Exit Do
             End If
-        Loop Until B - a >= m
+        Loop Until B >= a AndAlso B - a >= m
 
     End Sub
 

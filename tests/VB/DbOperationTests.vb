@@ -30,6 +30,12 @@ Public Class DbOperationTests
         Assert.Equal("60", reader.GetString(0))
         reader.Close()
         Assert.True(db.Close_DbConnection(conn))
+        ' A command that fails leaves the connection closed for the next one.
+        Dim cmd = conn.CreateCommand()
+        cmd.CommandText = "insert into nosuch values (1)"
+        Assert.False(db.OperateByCMD(conn, cmd))
+        cmd.CommandText = "delete from faxpara"
+        Assert.True(db.OperateByCMD(conn, cmd))
         File.Delete(f)
     End Sub
 

@@ -41,6 +41,15 @@ Public Class VelnoRexJobsTests
         m.CommData_SetData(1, Chr(3) & Chr(2) & Chr(0) & Chr(9), b)
         b(b.Length - 1) = b(b.Length - 1) Xor 1
         Assert.False(m.CommData_VerifyData(geCls.Trans_Bytes_ASCIIStr(b), rest))
+
+        ' clsModbusYN: a reply whose data byte changed on the way is refused; a sound one comes
+        ' back without its CRC.
+        HyCfgD.DDCModbusFlag = True : HyCfgD.DDCHilonFlag = False : HyCfgD.DDCHardNo = 1
+        m.CommData_SetData(1, Chr(3) & Chr(2) & Chr(0) & Chr(9), b)
+        Dim s As String = geCls.Trans_Bytes_ASCIIStr(b)
+        Assert.False(ModBusYN.CommData_VerifyData(Left(s, 4) & Chr(8) & Mid(s, 6), rest))
+        Assert.True(ModBusYN.CommData_VerifyData(s, rest))
+        Assert.Equal(Chr(3) & Chr(2) & Chr(0) & Chr(9), s)
     End Sub
 
     <Fact>
@@ -53,6 +62,7 @@ Public Class VelnoRexJobsTests
         Dim b() As Byte = Nothing
         Assert.True(geCls.Trans_ASCIIStr_Bytes("AB", b))
         Assert.Equal(New Byte() {65, 66}, b)
+        Assert.Equal(Chr(0) & "A", geCls.CmdHzk_HZTrans("A"))
     End Sub
 
     <Fact>
@@ -72,6 +82,13 @@ Public Class VelnoRexJobsTests
         s = geCls.Trans_Bytes_ASCIIStr(b)
         Assert.True(ModBusHY.CommData_VerifyData(s, rest))
         Assert.Equal(Chr(1) & Chr(3) & Chr(2) & Chr(0) & Chr(9) & ModBusCls.Crc16(Chr(1) & Chr(3) & Chr(2) & Chr(0) & Chr(9)), s)
+        Assert.Equal(1S, HyCfgD.DDCNoReal)
+        ' A frame split across two reads: the first part is kept whole and joins the second.
+        s = geCls.Trans_Bytes_ASCIIStr(b)
+        Dim part As String = Left(s, 3)
+        Assert.False(ModBusHY.CommData_VerifyData(part, rest))
+        part = rest & Mid(s, 4)
+        Assert.True(ModBusHY.CommData_VerifyData(part, rest))
 
         HyCfgD.DDCModbusFlag = False
         Assert.True(ModBusYN.CommSetCommData_HILON(5, "AB", b))
@@ -132,7 +149,7 @@ Public Class VelnoRexJobsTests
         Dim xls As String = Path.Combine(NewTempDir(), "out.xls")
         Using s As New FileStream(xls, FileMode.Create)
             Dim wb As New NPOI.HSSF.UserModel.HSSFWorkbook()
-            wb.CreateSheet("Sheet1")
+            wb.CreateSheet("Sheet1").CreateRow(3).CreateCell(3).SetCellValue("keep")
             wb.Write(s)
         End Using
         Dim t As New DataTable
@@ -148,7 +165,10 @@ Public Class VelnoRexJobsTests
             Assert.Equal(7.0, sheet.GetRow(2).GetCell(1).NumericCellValue)
             Assert.True(NPOI.SS.UserModel.DateUtil.IsCellDateFormatted(sheet.GetRow(1).GetCell(2)))
             Assert.Equal(#3/1/2024 9:30:00 AM#, sheet.GetRow(1).GetCell(2).DateCellValue.Value)
+            Assert.Equal("keep", sheet.GetRow(3).GetCell(3).StringCellValue)
         End Using
+        ' Past the last column an .xls sheet has: the failure is reported.
+        Assert.Equal(-1, New clsDataExcel().PrintDataFromGridToExcel(xls, t, 0, 300))
     End Sub
 
     <Fact>
