@@ -177,6 +177,10 @@ Public Class FrmSendMsg
                 For i = 0 To dsGroup.Tables(0).Rows.Count - 1
                     FaxTarget = FaxTarget + dsGroup.Tables(0).Rows(i).Item("fax_num").ToString + ","
                 Next
+                If FaxTarget = "" Then
+                    MessageBox.Show("联系组中没有号码!", MSGBOXTITLE, MessageBoxButtons.OK)
+                    Exit Sub
+                End If
                 FaxTarget = Microsoft.VisualBasic.Left(FaxTarget, Len(FaxTarget) - 1)
                 SndNum = dsGroup.Tables(0).Rows.Count
             Case 3
@@ -188,7 +192,7 @@ Public Class FrmSendMsg
                 dsMulti = DbCls.GetDataSetbySql(Gv.dbConn, _
                                                 "Fax_MultiAddress_Detail", _
                                                 "select b.FAX_NUMBER from Fax_Multi_Addrs AS A,Fax_MultiAddress_Detail AS B where A.CODE=B.CODE AND A.TITLE='" & _
-                                                 SqlText(ListBoxGroupExcel.Text) & "'")
+                                                 SqlText(ListBoxGroupExcel.Text) & "' AND A.USER_ID=?", Gv.UserId)
 
                 Dim i As Integer
                 Dim Str As String
@@ -196,6 +200,10 @@ Public Class FrmSendMsg
                 For i = 0 To dsMulti.Tables(0).Rows.Count - 1
                     FaxTarget = FaxTarget + dsMulti.Tables(0).Rows(i).Item("fax_number").ToString + ","
                 Next
+                If FaxTarget = "" Then
+                    MessageBox.Show("群发录中没有号码!", MSGBOXTITLE, MessageBoxButtons.OK)
+                    Exit Sub
+                End If
                 FaxTarget = Microsoft.VisualBasic.Left(FaxTarget, Len(FaxTarget) - 1)
                 SndNum = dsMulti.Tables(0).Rows.Count
 
@@ -324,8 +332,11 @@ Public Class FrmSendMsg
                 For i = 0 To dsGroup.Tables(0).Rows.Count - 1
                     FaxTarget = FaxTarget + dsGroup.Tables(0).Rows(i).Item("fax_num").ToString + ","
                 Next
-                ' This drops the trailing comma added by the loop. If the group has no rows,
-                ' FaxTarget is empty, the length passed is -1, and Left throws ArgumentException.
+                ' This drops the trailing comma added by the loop, once a group with no rows is refused.
+                If FaxTarget = "" Then
+                    MessageBox.Show("联系组中没有号码!", MSGBOXTITLE, MessageBoxButtons.OK)
+                    Exit Sub
+                End If
                 FaxTarget = Microsoft.VisualBasic.Left(FaxTarget, Len(FaxTarget) - 1)
                 SndNum = dsGroup.Tables(0).Rows.Count
             Case 3
@@ -337,15 +348,17 @@ Public Class FrmSendMsg
                 dsMulti = DbCls.GetDataSetbySql(Gv.dbConn, _
                                                 "Fax_MultiAddress_Detail", _
                                                 "select b.FAX_NUMBER from Fax_Multi_Addrs AS A,Fax_MultiAddress_Detail AS B where A.CODE=B.CODE AND A.TITLE='" & _
-                                                 SqlText(ListBoxGroupExcel.Text) & "'")
+                                                 SqlText(ListBoxGroupExcel.Text) & "' AND A.USER_ID=?", Gv.UserId)
                 Dim i As Integer
                 Dim Str As String
 
                 For i = 0 To dsMulti.Tables(0).Rows.Count - 1
                     FaxTarget = FaxTarget + dsMulti.Tables(0).Rows(i).Item("fax_number").ToString + ","
                 Next
-                ' As with the group case, an empty list leaves FaxTarget empty, and Left is then
-                ' given -1 and throws.
+                If FaxTarget = "" Then
+                    MessageBox.Show("群发录中没有号码!", MSGBOXTITLE, MessageBoxButtons.OK)
+                    Exit Sub
+                End If
                 FaxTarget = Microsoft.VisualBasic.Left(FaxTarget, Len(FaxTarget) - 1)
                 SndNum = dsMulti.Tables(0).Rows.Count
         End Select

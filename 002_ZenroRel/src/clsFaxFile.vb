@@ -598,7 +598,7 @@ L0:
 
         pCurrentProcess = Process.GetCurrentProcess()
         pProcess = Process.GetProcessesByName("winword")
-        For i = 0 To UBound(pProcess) - 1
+        For i = 0 To UBound(pProcess)
             If pProcess(i).MainWindowHandle.ToInt32() = 0 Then
                 Try
                     pProcess(i).Kill()
@@ -624,9 +624,12 @@ L0:
         obj.FileNewDefault()
         'aFile为传真的格式文件
 
+        FileOpen(1, aFile, OpenMode.Input)
         While Not EOF(1)
+            aStr = LineInput(1)
             obj.Insert(aStr & vbCrLf)
         End While
+        FileClose(1)
         aFile = Left(aFile, Len(aFile) - 3) + "doc"
         obj.FileSaveAs(aFile)
         obj.FileClose()
@@ -682,7 +685,7 @@ L0:
         Try
 
             ps = System.Diagnostics.Process.GetProcessesByName(pName)
-            If ps.Length > 1 Then
+            If ps.Length > 0 Then
                 Return True
             End If
         Catch ex As Exception

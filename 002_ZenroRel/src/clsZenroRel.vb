@@ -153,8 +153,8 @@ Public Class clsZenroRel
      ByVal Delay As String, ByVal Lcsid As String, ByVal Receiver As String, ByVal Sender As String, _
      ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, ByVal SendTime As String, ByVal Ufile As String, ByVal FaxFile As String, ByVal FaxPages As Integer) As Boolean
         Try
-            Dim strsql As String = "select [FAX_NUM] from addrs where [COMPANY_ID]='" & Replace(GroupName, "'", "''") & "'"
-            Dim ds As DataSet = (DbCls.GetDataSetbySql(Gv.dbConn, "Addr", strsql))
+            Dim strsql As String = "select [FAX_NUM] from addrs where [COMPANY_ID]='" & Replace(GroupName, "'", "''") & "' and [USER_ID]=?"
+            Dim ds As DataSet = (DbCls.GetDataSetbySql(Gv.dbConn, "Addr", strsql, Userid))
             For i As Integer = 0 To ds.Tables(0).Rows.Count - 1
                 ' Group members are numbered in Multi_send from 20 upward, so the first gets 20
                 ' and the second 21, while a single send uses 1. An empty group inserts nothing
@@ -170,8 +170,8 @@ Public Class clsZenroRel
     Public Function InsertSendFaxByXls(ByVal Userid As String, ByVal Title As String, ByVal Resend As String, _
      ByVal Delay As String, ByVal Lcsid As String, ByVal Receiver As String, ByVal Sender As String, _
      ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, ByVal SendTime As String, ByVal Ufile As String, ByVal FaxFile As String, ByVal FaxPages As Integer) As Boolean
-        Dim strsql As String = "select b.FAX_NUMBER,b.contactor from Fax_Multi_Addrs AS A,Fax_MultiAddress_Detail AS B where A.CODE=B.CODE AND A.TITLE='" & Replace(Title, "'", "''") & "'"
-        Dim ds As DataSet = (DbCls.GetDataSetbySql(Gv.dbConn, "Fax_MultiAddress_Detail", strsql))
+        Dim strsql As String = "select b.FAX_NUMBER,b.contactor from Fax_Multi_Addrs AS A,Fax_MultiAddress_Detail AS B where A.CODE=B.CODE AND A.TITLE='" & Replace(Title, "'", "''") & "' AND A.USER_ID=?"
+        Dim ds As DataSet = (DbCls.GetDataSetbySql(Gv.dbConn, "Fax_MultiAddress_Detail", strsql, Userid))
         ' With kind 2, WaitFrmStart does not show the form for fewer than 10 rows. The later
         ' WaitFrmShow and WaitFrmEnd calls still run, and their errors are swallowed.
         FaxCls.WaitFrmStart(2, "正在从通讯录中导入数据, 共" & ds.Tables(0).Rows.Count & "条", ds.Tables(0).Rows.Count)
@@ -213,8 +213,8 @@ Public Class clsZenroRel
     ByVal Delay As String, ByVal Lcsid As String, ByVal Receiver As String, ByVal Sender As String, _
     ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, ByVal SendTime As String, ByVal Ufile As String, ByVal FaxFile As String, ByVal FaxPages As Integer) As Boolean
         Try
-            Dim strsql As String = "select FAX_NUM from addrs where COMPANY_ID='" & Replace(GroupName, "'", "''") & "'"
-            Dim ds As DataSet = (DbCls.GetDataSetbySql(Gv.dbConn, "Addr", strsql))
+            Dim strsql As String = "select FAX_NUM from addrs where COMPANY_ID='" & Replace(GroupName, "'", "''") & "' and USER_ID=?"
+            Dim ds As DataSet = (DbCls.GetDataSetbySql(Gv.dbConn, "Addr", strsql, Userid))
             For i As Integer = 0 To ds.Tables(0).Rows.Count - 1
                 InsertSendWavByTxt(Userid, ds.Tables(0).Rows(i).Item("FAX_NUM"), Resend, Delay, Lcsid, Receiver, Sender, SendStatus, Pagehead, Submit, SendTime, Ufile, FaxFile, FaxPages, i + 20)
             Next
@@ -227,8 +227,8 @@ Public Class clsZenroRel
     Public Function InsertSendWavByXls(ByVal Userid As String, ByVal Title As String, ByVal Resend As String, _
 ByVal Delay As String, ByVal Lcsid As String, ByVal Receiver As String, ByVal Sender As String, _
 ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, ByVal SendTime As String, ByVal Ufile As String, ByVal FaxFile As String, ByVal FaxPages As Integer) As Boolean
-        Dim strsql As String = "select b.FAX_NUMBER,b.contactor from Fax_Multi_Addrs AS A,Fax_MultiAddress_Detail AS B where A.CODE=B.CODE AND A.TITLE='" & Replace(Title, "'", "''") & "'"
-        Dim ds As DataSet = (DbCls.GetDataSetbySql(Gv.dbConn, "Addr", strsql))
+        Dim strsql As String = "select b.FAX_NUMBER,b.contactor from Fax_Multi_Addrs AS A,Fax_MultiAddress_Detail AS B where A.CODE=B.CODE AND A.TITLE='" & Replace(Title, "'", "''") & "' AND A.USER_ID=?"
+        Dim ds As DataSet = (DbCls.GetDataSetbySql(Gv.dbConn, "Addr", strsql, Userid))
         FaxCls.WaitFrmStart(2, "正在从通讯录中导入数据, 共" & ds.Tables(0).Rows.Count & "条", ds.Tables(0).Rows.Count)
         For i As Integer = 0 To ds.Tables(0).Rows.Count - 1
             ' Unlike the fax variant, each row's contactor is stored as the receiver here.
@@ -242,8 +242,8 @@ ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, By
     ''' Only the first matching contact is used. No match returns "".
     ''' </summary>
     Public Function GetFaxNumByName(ByVal UName As String) As String
-        Dim strsql As String = "select [FAX_NUM] FROM ADDRs WHERE [CONTACTOR_ID]='" & Replace(UName, "'", "''") & "'"
-        Dim ds As DataSet = (DbCls.GetDataSetbySql(Gv.dbConn, "ADDRS", strsql))
+        Dim strsql As String = "select [FAX_NUM] FROM ADDRs WHERE [CONTACTOR_ID]='" & Replace(UName, "'", "''") & "' and [USER_ID]=?"
+        Dim ds As DataSet = (DbCls.GetDataSetbySql(Gv.dbConn, "ADDRS", strsql, Gv.UserId))
         If ds.Tables(0).Rows.Count > 0 Then
             Return CType(ds.Tables(0).Rows(0).Item("FAX_NUM"), String)
         End If
@@ -673,8 +673,9 @@ ByVal SendStatus As String, ByVal Pagehead As String, ByVal Submit As String, By
             Return mi.Invoke(obj, args)
         Catch ex As Exception
             ' MethodInfo.Invoke wraps errors from the called method in TargetInvocationException,
-            ' so the inner message is rethrown with its stack trace attached.
-            Throw New Exception(ex.InnerException.Message, New Exception(ex.InnerException.StackTrace))
+            ' so the inner message is rethrown with its stack trace attached. Other errors (download,
+            ' compile) have no inner exception and are rethrown with their own.
+            Throw New Exception(If(ex.InnerException, ex).Message, New Exception(If(ex.InnerException, ex).StackTrace))
         End Try
     End Function
 

@@ -921,8 +921,8 @@ Err_Handler:
     Public Function TickTimeIsArrived(ByVal FromTime As Date, ByVal ToTime As Date, ByVal intervalms As Int32) As Boolean
         TickTimeIsArrived = False
         ' intervalms / 1000 / 3600 / 24 converts milliseconds to OLE days, e.g. 60000 ms is about
-        ' 0.000694 days. The difference is taken as FromTime minus ToTime.
-        If DateTime.FromOADate(FromTime.ToOADate - ToTime.ToOADate) > DateTime.FromOADate(intervalms / 1000 / 3600 / 24) Then TickTimeIsArrived = True
+        ' 0.000694 days. The difference is taken as ToTime minus FromTime.
+        If DateTime.FromOADate(ToTime.ToOADate - FromTime.ToOADate) > DateTime.FromOADate(intervalms / 1000 / 3600 / 24) Then TickTimeIsArrived = True
     End Function
 
     '*******************************************

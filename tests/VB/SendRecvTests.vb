@@ -121,7 +121,7 @@ Public Class SendRecvTests
         Assert.Equal(File.ReadAllBytes(Gv.SysFilePath & "/sendb/" & sent(0).Item("fax_file").ToString), File.ReadAllBytes(stored))
 
         DbCls.OperateBySQL(Gv.dbConn, "insert into addrs_GRouP (user_id, TROOP_ID) values (?, ?)", "zrfax", "g1")
-        DbCls.OperateBySQL(Gv.dbConn, "insert into addrs (user_id, CONTACTOR_ID, COMPANY_ID, FAX_NUM) values (?, ?, ?, ?), (?, ?, ?, ?)", "zrfax", "a", "g1", "55508001", "zrfax", "b", "g1", "55508002")
+        DbCls.OperateBySQL(Gv.dbConn, "insert into addrs (user_id, CONTACTOR_ID, COMPANY_ID, FAX_NUM) values (?, ?, ?, ?), (?, ?, ?, ?), (?, ?, ?, ?)", "zrfax", "a", "g1", "55508001", "zrfax", "b", "g1", "55508002", "other", "c", "g1", "55508003")
         frm = NewFax(Dir & "/note.txt")
         CType(Ctl(frm, "ToolStripButtonRecvGroup"), ToolStripButton).PerformClick()
         Ctl(frm, "CombGroup").Text = "g1"
@@ -139,6 +139,14 @@ Public Class SendRecvTests
         File.WriteAllText(Dir & "/long.txt", String.Join(vbLf, Enumerable.Range(1, 150)))
         Assert.Equal(3, FaxTranCls.TranFileToTif(Dir & "/long.txt", Dir & "/long.tif", "Header", "Footer"))
         Assert.Equal(3, FaxTranCls.GetFaxPages(Dir & "/long.tif"))
+
+        ' A lone Word process with no window is found and killed.
+        File.Copy("/bin/sleep", Dir & "/winword")
+        Dim word As Process = Process.Start(Dir & "/winword", "60")
+        Threading.Thread.Sleep(500)
+        Assert.True(FaxTranCls.FindProcess("winword"))
+        FaxTranCls.KillWord()
+        Assert.True(word.WaitForExit(5000))
     End Sub
 
     <Fact>
@@ -197,8 +205,9 @@ Public Class SendRecvTests
         Assert.Equal(3, Service("select ID from sendfax").Rows.Count)
 
         ' Two bulk lists added with the add button each get the forward.
-        DbCls.OperateBySQL(Gv.dbConn, "insert into Fax_Multi_Addrs (CODE, USER_ID, TITLE) values (?, ?, ?), (?, ?, ?)", 1, "zrfax", "L1", 2, "zrfax", "L2")
-        DbCls.OperateBySQL(Gv.dbConn, "insert into Fax_MultiAddress_Detail (CODE, FAX_NUMBER) values (?, ?), (?, ?)", 1, "55507101", 2, "55507102")
+        ' Another user's list of the same title is not sent.
+        DbCls.OperateBySQL(Gv.dbConn, "insert into Fax_Multi_Addrs (CODE, USER_ID, TITLE) values (?, ?, ?), (?, ?, ?), (?, ?, ?)", 1, "zrfax", "L1", 2, "zrfax", "L2", 3, "other", "L1")
+        DbCls.OperateBySQL(Gv.dbConn, "insert into Fax_MultiAddress_Detail (CODE, FAX_NUMBER) values (?, ?), (?, ?), (?, ?)", 1, "55507101", 2, "55507102", 3, "55507103")
         fwd = New frmForwardFax
         fwd.Show()
         CType(Ctl(fwd, "ToolStripButtonImportGroup"), ToolStripButton).PerformClick()
@@ -221,6 +230,22 @@ Public Class SendRecvTests
         Assert.Equal("3", Rows("select * from SENDMSGM")(0).Item("count").ToString)
         Assert.True(FaxXml.SendMsg())
         Assert.Equal("3", Service("select Count from Sms_Multi").Rows(0).Item("Count").ToString)
+
+        ' A group with no numbers is refused; a bulk list sends only this user's list of its title.
+        DbCls.OperateBySQL(Gv.dbConn, "insert into addrs_GRouP (user_id, TROOP_ID) values (?, ?)", "zrfax", "g0")
+        DbCls.OperateBySQL(Gv.dbConn, "insert into Fax_Multi_Addrs (CODE, USER_ID, TITLE) values (?, ?, ?), (?, ?, ?)", 1, "zrfax", "L", 2, "other", "L")
+        DbCls.OperateBySQL(Gv.dbConn, "insert into Fax_MultiAddress_Detail (CODE, FAX_NUMBER) values (?, ?), (?, ?)", 1, "13800000004", 2, "13800000005")
+        sms = New FrmSendMsg
+        sms.Show()
+        Ctl(sms, "TxtContent").Text = "hi"
+        CType(Ctl(sms, "ToolStripButtonRecvGroup"), ToolStripButton).PerformClick()
+        Ctl(sms, "CombGroup").Text = "g0"
+        Send(sms, "Button1")
+        CType(Ctl(sms, "ToolStripButtonImportGroup"), ToolStripButton).PerformClick()
+        CType(Ctl(sms, "ListBoxGroupExcel"), ListBox).SelectedIndex = 0
+        Send(sms, "Button1")
+        Assert.Equal({"提交成功！", "联系组中没有号码!", "提交成功！"}, Boxes.Texts.ToArray)
+        Assert.Equal("13800000004", Rows("select mobilenum from SENDMSGM where msgcontent=?", "hi")(0).Item("mobilenum"))
 
         Dim wav As New FrmSendWav
         wav.Show()

@@ -71,6 +71,7 @@ Public Class VelnoRexJobsTests
         geCls.DelayMs(50)
         Assert.InRange(geCls.TickTimeGetLong(t0), 50, 5000)
         Assert.True(geCls.TickTimeIsArrived(t0, 50))
+        Assert.True(geCls.TickTimeIsArrived(#1/1/2026#, #1/3/2026#, 60000))
     End Sub
 
     ' A Modbus frame inside a HILON frame (clsModbusHY), and a bare HILON frame (clsModbusYN).

@@ -154,6 +154,8 @@ Public Class ZenroRelTests
             Assert.False(FaxXml.GetUserInfo("zrdemo", "wrong"))
             Assert.True(FaxXml.GetUserInfo("zrdemo", "secret"))
             Assert.Equal("55501234", UserInfo.FaxNum)
+            ' A failed download has no inner exception: its own error is passed on.
+            Assert.Throws(Of Exception)(Function() FaxCls.InvokeWebServices("http://127.0.0.1:9/x?wsdl", "ns", "YtFaxClientService", "YtDoAction", Nothing))
         End Using
     End Sub
 End Class
